@@ -1,9 +1,175 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Security.Cryptography
+Imports System.Text
+
 Namespace melralin.solutions.globals
 
     ''' <summary>The program's shared settings and current ids, and the helpers every screen calls.</summary>
     Public Module swglobals
 
+        Public gDBConnection1 As SqlConnection
+        Public gDBConnection2 As SqlConnection
+        Public gConnectionString As String
+
         Public gnCurrentPatientId As Integer
+        Public gnCurrentCaseId As Integer
+        Public gnCurrentVisitId As Integer
+        Public gnCurrentProviderId As Integer
+        Public gnEmployeeId As Integer
+        Public gTimeOffset As Integer
+
+        Public gDrFirstEnabled As Boolean
+        Public gCertified As Boolean
+        Public gRxNormDatabaseAvailable As Boolean
+        Public gShowNDCRxNormCodes As Boolean
+        Public gRcopiaUserID As String
+        Public gRcopiaSecretKey As String
+        Public gRcopiaPracticeUserName As String
+        Public gRcopiaPortalSystemName As String
+        Public gRcopiaPatientSystemName As String
+        Public gRcopiaPracticeName As String
+        Public gRcopiaApp As String
+        Public gRcopiaDownloadURL As String
+        Public gRcopiaUploadURL As String
+        Public gRcopiaURL As String
+        Public gRcopiaDebug As Boolean
+        Public gComputerName As String
+        Public gApplicationExeDirectory As String
+        Public gDefaultDiagnosisCategoryId As Integer
+        Public gRunningQuixote As Boolean
+        Public gPMPVersion As Boolean
+        Public gNotesLockingNoDays As Integer
+        Public gLockedNotesEnabled As Boolean
+        Public gInPhaseEnabled As Boolean
+        Public gDebugHealthVault As Boolean
+
+        Public Structure structRcopiaDiagnosis
+            Public DiagnosisCode As String
+            Public DiagnosisDesc As String
+            Public ExternalId As String
+            Public DiagnosticId As Integer
+            Public VisitId As Integer
+            Public PhysExamDiagnosisId As Integer
+            Public Status As String
+            Public Deleted As String
+        End Structure
+
+        Public Function sNullToEmpty(ByVal value As Object) As String
+            If value Is Nothing OrElse IsDBNull(value) Then Return ""
+            Return CStr(value)
+        End Function
+
+        Public Function intNullToEmpty(ByVal value As Object) As Integer
+            If value Is Nothing OrElse IsDBNull(value) Then Return 0
+            Return CInt(value)
+        End Function
+
+        Public Function bigintNullToEmpty(ByVal value As Object) As Long
+            If value Is Nothing OrElse IsDBNull(value) Then Return 0
+            Return CLng(value)
+        End Function
+
+        ''' <summary>Date.MinValue (= Nothing) for a null.</summary>
+        Public Function dtNullToEmpty(ByVal value As Object) As Date
+            If value Is Nothing OrElse IsDBNull(value) Then Return Date.MinValue
+            Return CDate(value)
+        End Function
+
+        Public Function FixQuotesForSql(ByVal value As String) As String
+            If value Is Nothing Then Return ""
+            Return value.Replace("'", "''")
+        End Function
+
+        ''' <summary>A connection of its own, so a reader left open on gDBConnection1/2 does not block it.</summary>
+        Private Function OpenConnection() As SqlConnection
+            Dim cn As New SqlConnection(gConnectionString)
+            cn.Open()
+            Return cn
+        End Function
+
+        ''' <summary>The next free key of a table: the highest key + 1.</summary>
+        Public Function GetKey(ByVal tableName As String, ByVal keyColumn As String) As Integer
+            Using cn As SqlConnection = OpenConnection()
+                Using cmd As New SqlCommand("SELECT ISNULL(MAX(" & keyColumn & "), 0) + 1 FROM " & tableName, cn)
+                    Return CInt(cmd.ExecuteScalar())
+                End Using
+            End Using
+        End Function
+
+        ''' <summary>MD5 of the text as lowercase hex (the tamper check kept in audit_log.hash_value).</summary>
+        Public Function CreateHash(ByVal value As String) As String
+            Dim hex As New StringBuilder()
+            Using md5 As MD5 = MD5.Create()
+                For Each b As Byte In md5.ComputeHash(Encoding.UTF8.GetBytes(value))
+                    hex.Append(b.ToString("x2"))
+                Next
+            End Using
+            Return hex.ToString()
+        End Function
+
+        ''' <summary>Writes one audit_log row, with the same columns and hash as the inline inserts in DrFirstXMLTools.</summary>
+        Public Sub AuditInsert(ByVal screenId As Integer, ByVal patientId As Integer, ByVal caseId As Integer, ByVal visitId As Integer, ByVal originalValue As String, ByVal currentValue As String, ByVal tableName As String, ByVal columnName As String, ByVal action As String)
+            Dim rtdate As Date = Now
+            Dim hash As String = CreateHash(screenId.ToString & patientId.ToString & caseId.ToString & visitId.ToString & originalValue & currentValue & gnEmployeeId.ToString & tableName & columnName & action & rtdate.ToString("yyyyMMddHHmm"))
+            Dim sql As String = "INSERT INTO dbo.audit_log (screen_id, patient_id, case_id, visit_id, original_version, current_version, create_dt, create_employee_id, table_name, column_name, action, hash_value, computer_dt) " & _
+                "VALUES (@screen_id, @patient_id, @case_id, @visit_id, @original_version, @current_version, dbo.offsetdate(@offset), @employee_id, @table_name, @column_name, @action, @hash_value, @computer_dt)"
+            Using cn As SqlConnection = OpenConnection()
+                Using cmd As New SqlCommand(sql, cn)
+                    cmd.Parameters.AddWithValue("@screen_id", screenId)
+                    cmd.Parameters.AddWithValue("@patient_id", patientId)
+                    cmd.Parameters.AddWithValue("@case_id", caseId)
+                    cmd.Parameters.AddWithValue("@visit_id", visitId)
+                    cmd.Parameters.AddWithValue("@original_version", sNullToEmpty(originalValue))
+                    cmd.Parameters.AddWithValue("@current_version", sNullToEmpty(currentValue))
+                    cmd.Parameters.AddWithValue("@offset", gTimeOffset)
+                    cmd.Parameters.AddWithValue("@employee_id", gnEmployeeId)
+                    cmd.Parameters.AddWithValue("@table_name", sNullToEmpty(tableName))
+                    cmd.Parameters.AddWithValue("@column_name", sNullToEmpty(columnName))
+                    cmd.Parameters.AddWithValue("@action", sNullToEmpty(action))
+                    cmd.Parameters.AddWithValue("@hash_value", hash)
+                    cmd.Parameters.AddWithValue("@computer_dt", New Date(rtdate.Year, rtdate.Month, rtdate.Day, rtdate.Hour, rtdate.Minute, 0))
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        End Sub
+
+        ''' <summary>Appends a dated line to PatientActivities.log in the temp folder.</summary>
+        Public Sub LogErrorToFile(ByVal message As String)
+            File.AppendAllText(Path.Combine(Path.GetTempPath(), "PatientActivities.log"), Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message & Environment.NewLine)
+        End Sub
+
+        Public Sub GlobalErrorHandler(ByVal ex As Exception)
+            LogErrorToFile(ex.ToString)
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Sub
+
+        ''' <summary>Places a window not yet shown over the centre of the window that opens it.</summary>
+        Public Sub CenterWindowInTab(ByVal frm As Form)
+            Dim opener As Form = Form.ActiveForm
+            If opener Is Nothing AndAlso Application.OpenForms.Count > 0 Then opener = Application.OpenForms(Application.OpenForms.Count - 1)
+            If opener Is Nothing OrElse opener Is frm Then
+                frm.StartPosition = FormStartPosition.CenterScreen
+                Return
+            End If
+            frm.StartPosition = FormStartPosition.Manual
+            frm.Location = New Point(opener.Left + (opener.Width - frm.Width) \ 2, opener.Top + (opener.Height - frm.Height) \ 2)
+        End Sub
+
+        Public Sub CenterMdiWindow(ByVal frm As Form)
+            CenterWindowInTab(frm)
+        End Sub
+
+        ''' <summary>Monday-Friday days after startDate up to and including endDate.</summary>
+        Public Function WorkingDays(ByVal startDate As Date, ByVal endDate As Date) As Integer
+            Dim days As Integer = 0
+            Dim d As Date = startDate.Date.AddDays(1)
+            While d <= endDate.Date
+                If d.DayOfWeek <> DayOfWeek.Saturday And d.DayOfWeek <> DayOfWeek.Sunday Then days += 1
+                d = d.AddDays(1)
+            End While
+            Return days
+        End Function
 
     End Module
 
