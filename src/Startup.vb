@@ -16,6 +16,12 @@ Module Startup
 
     Public Function CreateForm(ByVal args() As String) As Form
         LoadSettings()
+        If String.IsNullOrEmpty(swglobals.gApplicationExeDirectory) Then swglobals.gApplicationExeDirectory = AppDomain.CurrentDomain.BaseDirectory
+        If String.IsNullOrEmpty(swglobals.gComputerName) Then swglobals.gComputerName = Environment.MachineName
+        swglobals.gDBConnection1 = New SqlClient.SqlConnection(swglobals.gConnectionString)
+        swglobals.gDBConnection1.Open()
+        swglobals.gDBConnection2 = New SqlClient.SqlConnection(swglobals.gConnectionString)
+        swglobals.gDBConnection2.Open()
         swglobals.gnCurrentPatientId = CInt(args(0))
         Dim formType As Type = GetType(Startup).Assembly.GetTypes().First(Function(t) String.Compare(t.Name, args(1), True) = 0)
         Dim values As String() = args.Skip(2).ToArray()
