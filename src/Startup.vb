@@ -16,12 +16,7 @@ Module Startup
 
     Public Function CreateForm(ByVal args() As String) As Form
         LoadSettings()
-        If String.IsNullOrEmpty(swglobals.gApplicationExeDirectory) Then swglobals.gApplicationExeDirectory = AppDomain.CurrentDomain.BaseDirectory
-        If String.IsNullOrEmpty(swglobals.gComputerName) Then swglobals.gComputerName = Environment.MachineName
-        swglobals.gDBConnection1 = New SqlClient.SqlConnection(swglobals.gConnectionString)
-        swglobals.gDBConnection1.Open()
-        swglobals.gDBConnection2 = New SqlClient.SqlConnection(swglobals.gConnectionString)
-        swglobals.gDBConnection2.Open()
+        OpenConnections()
         swglobals.gnCurrentPatientId = CInt(args(0))
         Dim formType As Type = GetType(Startup).Assembly.GetTypes().First(Function(t) String.Compare(t.Name, args(1), True) = 0)
         Dim values As String() = args.Skip(2).ToArray()
@@ -38,12 +33,22 @@ Module Startup
         Throw New ArgumentException("No constructor of " & args(1) & " takes " & values.Length & " arguments")
     End Function
 
+    ''' <summary>Opens the program's two connections from gConnectionString.</summary>
+    Public Sub OpenConnections()
+        swglobals.gDBConnection1 = New SqlClient.SqlConnection(swglobals.gConnectionString)
+        swglobals.gDBConnection1.Open()
+        swglobals.gDBConnection2 = New SqlClient.SqlConnection(swglobals.gConnectionString)
+        swglobals.gDBConnection2.Open()
+    End Sub
+
     ''' <summary>Each appSettings key names a swglobals field of the same name.</summary>
     Public Sub LoadSettings()
         For Each key As String In ConfigurationManager.AppSettings.AllKeys
             Dim field As FieldInfo = GetType(swglobals).GetField(key)
             If field IsNot Nothing Then field.SetValue(Nothing, Convert.ChangeType(ConfigurationManager.AppSettings(key), field.FieldType))
         Next
+        If String.IsNullOrEmpty(swglobals.gApplicationExeDirectory) Then swglobals.gApplicationExeDirectory = AppDomain.CurrentDomain.BaseDirectory
+        If String.IsNullOrEmpty(swglobals.gComputerName) Then swglobals.gComputerName = Environment.MachineName
     End Sub
 
 End Module
