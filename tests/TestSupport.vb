@@ -37,6 +37,7 @@ Public Module TestSupport
             Dim port As Integer = FreePort()
             Dim dataDir As String = Path.Combine(Path.GetTempPath(), "pa-tests-" & Guid.NewGuid().ToString("N"))
             server = SqlServerStandIn.TdsServer.Start(port, dataDir, Path.Combine(RepoRoot, "db"))
+            melralin.solutions.chirowrite.patientactivities.Startup.LoadSettings()
             swglobals.gConnectionString = "Data Source=127.0.0.1," & port & ";Initial Catalog=clinic;User ID=sa;Password=sa;Pooling=false"
             melralin.solutions.chirowrite.patientactivities.Startup.OpenConnections()
         End If
