@@ -28,7 +28,7 @@ Namespace Melralin.Solutions.swWindowControls
 
     ''' <summary>
     ''' A check box bound to ZColumnName: checked writes ZSaveValue (unchecked ZDatabaseValue, or NULL when that is
-    ''' empty); without a ZSaveValue it writes True/False.
+    ''' empty); without a ZSaveValue it writes True/False (Y/N in a text column).
     ''' </summary>
     Public Class swCheckBox
         Inherits CheckBox

@@ -116,6 +116,7 @@ Namespace melralin.solutions.swfrmStandardSave
 
         Private Shared Function ToColumnType(ByVal value As Object, ByVal col As DataColumn) As Object
             If value Is Nothing OrElse IsDBNull(value) OrElse (TypeOf value Is String AndAlso CStr(value) = "") Then Return DBNull.Value
+            If col.DataType Is GetType(String) AndAlso TypeOf value Is Boolean Then Return If(CBool(value), "Y", "N")
             If col.DataType Is GetType(Boolean) AndAlso TypeOf value Is String Then Return CBool(value.ToString() = "Y" OrElse value.ToString() = "1" OrElse String.Equals(value.ToString(), "True", StringComparison.OrdinalIgnoreCase))
             Return Convert.ChangeType(value, col.DataType)
         End Function
