@@ -17,8 +17,6 @@ Namespace C1.Win.C1FlexGrid
 
         Friend ReadOnly mRows As New List(Of Row)
         Friend ReadOnly mCols As New List(Of Column)
-        Private ReadOnly mRowColl As RowCollection
-        Private ReadOnly mColColl As ColumnCollection
         Private mStyles As New CellStyleCollection("")
         Private mColumnInfo, mStyleInfo As String
         Private mRow As Integer = -1
@@ -35,8 +33,8 @@ Namespace C1.Win.C1FlexGrid
         Private Const DefaultColWidth As Integer = 75
 
         Public Sub New()
-            mRowColl = New RowCollection(Me)
-            mColColl = New ColumnCollection(Me)
+            Rows = New RowCollection(Me)
+            Cols = New ColumnCollection(Me)
             mRows.Add(New Row(Me))
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
             vs.Visible = False
@@ -56,18 +54,8 @@ Namespace C1.Win.C1FlexGrid
         Public Property AllowMerging As AllowMergingEnum
         Public Property HighLight As HighLightEnum
         Public ReadOnly Property MergedRanges As New CellRangeCollection
-
         Public ReadOnly Property Rows As RowCollection
-            Get
-                Return mRowColl
-            End Get
-        End Property
-
         Public ReadOnly Property Cols As ColumnCollection
-            Get
-                Return mColColl
-            End Get
-        End Property
 
         Public Property Styles As CellStyleCollection
             Get
@@ -256,7 +244,7 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Private Function DefaultRowHeight() As Integer
-            Return If(mRowColl.DefaultSize > 0, mRowColl.DefaultSize, Font.Height + 4)
+            Return If(Rows.DefaultSize > 0, Rows.DefaultSize, Font.Height + 4)
         End Function
 
         Private Function RowHeight(r As Integer) As Integer

@@ -251,15 +251,20 @@ Namespace C1.Win.C1FlexGrid
     Public Class CellStyleCollection
         Private ReadOnly mStyles As New Dictionary(Of String, CellStyle)(StringComparer.OrdinalIgnoreCase)
 
+        Public ReadOnly Property Normal As CellStyle = Add("Normal")
+        Public ReadOnly Property Alternate As CellStyle = Add("Alternate")
+        Public ReadOnly Property EmptyArea As CellStyle = Add("EmptyArea")
+        Friend ReadOnly Property Fixed As CellStyle = Add("Fixed")
+        Friend ReadOnly Property Highlight As CellStyle = Add("Highlight")
+
         Public Sub New(styleDefinitions As String)
-            Add("Normal").BackColor = SystemColors.Window
+            Normal.BackColor = SystemColors.Window
             Normal.ForeColor = SystemColors.WindowText
-            Add("Alternate")
-            Add("Fixed").BackColor = SystemColors.Control
+            Fixed.BackColor = SystemColors.Control
             Fixed.ForeColor = SystemColors.ControlText
-            Add("Highlight").BackColor = SystemColors.Highlight
+            Highlight.BackColor = SystemColors.Highlight
             Highlight.ForeColor = SystemColors.HighlightText
-            Add("EmptyArea").BackColor = SystemColors.AppWorkspace
+            EmptyArea.BackColor = SystemColors.AppWorkspace
             Parse(styleDefinitions)
         End Sub
 
@@ -289,41 +294,10 @@ Namespace C1.Win.C1FlexGrid
 
         Default Public ReadOnly Property Item(name As String) As CellStyle
             Get
-                Dim st As CellStyle = Nothing
-                mStyles.TryGetValue(name, st)
-                Return st
+                Return If(mStyles.ContainsKey(name), mStyles(name), Nothing)
             End Get
         End Property
 
-        Public ReadOnly Property Normal As CellStyle
-            Get
-                Return mStyles("Normal")
-            End Get
-        End Property
-
-        Public ReadOnly Property Alternate As CellStyle
-            Get
-                Return mStyles("Alternate")
-            End Get
-        End Property
-
-        Public ReadOnly Property EmptyArea As CellStyle
-            Get
-                Return mStyles("EmptyArea")
-            End Get
-        End Property
-
-        Friend ReadOnly Property Fixed As CellStyle
-            Get
-                Return mStyles("Fixed")
-            End Get
-        End Property
-
-        Friend ReadOnly Property Highlight As CellStyle
-            Get
-                Return mStyles("Highlight")
-            End Get
-        End Property
     End Class
 
     Public Structure CellRange
