@@ -221,6 +221,8 @@ Namespace SqlServerStandIn
             ElseIf f.W("use", "print") OrElse (f.W("create") AndAlso t(1).W("database")) Then
             ElseIf f.W("create") AndAlso t(1).W("table") Then
                 Exec(CreateTable(t))
+            ElseIf f.W("create") Then
+                Exec(Render(t.Where(Function(k) Not k.W("clustered", "nonclustered")).ToList))
             ElseIf f.W("select") AndAlso t.Count > 2 AndAlso t(1).Text.StartsWith("@") AndAlso t(2).Text = "=" Then
                 ' SELECT @a = expr, @b = expr FROM ...: the last row's values go to the variables
                 Dim names As New List(Of String), q As New List(Of Tok) From {t(0)}
@@ -620,7 +622,7 @@ Namespace SqlServerStandIn
                     defs.Add(name & " INTEGER PRIMARY KEY AUTOINCREMENT")
                     Continue For
                 End If
-                Dim d = Render(rest).Replace("getdate ( )", "datetime('now','localtime')")
+                Dim d = Regex.Replace(Render(rest), "getdate \( \)", "datetime('now','localtime')", RegexOptions.IgnoreCase)
                 defs.Add(name & " " & type & If(KindOf(type) = "STR", " COLLATE NOCASE ", " ") & d)
             Next
             Return "CREATE TABLE " & t(2).Text & " (" & String.Join(", ", defs) & ")"

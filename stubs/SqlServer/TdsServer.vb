@@ -312,7 +312,7 @@ Namespace SqlServerStandIn
                 Try
                     Eng.Execute(sql, vars, results)
                 Catch ex As Exception
-                    err = ex.Message.Replace("SQLite error" & vbLf, "")
+                    err = Text.RegularExpressions.Regex.Replace(ex.Message, "^SQLite error\s*", "")
                 End Try
             End SyncLock
             Dim w As New TdsWriter
