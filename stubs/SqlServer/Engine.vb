@@ -1,6 +1,6 @@
 ' Stands in for Microsoft SQL Server: runs the T-SQL the program sends on SQLite (Mono.Data.Sqlite),
 ' adapting only the T-SQL the program uses (db..table, dbo., *= joins, TOP, IF/BEGIN/END, DECLARE, isnull,
-' dbo.offsetdate, dates written as text).
+' dbo.offsetdate, + on text, dates written as text).
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -489,6 +489,8 @@ Namespace SqlServerStandIn
             For k = 0 To t0.Count - 1
                 If t0(k).W("isnull") AndAlso k + 1 < t0.Count AndAlso t0(k + 1).Text = "(" Then
                     t.Add(New Tok("W"c, "ifnull"))
+                ElseIf t0(k).Text = "+" AndAlso k > 0 AndAlso k + 1 < t0.Count AndAlso (t0(k - 1).Kind = "S"c OrElse t0(k + 1).Kind = "S"c) Then
+                    t.Add(New Tok("O"c, "||")) ' text + text
                 Else
                     t.Add(t0(k))
                 End If
