@@ -156,7 +156,7 @@ Public Class DiagnosisHistory
                                 If fgSnomedDiagnosis.Rows(i).Item(6) <> Nothing And fgSnomedDiagnosis.Rows(i).Item(6) <> "" Then
                                     ' The status goes in front of any "LU:" text already in column
                                     ' 6.
-                                    fgSnomedDiagnosis.Rows(i).Item(6) = sNullToEmpty(drStatus.Item("status")) + fgSnomedDiagnosis.Rows(i).Item(6)
+                                    fgSnomedDiagnosis.Rows(i).Item(6) = sNullToEmpty(drStatus.Item("status")) + vbCrLf + fgSnomedDiagnosis.Rows(i).Item(6)
                                 Else
                                     fgSnomedDiagnosis.Rows(i).Item(6) = sNullToEmpty(drStatus.Item("status"))
                                 End If
@@ -220,7 +220,7 @@ Public Class DiagnosisHistory
         CheckExistsInGridSnomed = False
         While i < fgSnomedDiagnosis.Rows.Count
             If fgSnomedDiagnosis.Rows(i).Item(1).ToString = SnomedCt.ToString And fgSnomedDiagnosis.Rows(i).Item(5) = Nothing Then
-                If update_dt <> "1/1/0001" Then
+                If update_dt <> "1/1/0001" And update_dt <> "1/1/1900" Then
                     If fgSnomedDiagnosis.Item(i, 6) = Nothing Then
                         fgSnomedDiagnosis.Item(i, 6) = "LU: " & update_dt
                     Else

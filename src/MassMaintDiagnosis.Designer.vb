@@ -194,7 +194,7 @@ Partial Class MassMaintDiagnosis
         Me.lvVisits.MultiSelect = False
         Me.lvVisits.Name = "lvVisits"
         Me.lvVisits.Size = New System.Drawing.Size(344, 360)
-        Me.lvVisits.Sorting = System.Windows.Forms.SortOrder.Ascending
+        Me.lvVisits.Sorting = System.Windows.Forms.SortOrder.None
         Me.lvVisits.TabIndex = 10
         Me.lvVisits.UseCompatibleStateImageBehavior = False
         Me.lvVisits.View = System.Windows.Forms.View.Details

@@ -146,6 +146,7 @@ Public Class MassMaintDiagnosis
         ' The blank item has no entry in _CaseId. Code that indexes _CaseId checks cmbCase.Text <>
         ' "" first.
         cmbCase.Items.Add("")
+        _CaseId.Add(0)    ' the blank item (all cases) audits as case 0
 
         ' After Items.Clear the index is -1, so this assignment always raises
         ' SelectedIndexChanged, which reloads visits and codes. iCurrent stays 0 if the current
@@ -422,7 +423,6 @@ Public Class MassMaintDiagnosis
                         ' These hold the last checked row. They are read only when exactly one
                         ' code is checked, and in that case the position column is ignored.
                         DiagnosisIdMain = row.Item(0).ToString
-                        ListPosition(0) = row.Item(2).ToString & " - " & row.Item(3).ToString
                     Else
                         DiagnosisIdMain = row.Item(0).ToString
                         ListPosition(0) = row.Item(2).ToString & " - " & row.Item(3).ToString
@@ -440,6 +440,11 @@ Public Class MassMaintDiagnosis
                 End If
             Next
 
+            ' A single code given a position other than 1 is read from slot 0 below.
+            If l = 1 And ArrOnsetDate(0) Is Nothing Then
+                i = Array.IndexOf(ArrDiagnosisId, DiagnosisIdMain)
+                SnoMed(0) = SnoMed(i) : ArrOnsetDate(0) = ArrOnsetDate(i) : ListPosition(0) = ListPosition(i)
+            End If
             ' l counts the checked rows.
             If l = 0 Then  '// no diagnosis selected
                 MessageBox.Show("Please select at least one diagnosis to add to visits.")
