@@ -183,7 +183,7 @@ CREATE TABLE dbo.categories (
     category_id int NOT NULL,
     description varchar(100) NULL,
     cat_type varchar(20) NULL,
-    sequence_no int NULL,
+    sequence_no smallint NULL,
     CONSTRAINT PK_categories PRIMARY KEY (category_id)
 )
 GO
@@ -191,7 +191,7 @@ CREATE TABLE dbo.categories_mapping (
     category_id int NOT NULL,
     mapped_id int NOT NULL,
     cat_type varchar(20) NOT NULL,
-    sequence_no int NULL,
+    sequence_no smallint NULL,
     CONSTRAINT PK_categories_mapping PRIMARY KEY (category_id, mapped_id, cat_type)
 )
 GO
