@@ -172,7 +172,7 @@ Public Class MassMaintSnoMed
         Next
     End Sub
 
-    Private Sub cbIncludeInactive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbIncludeInactive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbIncludeInactive.CheckedChanged
         loadCaseCombo()
     End Sub
 
