@@ -373,6 +373,15 @@ CREATE TABLE dbo.patient_medication_allergy (
 )
 GO
 
+-- Clinical decision rules: a row a rule; condition_sql is a query taking @PatientId that returns rows when the rule fires
+CREATE TABLE dbo.clinical_decision_rules (
+    rule_id int NOT NULL,
+    message varchar(500) NOT NULL,
+    condition_sql varchar(max) NOT NULL,
+    CONSTRAINT PK_clinical_decision_rules PRIMARY KEY (rule_id)
+)
+GO
+
 -- Amendments, communications, transitions of care, incorporated documents, images
 CREATE TABLE dbo.amendments (
     amendment_id int NOT NULL,

@@ -171,6 +171,94 @@ Namespace melralin.solutions.globals
             Return days
         End Function
 
+        ' ---- Medications (issue 6): clinical decisions, "No Known Medications", MedlinePlus ----
+
+        ''' <summary>The messages of the rules in clinical_decision_rules whose condition (a query taking @PatientId) returns rows for the patient.</summary>
+        Public Function RunClinicalDecisions(ByVal patientId As Integer) As ArrayList
+            Dim alerts As New ArrayList
+            Dim rules As New List(Of String())
+            Using cn As SqlConnection = OpenConnection()
+                Using cmd As New SqlCommand("SELECT message, condition_sql FROM dbo.clinical_decision_rules ORDER BY rule_id", cn)
+                    Using rdr As SqlDataReader = cmd.ExecuteReader()
+                        While rdr.Read()
+                            rules.Add(New String() {CStr(rdr(0)), CStr(rdr(1))})
+                        End While
+                    End Using
+                End Using
+                For Each rule As String() In rules
+                    Using cmd As New SqlCommand(rule(1), cn)
+                        cmd.Parameters.AddWithValue("@PatientId", patientId)
+                        Using rdr As SqlDataReader = cmd.ExecuteReader()
+                            If rdr.Read() Then alerts.Add(rule(0))
+                        End Using
+                    End Using
+                Next
+            End Using
+            Return alerts
+        End Function
+
+        ''' <summary>Stops the patient's "No Known Medications" entry once another current medication is listed.</summary>
+        Public Sub FixNoKnowMedications(ByVal patientId As Integer)
+            Dim sql As String = "UPDATE dbo.patient_medications SET status = 'InActive', closed_dt = @today " & _
+                "WHERE patient_id = @patient_id AND medication = 'No Known Medications' AND (closed_dt IS NULL OR closed_dt > @today) " & _
+                "AND EXISTS (SELECT * FROM dbo.patient_medications WHERE patient_id = @patient_id AND medication <> 'No Known Medications' AND (closed_dt IS NULL OR closed_dt > @today))"
+            Using cn As SqlConnection = OpenConnection()
+                Using cmd As New SqlCommand(sql, cn)
+                    cmd.Parameters.AddWithValue("@today", Today)
+                    cmd.Parameters.AddWithValue("@patient_id", patientId)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        End Sub
+
+        Private mInfoIcon As Image
+
+        ''' <summary>Puts the info icon (a blank placeholder) in column "info" of every data row.</summary>
+        Public Sub GetImagesForInfoIcon(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid)
+            If mInfoIcon Is Nothing Then mInfoIcon = New Bitmap(16, 16)
+            Dim col As Integer = grid.Cols("info").Index
+            For r As Integer = grid.Rows.Fixed To grid.Rows.Count - 1
+                grid.SetCellImage(r, col, mInfoIcon)
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' Opens MedlinePlus Connect (the active external education row's launch_path) for the selected row:
+        ''' kind 1 a medication (its RxNorm code, else its NDC), kind 2 a lab (its LOINC code).
+        ''' </summary>
+        Public Sub LaunchMedline(ByVal kind As Integer, ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid)
+            If grid.Row < grid.Rows.Fixed Then Return
+            Dim codeSystem As String = "2.16.840.1.113883.6.1"
+            Dim code As String
+            If kind = 1 Then
+                codeSystem = "2.16.840.1.113883.6.88"
+                code = sNullToEmpty(grid(grid.Row, "rxcui"))
+                If code = "" Then
+                    codeSystem = "2.16.840.1.113883.6.69"
+                    code = sNullToEmpty(grid(grid.Row, "ndc"))
+                End If
+            Else
+                code = sNullToEmpty(grid(grid.Row, "loinc_code"))
+            End If
+            If code = "" Then
+                MessageBox.Show("The selected row has no code to look up in MedlinePlus.")
+                Return
+            End If
+            Dim url As String = ""
+            Using cn As SqlConnection = OpenConnection()
+                Using cmd As New SqlCommand("SELECT launch_path, append_to_url FROM dbo.education WHERE status = 'Active' AND external_source = 'Y' AND launch_path <> '' ORDER BY education_id", cn)
+                    Using rdr As SqlDataReader = cmd.ExecuteReader()
+                        If rdr.Read() Then url = CStr(rdr(0)) & "?mainSearchCriteria.v.cs=" & codeSystem & "&mainSearchCriteria.v.c=" & Uri.EscapeDataString(code) & sNullToEmpty(rdr(1))
+                    End Using
+                End Using
+            End Using
+            If url = "" Then
+                MessageBox.Show("No active MedlinePlus education entry is set up.")
+                Return
+            End If
+            Process.Start(url)
+        End Sub
+
     End Module
 
 End Namespace

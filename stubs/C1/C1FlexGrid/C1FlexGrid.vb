@@ -165,6 +165,18 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
+        ''' An image drawn in the middle of the cell (Nothing removes it).
+        Public Sub SetCellImage(row As Integer, col As Integer, newImage As Image)
+            If newImage Is Nothing Then mRows(row).Images.Remove(col) Else mRows(row).Images(col) = newImage
+            Invalidate()
+        End Sub
+
+        Public Function GetCellImage(row As Integer, col As Integer) As Image
+            Dim img As Image = Nothing
+            mRows(row).Images.TryGetValue(col, img)
+            Return img
+        End Function
+
         Public Function GetCellRange(r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer) As CellRange
             Return New CellRange With {.g = Me, .r1 = r1, .c1 = c1, .r2 = r2, .c2 = c2}
         End Function
@@ -449,6 +461,8 @@ Namespace C1.Win.C1FlexGrid
                 g.FillRectangle(b, rect)
             End Using
             g.DrawRectangle(SystemPens.ControlDark, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
+            Dim img As Image = GetCellImage(r, c)
+            If img IsNot Nothing Then g.DrawImage(img, rect.X + (rect.Width - img.Width) \ 2, rect.Y + (rect.Height - img.Height) \ 2, img.Width, img.Height)
             Dim v As Object = mRows(r)(c)
             If r > 0 AndAlso mCols(c).DataType Is GetType(Boolean) Then
                 Dim state As ButtonState = If(TypeOf v Is Boolean AndAlso CBool(v), ButtonState.Checked, ButtonState.Normal)

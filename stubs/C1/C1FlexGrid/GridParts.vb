@@ -85,6 +85,7 @@ Namespace C1.Win.C1FlexGrid
         Inherits RowCol
         Friend mData As Object()
         Friend Height As Integer = -1
+        Friend Images As New Dictionary(Of Integer, Image)
 
         Friend Sub New(grid As C1FlexGrid)
             mGrid = grid
