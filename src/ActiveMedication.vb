@@ -164,7 +164,7 @@ Public Class ActiveMedication
             Else
                 R.Item("effective_dt") = dtNullToEmpty(sdr("effective_dt")).ToShortDateString
                 ' The "LU:" line is added only when update_dt differs from both placeholder dates.
-                If dtNullToEmpty(sdr("update_dt")).ToShortDateString <> "1/1/0001" And dtNullToEmpty(sdr("update_dt")).ToShortDateString <> "1/1/1900" Then
+                If dtNullToEmpty(sdr("update_dt")) <> Date.MinValue And dtNullToEmpty(sdr("update_dt")) <> #1/1/1900# Then
                     R.Item("effective_dt") = dtNullToEmpty(sdr("effective_dt")).ToShortDateString & vbCrLf & "LU: " & dtNullToEmpty(sdr("update_dt")).ToShortDateString
                 End If
             End If

@@ -177,6 +177,7 @@ Public Class ActiveMedicationEdit
                 arNEW_DOSE_FORM.Add(sqlRdr("new_dose_form"))
                 arSTRENGTH.Add(sqlRdr("strength"))
                 arDISPLAY_NAME_SYNONYM.Add(sqlRdr("display_name_synonym"))
+                arFREQUENCY.Add("")
             End While
             sqlRdr.Close()
 

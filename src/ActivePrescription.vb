@@ -143,7 +143,7 @@ Public Class ActivePrescription
             Else
                 newRow.Item("effective_dt") = swglobals.dtNullToEmpty(drActive("created_dt")).ToShortDateString
                 ' The LU line is added only when update_dt is not one of these placeholder dates.
-                If swglobals.dtNullToEmpty(drActive("update_dt")).ToShortDateString <> "1/1/0001" And swglobals.dtNullToEmpty(drActive("update_dt")).ToShortDateString <> "1/1/1900" Then
+                If swglobals.dtNullToEmpty(drActive("update_dt")) <> Date.MinValue And swglobals.dtNullToEmpty(drActive("update_dt")) <> #1/1/1900# Then
                     newRow.Item("effective_dt") = swglobals.dtNullToEmpty(drActive("created_dt")).ToShortDateString & vbCrLf & "LU: " & swglobals.dtNullToEmpty(drActive("update_dt")).ToShortDateString
                 End If
                 If Not swglobals.sNullToEmpty(drActive("completion_action")) = "" Then

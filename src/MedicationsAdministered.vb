@@ -175,6 +175,7 @@ Public Class MedicationsAdministered
     Private Sub pbNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbNew.Click
         ' An id of 0 opens the form for a new entry.
         Dim frmMM As New ActiveMedicationEdit(gnCurrentPatientId, Nothing, 0)
+        frmMM.ZTableName = "patient_meds_administered"
         ' The edit form raises PopulateMeds so this grid refreshes after a save.
         AddHandler frmMM.PopulateMeds, AddressOf PopulateMeds
         CenterWindowInTab(frmMM)
@@ -189,6 +190,7 @@ Public Class MedicationsAdministered
             Dim sName As String = CType(fgActiveMedication.Item(fgActiveMedication.Row, 2), String)
             ' Column 1 holds medications_id and column 2 holds the displayed medication text.
             frmMM = New ActiveMedicationEdit(gnCurrentPatientId, sName, CType(fgActiveMedication.Item(fgActiveMedication.Row, 1), Integer))
+            frmMM.ZTableName = "patient_meds_administered"
             CenterWindowInTab(frmMM)
             AddHandler frmMM.PopulateMeds, AddressOf PopulateMeds
             frmMM.Show()
