@@ -223,7 +223,7 @@ Namespace melralin.solutions.globals
         End Sub
 
         ''' <summary>
-        ''' Opens MedlinePlus Connect (the active external education row's launch_path) for the selected row:
+        ''' Shows MedlinePlus Connect (the active external education row's launch_path) for the selected row:
         ''' kind 1 a medication (its RxNorm code, else its NDC), kind 2 a lab (its LOINC code).
         ''' </summary>
         Public Sub LaunchMedline(ByVal kind As Integer, ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid)
@@ -256,7 +256,13 @@ Namespace melralin.solutions.globals
                 MessageBox.Show("No active MedlinePlus education entry is set up.")
                 Return
             End If
-            Process.Start(url)
+            ' The page is shown in a window with the embedded browser, as the Rcopia screen shows its pages.
+            Dim page As New Form With {.Text = "MedlinePlus", .Size = New Size(800, 600)}
+            Dim browser As New AxSHDocVw.AxWebBrowser With {.Name = "wB", .Dock = DockStyle.Fill}
+            page.Controls.Add(browser)
+            browser.Navigate(url)
+            CenterWindowInTab(page)
+            page.Show()
         End Sub
 
     End Module
