@@ -14,6 +14,7 @@ Public Class GrowthChartingImage
 
         'Add any initialization after the InitializeComponent() call
         OriginalImage = New Bitmap(img)
+        OriginalImage.SetResolution(img.HorizontalResolution, img.VerticalResolution)
         ' AutosizeImage disposes the image it is given, so OriginalImage is copied from img first,
         ' and each picture box gets its own new bitmap.
         Me.AutosizeImage(img, Me.picChart, PictureBoxSizeMode.CenterImage)

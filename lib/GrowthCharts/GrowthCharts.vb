@@ -178,6 +178,8 @@ Namespace GrowthCharts
             Dim py = Function(value As Double) CSng(plot.Bottom - (value - yMin) / (yMax - yMin) * plot.Height)
 
             Dim bmp As New Bitmap(width, height)
+            ' A letter page at 100 dpi; Mono leaves a new bitmap's resolution at 0, which the viewer cannot copy.
+            bmp.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(bmp),
                   fTitle As New Font(FontFamily.GenericSansSerif, 16, FontStyle.Bold, GraphicsUnit.Pixel),
                   fText As New Font(FontFamily.GenericSansSerif, 13, FontStyle.Regular, GraphicsUnit.Pixel),
