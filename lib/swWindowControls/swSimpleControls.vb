@@ -8,6 +8,13 @@ Namespace Melralin.Solutions.swWindowControls
     Public Class swButtonGeneric
         Inherits Button
         Public Property ZControlId As Integer
+
+        ''' <summary>The 64 x 64 strip button; the Designers leave out Size when it is this.</summary>
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(64, 64)
+            End Get
+        End Property
     End Class
 
     Public Class swButton
