@@ -79,9 +79,11 @@ Public Class GrowthChartsTests
                 TestSupport.AnswerDialogs(Sub() Find(Of Button)(chart, "pbPrint").PerformClick())
                 Dim pages = preview.GetPreviewPageInfo()
                 Assert.Single(pages)
-                ' The page holds the chart: its white paper with the dark curves drawn at the origin.
+                ' The page holds the 800 x 1035 print copy at its origin, and nothing below it.
                 Dim page = CType(pages(0).Image, Bitmap)
-                Assert.Equal(Color.White.ToArgb(), page.GetPixel(page.Width \ 2, page.Height - 5).ToArgb())
+                Dim inked = Function(top As Integer, bottom As Integer) Enumerable.Range(top, bottom - top).Count(Function(y) Enumerable.Range(0, 800).Any(Function(x) page.GetPixel(x, y).GetBrightness() < 0.5))
+                Assert.True(inked(0, 1035) > 500)
+                Assert.Equal(0, inked(1036, page.Height))
             End Using
         End Using
     End Sub
