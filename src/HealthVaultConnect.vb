@@ -225,7 +225,7 @@ Public Class HealthVaultConnect
                         End Try
 
                     Else
-                        MessageBox.Show("No Known CCD records Found.")
+                        MessageBox.Show("No Known CCR records Found.")
                     End If
                 End If
             Else
@@ -304,7 +304,7 @@ Public Class HealthVaultConnect
                         End Try
 
                     Else
-                        MessageBox.Show("No Known CCR records Found.")
+                        MessageBox.Show("No Known CCD records Found.")
                     End If
                 End If
 
