@@ -12,6 +12,10 @@ Module Startup
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
         Application.Run(CreateForm(args))
+        ' A window that the first one opens as it closes keeps the program running.
+        While Application.OpenForms.Count > 0
+            Application.Run(Application.OpenForms(0))
+        End While
     End Sub
 
     Public Function CreateForm(ByVal args() As String) As Form
