@@ -51,7 +51,7 @@ Public Module Startup
             Dim field As FieldInfo = GetType(swglobals).GetField(key)
             If field IsNot Nothing Then field.SetValue(Nothing, Convert.ChangeType(ConfigurationManager.AppSettings(key), field.FieldType))
         Next
-        If String.IsNullOrEmpty(swglobals.gApplicationExeDirectory) Then swglobals.gApplicationExeDirectory = AppDomain.CurrentDomain.BaseDirectory
+        If String.IsNullOrEmpty(swglobals.gApplicationExeDirectory) Then swglobals.gApplicationExeDirectory = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
         If String.IsNullOrEmpty(swglobals.gComputerName) Then swglobals.gComputerName = Environment.MachineName
     End Sub
 
