@@ -12,6 +12,10 @@ Public Module Startup
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
         Application.Run(CreateForm(args))
+        ' A window that the first one opens as it closes keeps the program running.
+        While Application.OpenForms.Count > 0
+            Application.Run(Application.OpenForms(0))
+        End While
     End Sub
 
     Public Function CreateForm(ByVal args() As String) As Form
@@ -47,7 +51,7 @@ Public Module Startup
             Dim field As FieldInfo = GetType(swglobals).GetField(key)
             If field IsNot Nothing Then field.SetValue(Nothing, Convert.ChangeType(ConfigurationManager.AppSettings(key), field.FieldType))
         Next
-        If String.IsNullOrEmpty(swglobals.gApplicationExeDirectory) Then swglobals.gApplicationExeDirectory = AppDomain.CurrentDomain.BaseDirectory
+        If String.IsNullOrEmpty(swglobals.gApplicationExeDirectory) Then swglobals.gApplicationExeDirectory = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
         If String.IsNullOrEmpty(swglobals.gComputerName) Then swglobals.gComputerName = Environment.MachineName
     End Sub
 
