@@ -25,7 +25,7 @@ Module Startup
             If params.Length = values.Length Then
                 Dim converted(values.Length - 1) As Object
                 For i As Integer = 0 To values.Length - 1
-                    converted(i) = Convert.ChangeType(values(i), params(i).ParameterType)
+                    converted(i) = Convert.ChangeType(values(i), If(params(i).ParameterType.IsByRef, params(i).ParameterType.GetElementType(), params(i).ParameterType))
                 Next
                 Return CType(ctor.Invoke(converted), Form)
             End If
