@@ -73,7 +73,7 @@ Public Class PatientAllergyEdit
             cmbReaction.Text = strCustReact
             If cmbStatus.Text = "Active" Then
                 Me.SwDateTimePicker1.Enabled = False
-            ElseIf cmbStatus.Text = "Inactive" Then
+            ElseIf cmbStatus.Text = "InActive" Then
                 Me.SwDateTimePicker1.Enabled = True
             End If
         End If
@@ -114,7 +114,7 @@ Public Class PatientAllergyEdit
             If cmbStatus.Text = "Active" Then
                 Me.SwDateTimePicker1.Enabled = False
                 Me.SwDateTimePicker1.Checked = False
-            ElseIf cmbStatus.Text = "Inactive" Then
+            ElseIf cmbStatus.Text = "InActive" Then
                 Me.SwDateTimePicker1.Enabled = True
                 Me.SwDateTimePicker1.Checked = True
                 Me.SwDateTimePicker1.Value = Today
