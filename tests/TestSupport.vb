@@ -96,4 +96,9 @@ Public Module TestSupport
         Return texts
     End Function
 
+    ''' <summary>A control of a form by its name (the Designer's controls are Friend, so tests reach them this way).</summary>
+    Public Function Ctl(Of T As Control)(frm As Form, name As String) As T
+        Return CType(frm.Controls.Find(name, True).Single(), T)
+    End Function
+
 End Module
