@@ -6,7 +6,7 @@ Imports melralin.solutions.globals
 ''' The start: Main(patientId, formName, constructor arguments...). Reads the settings from
 ''' App.config into swglobals, sets the current patient and runs the form named.
 ''' </summary>
-Module Startup
+Public Module Startup
 
     Sub Main(ByVal args() As String)
         Application.EnableVisualStyles()

@@ -60,10 +60,11 @@ Public Class NoGridScreensTests
         Pick(Ctl(Of swComboBox)(frm, "cmbStatus"), "Pending")
         Pick(Ctl(Of swComboBox)(frm, "cmbTransitionType"), "Referral")
         Ctl(Of swComboBox)(frm, "cmbProvider").SelectedIndex = 0
+        Dim providerId As Object = Ctl(Of swComboBox)(frm, "cmbProvider").SelectedValue
         Ctl(Of swCheckBox)(frm, "SwCheckBox7").Checked = True
         Ctl(Of Button)(frm, "swButtonSave").PerformClick()
         Dim id As Integer = CInt(Scalar("SELECT transition_id FROM dbo.patient_transition_of_care WHERE patient_id = @p0 AND transition_status = 'Pending' AND transition_type = 'Referral' AND sent_electronic = 'Y'", pid))
-        Assert.Equal(Ctl(Of swComboBox)(frm, "cmbProvider").SelectedValue, Scalar("SELECT provider_id FROM dbo.patient_transition_of_care WHERE transition_id = @p0", id))
+        Assert.Equal(providerId, Scalar("SELECT provider_id FROM dbo.patient_transition_of_care WHERE transition_id = @p0", id))
 
         Dim edit As New TransitionsOfCareEdit(id)
         edit.Show()
