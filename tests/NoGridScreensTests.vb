@@ -36,7 +36,7 @@ Public Class NoGridScreensTests
         Assert.Equal("Lip tingling", Ctl(Of swComboBox)(edit, "cmbReaction").Text)
         Pick(Ctl(Of swComboBox)(edit, "cmbStatus"), "InActive")
         Assert.True(Ctl(Of swDateTimePicker)(edit, "SwDateTimePicker1").Enabled)
-        Ctl(Of Button)(edit, "swButtonSave").PerformClick()
+        Assert.Empty(AnswerDialogs(Sub() Ctl(Of Button)(edit, "swButtonSave").PerformClick()))
         Assert.Equal(Today, CDate(Scalar("SELECT closed_dt FROM dbo.patient_medication_allergy WHERE medication_allergy_id = @p0 AND status = 'InActive'", id)).Date)
     End Sub
 
@@ -59,19 +59,18 @@ Public Class NoGridScreensTests
         frm.Show()
         Pick(Ctl(Of swComboBox)(frm, "cmbStatus"), "Pending")
         Pick(Ctl(Of swComboBox)(frm, "cmbTransitionType"), "Referral")
-        Ctl(Of swComboBox)(frm, "cmbProvider").SelectedIndex = 0
-        Dim providerId As Object = Ctl(Of swComboBox)(frm, "cmbProvider").SelectedValue
+        Pick(Ctl(Of swComboBox)(frm, "cmbProvider"), "Miller, Brian")
         Ctl(Of swCheckBox)(frm, "SwCheckBox7").Checked = True
-        Ctl(Of Button)(frm, "swButtonSave").PerformClick()
+        Assert.Empty(AnswerDialogs(Sub() Ctl(Of Button)(frm, "swButtonSave").PerformClick()))
         Dim id As Integer = CInt(Scalar("SELECT transition_id FROM dbo.patient_transition_of_care WHERE patient_id = @p0 AND transition_status = 'Pending' AND transition_type = 'Referral' AND sent_electronic = 'Y'", pid))
-        Assert.Equal(providerId, Scalar("SELECT provider_id FROM dbo.patient_transition_of_care WHERE transition_id = @p0", id))
+        Assert.Equal(2, Scalar("SELECT provider_id FROM dbo.patient_transition_of_care WHERE transition_id = @p0", id))
 
         Dim edit As New TransitionsOfCareEdit(id)
         edit.Show()
         Assert.Equal("Referral", Ctl(Of swComboBox)(edit, "cmbTransitionType").Text)
         Pick(Ctl(Of swComboBox)(edit, "cmbStatus"), "Performed")
         Ctl(Of swCheckBox)(edit, "SwCheckBox1").Checked = True
-        Ctl(Of Button)(edit, "swButtonSave").PerformClick()
+        Assert.Empty(AnswerDialogs(Sub() Ctl(Of Button)(edit, "swButtonSave").PerformClick()))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM dbo.patient_transition_of_care WHERE patient_id = @p0 AND transition_status = 'Performed' AND all_info_present = 'Y'", pid)))
     End Sub
 

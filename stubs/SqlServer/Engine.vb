@@ -489,6 +489,9 @@ Namespace SqlServerStandIn
             For k = 0 To t0.Count - 1
                 If t0(k).W("isnull") AndAlso k + 1 < t0.Count AndAlso t0(k + 1).Text = "(" Then
                     t.Add(New Tok("W"c, "ifnull"))
+                ElseIf t0(k).Kind = "O"c AndAlso t0(k).Text = "+" AndAlso k > 0 AndAlso k + 1 < t0.Count AndAlso (t0(k - 1).Kind = "S"c OrElse t0(k + 1).Kind = "S"c) Then
+                    ' string + string is concatenation in T-SQL
+                    t.Add(New Tok("O"c, "||"))
                 Else
                     t.Add(t0(k))
                 End If
