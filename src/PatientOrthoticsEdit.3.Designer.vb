@@ -562,7 +562,7 @@ Partial Class PatientOrthoticsEdit
         Me.txtDescription.ZIsKey = False
         Me.txtDescription.ZNotesMiscKey = False
         Me.txtDescription.ZScreenPartId = 0
-        Me.txtDescription.ZTableName = "patient_vaccinations"
+        Me.txtDescription.ZTableName = "patient_orthotics"
         '
         'Label30
         '
@@ -1617,7 +1617,7 @@ Partial Class PatientOrthoticsEdit
         Me.SwTextBox2.ZIsKey = False
         Me.SwTextBox2.ZNotesMiscKey = False
         Me.SwTextBox2.ZScreenPartId = 0
-        Me.SwTextBox2.ZTableName = "patient_vaccinations"
+        Me.SwTextBox2.ZTableName = "patient_orthotics"
         '
         'SwTextBox1
         '
@@ -1640,7 +1640,7 @@ Partial Class PatientOrthoticsEdit
         Me.SwTextBox1.ZIsKey = False
         Me.SwTextBox1.ZNotesMiscKey = False
         Me.SwTextBox1.ZScreenPartId = 0
-        Me.SwTextBox1.ZTableName = "patient_vaccinations"
+        Me.SwTextBox1.ZTableName = "patient_orthotics"
         '
         'Label1
         '
