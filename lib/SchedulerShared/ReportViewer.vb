@@ -29,7 +29,7 @@ Namespace SchedulerShared
             txtReport.Font = New Font(FontFamily.GenericMonospace, 9)
             txtReport.Dock = DockStyle.Fill
             Controls.Add(txtReport)
-            Size = New Size(800, 600)
+            Size = New Size(760, 400)
 
             Dim report As New ReportDocument()
             report.Load(If(exam, "PatientOrthoticsExam.rpt", "PatientOrthotics.rpt"))
@@ -46,6 +46,11 @@ Namespace SchedulerShared
         Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
             If value AndAlso Not TopLevel AndAlso Parent Is Nothing Then TopLevel = True
             MyBase.SetVisibleCore(value)
+        End Sub
+
+        Protected Overrides Sub OnShown(ByVal e As EventArgs)
+            MyBase.OnShown(e)
+            txtReport.Select(0, 0)
         End Sub
 
         Private Shared Function Query(ByVal name As String, ByVal sql As String, ByVal patientId As Integer, ByVal recordId As Integer) As DataTable
