@@ -10,7 +10,6 @@ Partial Public Class PatientVaccinationsEdit
 
 #Region "Events"
 
-    Public Delegate Sub updateVaccinationsEventHandler()
     Public Event updateVaccinations As updateVaccinationsEventHandler
 #End Region
 
