@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports melralin.solutions.chirowrite.patientactivities
+Imports melralin.solutions.globals
 
 Public Class VaccinationsTests
 
@@ -43,8 +44,14 @@ Public Class VaccinationsTests
         Pick(C(Of ComboBox)(frm, "cmbVaccinations"), "Tdap")
         Pick(C(Of ComboBox)(frm, "cmbRoute"), "Intramuscular")
         Pick(C(Of ComboBox)(frm, "cmbSite"), "Left deltoid")
+        ShowPage(frm, 1)
         Pick(C(Of ComboBox)(frm, "cmbOffice"), "Main Street Office")
         Pick(C(Of ComboBox)(frm, "cmbCompletionStatus"), status)
+    End Sub
+
+    ''' <summary>Brings a tab page to the front, as the user does before using its fields.</summary>
+    Private Shared Sub ShowPage(frm As Form, index As Integer)
+        C(Of TabControl)(frm, "TabControl1").SelectedIndex = index
     End Sub
 
     Private Shared Function Save(frm As Form) As List(Of String)
@@ -55,7 +62,7 @@ Public Class VaccinationsTests
     Private Shared Sub EditCell(grid As C1.Win.C1FlexGrid.C1FlexGrid, row As Integer, col As String, text As String)
         grid.GetType().GetMethod("MoveTo", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {row, grid.Cols(col).Index})
         Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.F2))
-        Dim editor As Control = grid.Controls.Cast(Of Control)().Last()
+        Dim editor As Control = grid.Controls.Cast(Of Control)().First(Function(x) TypeOf x Is ComboBox OrElse TypeOf x Is TextBox)
         If TypeOf editor Is ComboBox Then Pick(CType(editor, ComboBox), text) Else editor.Text = text
         Raise(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
     End Sub
@@ -128,6 +135,7 @@ Public Class VaccinationsTests
         Dim vaccine = C(Of ComboBox)(frm, "cmbVaccinations")
         Raise(vaccine, "OnClick", EventArgs.Empty)
         Pick(vaccine, "Influenza, injectable, quadrivalent")
+        ShowPage(frm, 2)
         Dim grid = C(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgPublicationPresented")
         Assert.Equal(2, grid.Rows.Count)
         Assert.Equal("Influenza", grid(1, "description_cvx"))
@@ -144,7 +152,7 @@ Public Class VaccinationsTests
         frm.Show()
         grid = C(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgPublicationPresented")
         Assert.Equal(2, grid.Rows.Count)
-        C(Of TabControl)(frm, "TabControl1").SelectedIndex = 2
+        ShowPage(frm, 2)
         grid.Row = 1
         C(Of Button)(frm, "btnRemovePublication").PerformClick()
         Assert.Equal(1, grid.Rows.Count)
@@ -159,7 +167,7 @@ Public Class VaccinationsTests
         Dim vid As Integer = AddVaccination(pid, "Mistake")
         Dim frm As New PatientVaccinationsEdit(pid, vid)
         frm.Show()
-        Assert.Equal(Color.Red, C(Of Label)(frm, "lblLot").ForeColor)
+        Assert.Equal(Drawing.Color.Red, C(Of Label)(frm, "lblLot").ForeColor)
 
         C(Of TextBox)(frm, "txtLot").Select(0, 3)
         Dim mark = C(Of Button)(frm, "btnMark")
@@ -208,6 +216,7 @@ Public Class VaccinationsTests
 
         C(Of CheckBox)(frm, "cbHistoricalRecord").Checked = True
         Pick(C(Of ComboBox)(frm, "cmbVaccinations"), "MMR")
+        ShowPage(frm, 1)
         Pick(C(Of ComboBox)(frm, "cmbOffice"), "Main Street Office")
         Pick(C(Of ComboBox)(frm, "cmbCompletionStatus"), "Complete")
         Assert.Empty(Save(frm))
