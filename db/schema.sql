@@ -396,6 +396,7 @@ CREATE TABLE dbo.image_type (
 GO
 CREATE TABLE dbo.patient_images (
     image_id int NOT NULL,
+    patient_id int NULL,
     image_path varchar(255) NULL,
     image_type_id int NULL,
     CONSTRAINT PK_patient_images PRIMARY KEY (image_id)
