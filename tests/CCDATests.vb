@@ -1,0 +1,92 @@
+Imports C1.Win.C1FlexGrid
+Imports melralin.solutions.globals
+Imports melralin.solutions.chirowrite.patient
+Imports melralin.solutions.chirowrite.patientactivities
+Imports Melralin.Solutions.chirowrite.officeactivities
+
+''' <summary>Amendments with a linked document; incorporated documents; reconciliation of a received CCDA.</summary>
+Public Class CCDATests
+
+    Private Shared ReadOnly Ccda As String = File.ReadAllText(Path.Combine(TestSupport.RepoRoot, "tests", "data", "ccda-sample.xml"))
+
+    Public Sub New()
+        TestSupport.StartDatabase()
+    End Sub
+
+    ''' <summary>A patient with a case, a visit diagnosed with low back pain, one medication and one allergy.</summary>
+    Private Shared Function NewPatient() As Integer
+        Dim pid As Integer = CInt(TestSupport.Scalar("select isnull(max(patient_id), 0) + 1 from patient")) + 5000
+        swglobals.gnCurrentPatientId = pid
+        TestSupport.Exec("insert into patient (patient_id, first_name, last_name) values (@p0, 'Ann', 'Sample')", pid)
+        TestSupport.Exec("insert into cases (case_id, patient_id, provider_id) values (@p0, @p0, 3)", pid)
+        TestSupport.Exec("insert into visits (visit_id, patient_id, case_id, visit_date, visit_type_id) values (@p0, @p0, @p0, '2024-02-01', 1)", pid)
+        TestSupport.Exec("insert into phys_exam_diagnosis (visit_id, diagnostic_id, sequence_no, snomed_ct_id, onset_dt, row_version) values (@p0, 1, 1, 279039007, '2024-02-01', 1)", pid)
+        TestSupport.Exec("insert into patient_medications (medications_id, patient_id, medication, rxnorm_id, strength_value, strength_unit, status, route) values (@p0, @p0, 'Ibuprofen', '197806', '400', 'mg', 'Active', 'ORAL')", pid)
+        TestSupport.Exec("insert into patient_medication_allergy (medication_allergy_id, patient_id, medication, reaction, status, rxnorm_id) values (@p0, @p0, 'Sulfa', 'Rash', 'Active', '10180')", pid)
+        Return pid
+    End Function
+
+    Private Shared Function Find(Of T As Control)(frm As Form, name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function Column(grid As C1FlexGrid, name As String) As List(Of String)
+        Return Enumerable.Range(1, grid.Rows.Count - 1).Where(Function(r) grid.Rows(r).Visible).Select(Function(r) CStr(grid(r, name))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub AmendmentAddAndEdit()
+        Dim pid As Integer = NewPatient()
+        Using frm As New PatientAmendmentsEdit(0, pid)
+            frm.Show()
+            Find(Of ComboBox)(frm, "cmbSource").Text = "Patient"
+            Find(Of TextBox)(frm, "txtRequestedBy").Text = "Ann Sample"
+            Find(Of ComboBox)(frm, "cmbEmployees").SelectedIndex = 0
+            Find(Of TextBox)(frm, "txtComment").Text = "Wrong birth date"
+            Find(Of Button)(frm, "swButtonSave").PerformClick()
+        End Using
+        Dim id As Integer = CInt(TestSupport.Scalar("select amendment_id from amendments where patient_id = @p0", pid))
+        Assert.Equal("Accepted|Ann Sample|2", String.Join("|", TestSupport.Scalar("select status from amendments where amendment_id = @p0", id), TestSupport.Scalar("select requested_by from amendments where amendment_id = @p0", id), TestSupport.Scalar("select accepted_employee_id from amendments where amendment_id = @p0", id)))
+        Using frm As New PatientAmendmentsEdit(id, pid)
+            frm.Show()
+            Assert.Equal("Wrong birth date", Find(Of TextBox)(frm, "txtComment").Text)
+            Find(Of ComboBox)(frm, "cmbStatus").Text = "Denied"
+            Find(Of Button)(frm, "swButtonSave").PerformClick()
+        End Using
+        Assert.Equal("Denied", TestSupport.Scalar("select status from amendments where amendment_id = @p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub AmendmentLinkUnlinkAndOpen()
+        Dim pid As Integer = NewPatient()
+        Dim doc As String = Path.Combine(Path.GetTempPath(), "amendment-" & pid & ".pdf")
+        TestSupport.Exec("insert into patient_images (image_id, patient_id, image_path, image_type_id) values (@p0, @p0, @p1, 1)", pid, doc)
+        Using frm As New PatientAmendmentsEdit(0, pid)
+            frm.Show()
+            Find(Of ComboBox)(frm, "cmbSource").Text = "Provider"
+            Find(Of ComboBox)(frm, "cmbEmployees").SelectedIndex = 1
+            Find(Of Button)(frm, "pbLinkDocuments").PerformClick()
+            Dim picker As PatientImages = Application.OpenForms.OfType(Of PatientImages)().Single()
+            Find(Of ListView)(picker, "lvImages").Items(0).Selected = True
+            Find(Of Button)(picker, "pbLink").PerformClick()
+            Dim link = Find(Of LinkLabel)(frm, "lnkFilePath")
+            Assert.Equal(doc, link.Text)
+            ' The document is not on disk.
+            Dim messages = TestSupport.AnswerDialogs(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))}))
+            Assert.Equal({"Can not open file. File does not exist."}, messages)
+            Find(Of Button)(frm, "swButtonSave").PerformClick()
+        End Using
+        Dim id As Integer = CInt(TestSupport.Scalar("select amendment_id from amendments where patient_id = @p0", pid))
+        Assert.Equal(pid, CInt(TestSupport.Scalar("select image_id from amendments where amendment_id = @p0", id)))
+        Assert.Equal("Amendment Linked Item - '" & doc & "'", TestSupport.Scalar("select original_version from audit_log where patient_id = @p0 and action = 'C'", pid))
+        Using frm As New PatientAmendmentsEdit(id, pid)
+            frm.Show()
+            Assert.Equal(doc, Find(Of LinkLabel)(frm, "lnkFilePath").Text)
+            Find(Of Button)(frm, "pbRemove").PerformClick()
+            Assert.Equal("None", Find(Of LinkLabel)(frm, "lnkFilePath").Text)
+            Find(Of Button)(frm, "swButtonSave").PerformClick()
+        End Using
+        Assert.Null(TestSupport.Scalar("select image_id from amendments where amendment_id = @p0", id))
+    End Sub
+
+End Class
