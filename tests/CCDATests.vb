@@ -89,4 +89,58 @@ Public Class CCDATests
         Assert.Null(TestSupport.Scalar("select image_id from amendments where amendment_id = @p0", id))
     End Sub
 
+    ''' <summary>Puts the sample CCDA and CCR into a folder of their own and lists them for the patient.</summary>
+    Private Shared Function Incorporate(pid As Integer) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "incorporated-" & pid)
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        For Each name As String In {"ccda-sample.xml", "ccr-sample.xml"}
+            File.Copy(Path.Combine(TestSupport.RepoRoot, "tests", "data", name), Path.Combine(folder, name), True)
+        Next
+        TestSupport.Exec("insert into patient_incorporated_data values (@p0, @p1, 'Referral', '2024-03-01', 'CCDA', @p2, @p3, 'ccda-sample.xml')", pid * 10, pid, Ccda, folder)
+        TestSupport.Exec("insert into patient_incorporated_data values (@p0, @p1, 'Old record', '2024-03-02', 'CCR', '', @p2, 'ccr-sample.xml')", pid * 10 + 1, pid, folder)
+        Return folder
+    End Function
+
+    <Fact>
+    Public Sub IncorporatedListViewAndRemove()
+        Dim pid As Integer = NewPatient()
+        Dim folder As String = Incorporate(pid)
+        Using frm As New ViewIncorporatedFiles()
+            frm.Show()
+            Dim grid = Find(Of C1FlexGrid)(frm, "fgIncorporated")
+            Assert.Equal({"CCDA", "CCR"}, Column(grid, "type"))
+            Assert.Equal({"Referral", "Old record"}, Column(grid, "comment"))
+
+            ' A CCDA opens in the CCD viewer, through the CDA stylesheet.
+            grid.Row = 1
+            Find(Of Button)(frm, "btnView").PerformClick()
+            Dim viewer As ViewCCDA = Application.OpenForms.OfType(Of ViewCCDA)().Single()
+            Dim page As String = Find(Of TextBox)(viewer, "txtDocument").Text
+            Assert.Contains("Patient: Ann Sample", page)
+            Assert.Contains("Allergies" & vbCrLf & "Penicillin G: Hives, moderate", page)
+            viewer.Close()
+
+            ' A CCR gets CCR.xsl beside it and a page naming it, handed to the desktop to open.
+            grid.Row = 2
+            Try
+                Find(Of Button)(frm, "btnView").PerformClick()
+            Catch ex As ComponentModel.Win32Exception
+                ' No program here opens .xml files for the shell.
+            End Try
+            Dim tmp As String = Path.Combine(folder, "viewingTmp.xml")
+            Assert.StartsWith("<?xml version=""1.0""?><?xml-stylesheet type=""text/xsl"" href=""CCR.xsl""?>", File.ReadAllText(tmp))
+            Dim xslt As New Xml.Xsl.XslCompiledTransform()
+            xslt.Load(Path.Combine(folder, "CCR.xsl"))
+            Dim html As New StringWriter()
+            xslt.Transform(New Xml.XPath.XPathDocument(tmp), Nothing, html)
+            Assert.Contains("<li>Low back pain; Active</li>", html.ToString)
+
+            grid.Row = 2
+            Find(Of Button)(frm, "btnRemove").PerformClick()
+        End Using
+        Assert.Equal(1, CInt(TestSupport.Scalar("select count(*) from patient_incorporated_data where patient_id = @p0", pid)))
+        Assert.Equal(pid * 10 + 1 & " - CCR", TestSupport.Scalar("select original_version from audit_log where patient_id = @p0 and action = 'D'", pid))
+    End Sub
+
 End Class

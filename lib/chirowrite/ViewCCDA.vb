@@ -33,9 +33,12 @@ Namespace Melralin.Solutions.chirowrite.officeactivities
             doc.Load(System.IO.Path.Combine(path, name))
             Dim html As New StringWriter
             xslt.Transform(doc, Nothing, html)
-            Dim page As String = Regex.Replace(html.ToString, "</(h1|h2|p|tr|li|div)>|<br\s*/?>", vbCrLf, RegexOptions.IgnoreCase)
+            ' The page as text: one line per heading, paragraph, list item or table row.
+            Dim page As String = Regex.Replace(Regex.Replace(html.ToString, "\s+", " "), "<head>.*</head>", "", RegexOptions.IgnoreCase)
             page = Regex.Replace(page, "</t[dh]>", vbTab, RegexOptions.IgnoreCase)
-            txtDocument.Text = WebUtility.HtmlDecode(Regex.Replace(page, "<[^>]*>", ""))
+            page = Regex.Replace(page, "</(h1|h2|p|tr|li|ul)>|<br\s*/?>", vbCrLf, RegexOptions.IgnoreCase)
+            page = Regex.Replace(Regex.Replace(page, "<[^>]*>", ""), " *\r\n[ \r\n]*", vbCrLf)
+            txtDocument.Text = WebUtility.HtmlDecode(page.Trim)
         End Sub
 
     End Class
