@@ -143,4 +143,44 @@ Public Class CCDATests
         Assert.Equal(pid * 10 + 1 & " - CCR", TestSupport.Scalar("select original_version from audit_log where patient_id = @p0 and action = 'D'", pid))
     End Sub
 
+    ''' <summary>Opens the reconciliation of the patient's incorporated CCDA from the list, as the program does.</summary>
+    Private Shared Function Reconcile(Of T As Form)(pid As Integer, button As String) As T
+        Incorporate(pid)
+        Dim list As New ViewIncorporatedFiles()
+        list.Show()
+        Find(Of C1FlexGrid)(list, "fgIncorporated").Row = 1
+        Find(Of Button)(list, "btnRecon").PerformClick()
+        Dim launcher As ReconciliateCDA = Application.OpenForms.OfType(Of ReconciliateCDA)().Single()
+        Find(Of Button)(launcher, button).PerformClick()
+        launcher.Close()
+        list.Close()
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    Private Shared Function Transitions(pid As Integer) As String
+        Return CStr(TestSupport.Scalar("select transition_type + ': ' + transition_status + ', provider ' + cast(provider_id as varchar(10)) from patient_transition_of_care where patient_id = @p0", pid))
+    End Function
+
+    <Fact>
+    Public Sub MergeMedicationsAddsAndInactivatesThenChecks()
+        Dim pid As Integer = NewPatient()
+        TestSupport.Exec("insert into patient_medication_allergy (medication_allergy_id, patient_id, medication, status) values (@p0 + 1, @p0, 'Lisinopril 10 MG Oral Tablet', 'Active')", pid)
+        Dim frm = Reconcile(Of MergeMedicationsCCDA)(pid, "btnMed")
+        Dim current = Find(Of C1FlexGrid)(frm, "fgCurrent")
+        Dim file = Find(Of C1FlexGrid)(frm, "fgFile")
+        Assert.Equal({"Ibuprofen" & vbCrLf & "400 mg" & vbCrLf & "RxNorm: 197806"}, Column(current, "medication"))
+        Assert.Equal({"Lisinopril 10 MG Oral Tablet" & vbCrLf & "10 mg" & vbCrLf & "RxNorm: 314076"}, Column(file, "medication"))
+        Assert.Equal({"Take one tablet by mouth daily"}, Column(file, "patient_notes"))
+        file.Row = 1
+        Find(Of Button)(frm, "btnFileDown").PerformClick()
+        Find(Of Button)(frm, "swButtonSave").PerformClick()
+
+        Assert.Equal("InActive", TestSupport.Scalar("select status from patient_medications where medications_id = @p0", pid))
+        Assert.Equal("active|314076|10|mg|ORAL|TABLET|Take one tablet by mouth daily|2024-01-05", String.Join("|", {"status", "rxnorm_id", "strength_value", "strength_unit", "route", "form", "patient_notes"}.Select(Function(c) CStr(TestSupport.Scalar("select " & c & " from patient_medications where patient_id = @p0 and medications_id <> @p0", pid)))) & "|" & CDate(TestSupport.Scalar("select effective_dt from patient_medications where patient_id = @p0 and medications_id <> @p0", pid)).ToString("yyyy-MM-dd"))
+        Assert.Equal("Medication Reconciliation: Performed, provider 3", Transitions(pid))
+        ' The new medication is on the allergy list: the clinical decisions say so.
+        Dim alerts As Form = Application.OpenForms.OfType(Of Melralin.Solutions.swClinicalDecisions.ClinicalDecisionsViewer)().Single()
+        alerts.Close()
+    End Sub
+
 End Class
