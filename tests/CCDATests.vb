@@ -183,4 +183,79 @@ Public Class CCDATests
         alerts.Close()
     End Sub
 
+    <Fact>
+    Public Sub MergeAllergiesKeepsAndAdds()
+        Dim pid As Integer = NewPatient()
+        Dim frm = Reconcile(Of MergeMedicationAllergiesCCDA)(pid, "btnMedAll")
+        Dim current = Find(Of C1FlexGrid)(frm, "fgCurrent")
+        Dim file = Find(Of C1FlexGrid)(frm, "fgFile")
+        Assert.Equal({"Sulfa"}, Column(current, "medication"))
+        Assert.Equal({"Penicillin G|Hives|Active|Moderate|7980"}, Enumerable.Range(1, file.Rows.Count - 1).Select(Function(r) String.Join("|", {"medication", "reaction", "status", "severity", "rxnorm"}.Select(Function(c) CStr(file(r, c))))))
+        current.Row = 1
+        Find(Of Button)(frm, "btnCurrentDown").PerformClick()
+        file.Row = 1
+        Find(Of Button)(frm, "btnFileDown").PerformClick()
+        Assert.Equal({"Sulfa", "Penicillin G"}, Column(Find(Of C1FlexGrid)(frm, "fgNew"), "medication"))
+        Find(Of Button)(frm, "swButtonSave").PerformClick()
+
+        Assert.Equal("Active", TestSupport.Scalar("select status from patient_medication_allergy where medication_allergy_id = @p0", pid))
+        Assert.NotNull(TestSupport.Scalar("select update_dt from patient_medication_allergy where medication_allergy_id = @p0", pid))
+        Assert.Equal("Hives|Active|Moderate|7980|2023-06-10", String.Join("|", {"reaction", "status", "severity", "rxnorm_id"}.Select(Function(c) CStr(TestSupport.Scalar("select " & c & " from patient_medication_allergy where patient_id = @p0 and medication = 'Penicillin G'", pid)))) & "|" & CDate(TestSupport.Scalar("select effective_dt from patient_medication_allergy where patient_id = @p0 and medication = 'Penicillin G'", pid)).ToString("yyyy-MM-dd"))
+        Assert.Equal("Medication Reconciliation: Performed, provider 3", Transitions(pid))
+    End Sub
+
+    <Fact>
+    Public Sub MergeProblemsAddsAndResolves()
+        Dim pid As Integer = NewPatient()
+        Dim frm = Reconcile(Of MergeProblemsCCDA)(pid, "btnProblems")
+        Dim current = Find(Of C1FlexGrid)(frm, "fgCurrent")
+        Dim file = Find(Of C1FlexGrid)(frm, "fgFile")
+        Assert.Equal("Ann Sample Diagnostics", frm.Text)
+        Assert.Equal({"Low back pain"}, Column(current, "description"))
+        ' The SNOMED code of the document is mapped to its ICD9 code.
+        Assert.Equal({"401.9|Essential hypertension|59621000|Active"}, Enumerable.Range(1, file.Rows.Count - 1).Select(Function(r) String.Join("|", {"code", "description", "snomed_ct_id", "status"}.Select(Function(c) CStr(file(r, c))))))
+        file.Row = 1
+        Find(Of Button)(frm, "btnFileDown").PerformClick()
+        Find(Of Button)(frm, "swButtonSave").PerformClick()
+
+        Assert.Equal(59621000L, CLng(TestSupport.Scalar("select snomed_ct_id from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id <> 1", pid)))
+        Assert.Equal(0, CInt(TestSupport.Scalar("select count(*) from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id = 1", pid)))
+        Assert.Equal("Resolved", TestSupport.Scalar("select status from phys_exam_diagnosis_status where visit_id = @p0 and diagnostic_id = 1", pid))
+        Assert.Equal("Medication Reconciliation: Performed, provider 3", Transitions(pid))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithoutSavingRecordsNotPerformed()
+        Dim pid As Integer = NewPatient()
+        Reconcile(Of MergeMedicationsCCDA)(pid, "btnMed").Close()
+        Assert.Equal("Medication Reconciliation: Not Performed, provider 3", Transitions(pid))
+        Assert.Equal("Active", TestSupport.Scalar("select status from patient_medications where medications_id = @p0", pid))
+    End Sub
+
+    <Fact>
+    Public Sub AmendmentNeedsSourceAndEmployee()
+        Dim pid As Integer = NewPatient()
+        Using frm As New PatientAmendmentsEdit(0, pid)
+            frm.Show()
+            Dim messages = TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "swButtonSave").PerformClick())
+            Assert.Equal({"Please enter a value for the Source field." & vbCrLf & "Please enter a value for the Accepted/Denied By field."}, messages)
+        End Using
+        Assert.Equal(0, CInt(TestSupport.Scalar("select count(*) from amendments where patient_id = @p0", pid)))
+    End Sub
+
+    <Fact>
+    Public Sub OnlyACcdaIsReconciledAndMovingNeedsARow()
+        Dim pid As Integer = NewPatient()
+        Incorporate(pid)
+        Using frm As New ViewIncorporatedFiles()
+            frm.Show()
+            Find(Of C1FlexGrid)(frm, "fgIncorporated").Row = 2
+            Assert.Equal({"File is not a CCDA."}, TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "btnRecon").PerformClick()))
+        End Using
+        Using frm As New MergeProblemsCCDA(Ccda)
+            frm.Show()
+            Assert.Equal({"Select a row efore proceeding."}, TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "btnUp").PerformClick()))
+        End Using
+    End Sub
+
 End Class
