@@ -388,5 +388,5 @@ GO
 
 -- Clinical decision rules (RunClinicalDecisions)
 INSERT INTO dbo.clinical_decision_rules (rule_id, message, condition_sql) VALUES (1, 'Warfarin and aspirin are both active medications: increased risk of bleeding.', 'SELECT 1 FROM dbo.patient_medications a, dbo.patient_medications b WHERE a.patient_id = @PatientId AND b.patient_id = @PatientId AND a.status = ''Active'' AND b.status = ''Active'' AND a.medication LIKE ''%warfarin%'' AND b.medication LIKE ''%aspirin%''');
-INSERT INTO dbo.clinical_decision_rules (rule_id, message, condition_sql) VALUES (2, 'An active medication is on the patient''s active allergy list.', 'SELECT 1 FROM dbo.patient_medications m, dbo.patient_medication_allergy a WHERE m.patient_id = @PatientId AND a.patient_id = @PatientId AND m.status = ''Active'' AND a.status = ''Active'' AND (m.rxcui = a.rxcui OR m.medication = a.medication)');
+INSERT INTO dbo.clinical_decision_rules (rule_id, message, condition_sql) VALUES (2, 'An active medication is on the patient''s active allergy list.', 'SELECT 1 FROM dbo.patient_medications m, dbo.patient_medication_allergy a WHERE m.patient_id = @PatientId AND a.patient_id = @PatientId AND m.status = ''Active'' AND a.status = ''Active'' AND (m.rxcui = a.rxcui AND m.rxcui <> '''' OR m.medication = a.medication)');
 GO

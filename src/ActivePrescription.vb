@@ -16,6 +16,7 @@ Public Class ActivePrescription
 	Private WindowText As String
     Public Sub New()
         Me.InitializeComponent()
+        WindowText = Me.Text
         ' The combo must be loaded first so that SetProvider can match SelectedValue to an item.
         cmbProvider.LoadComboBox()
         SetProvider()
