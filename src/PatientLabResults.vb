@@ -97,7 +97,7 @@ Public Class PatientLabResults
             row("date") = sNullToEmpty(r("obs_dt"))
             row("parent_lab_result_id") = intNullToEmpty(r("parent_lab_result_id"))
             row("parent_lab_result_observ_id") = intNullToEmpty(r("parent_lab_result_observ_id"))
-            row("loinc_code") = ""
+            row("loinc_code") = sNullToEmpty(r("obs_identifier"))
         End While
         r.Close()
         ' A count of 1 means only the fixed header row exists, because no observations were found.

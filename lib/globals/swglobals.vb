@@ -265,6 +265,28 @@ Namespace melralin.solutions.globals
             page.Show()
         End Sub
 
+        ' ---- Lab results (issue 12): the lists of the lab result's order and order item combos ----
+
+        ''' <summary>Sets combo 41 (PatientLabResultsEdit's order) to list the current patient's lab orders.</summary>
+        Public Sub ReLoadPatientLabs()
+            SetComboList(41, "SELECT patient_order_id, order_type + ' #' + CAST(patient_order_id AS varchar(10)) FROM dbo.patient_orders WHERE patient_id = " & gnCurrentPatientId.ToString & " AND order_type = 'Lab' ORDER BY patient_order_id DESC")
+        End Sub
+
+        ''' <summary>Sets combo 42 (PatientLabResultsEdit's linked item) to list the items of the patient order chosen.</summary>
+        Public Sub ReLoadPatientLabsItems(ByVal patientOrderId As String)
+            SetComboList(42, "SELECT o.order_id, o.description FROM dbo.patient_orders_detail d, dbo.orders o WHERE d.order_id = o.order_id AND d.patient_order_id = " & CInt(patientOrderId).ToString & " ORDER BY o.description")
+        End Sub
+
+        Private Sub SetComboList(ByVal comboBoxId As Integer, ByVal listSql As String)
+            Using cn As SqlConnection = OpenConnection()
+                Using cmd As New SqlCommand("UPDATE dbo.combo_box_lists SET list_sql = @list_sql WHERE combo_box_id = @combo_box_id", cn)
+                    cmd.Parameters.AddWithValue("@list_sql", listSql)
+                    cmd.Parameters.AddWithValue("@combo_box_id", comboBoxId)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        End Sub
+
     End Module
 
 End Namespace
