@@ -153,7 +153,7 @@ Namespace melralin.solutions.globals
                 Return
             End If
             frm.StartPosition = FormStartPosition.Manual
-            frm.Location = New Point(opener.Left + (opener.Width - frm.Width) \ 2, opener.Top + (opener.Height - frm.Height) \ 2)
+            frm.Location = New Point(Math.Max(0, opener.Left + (opener.Width - frm.Width) \ 2), Math.Max(0, opener.Top + (opener.Height - frm.Height) \ 2))
         End Sub
 
         Public Sub CenterMdiWindow(ByVal frm As Form)

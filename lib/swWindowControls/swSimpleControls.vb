@@ -21,6 +21,12 @@ Namespace Melralin.Solutions.swWindowControls
 
     Public Class swTabControl
         Inherits TabControl
+
+        ''' <summary>Owner-drawn tabs (DrawMode OwnerDrawFixed) show their page's caption.</summary>
+        Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+            MyBase.OnDrawItem(e)
+            TextRenderer.DrawText(e.Graphics, TabPages(e.Index).Text, Font, e.Bounds, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+        End Sub
     End Class
 
     ''' <summary>A list view; with ZAllowDelete the Delete key removes the selected rows.</summary>
