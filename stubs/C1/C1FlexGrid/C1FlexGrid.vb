@@ -203,14 +203,26 @@ Namespace C1.Win.C1FlexGrid
             Dim r As Row = mRows(row)
             Dim wrap As Boolean = mStyles.Normal.WordWrap OrElse (r.Style IsNot Nothing AndAlso r.Style.WordWrap)
             Dim h As Integer = DefaultRowHeight()
-            For c As Integer = 0 To mCols.Count - 1
+            Dim c As Integer = 0
+            While c < mCols.Count
                 Dim w As Integer = ColWidth(c)
                 Dim t As String = CellText(row, c)
-                If w <= 4 OrElse t = "" Then Continue For
+                ' A merged range is measured at its full width, as it is drawn.
+                Dim last As Integer = c
+                If AllowMerging = AllowMergingEnum.Custom AndAlso row > 0 Then
+                    For Each cr As CellRange In MergedRanges.mRanges
+                        If cr.Contains(row, c) Then last = Math.Min(cr.c2, mCols.Count - 1)
+                    Next
+                    For j As Integer = c + 1 To last
+                        w += ColWidth(j)
+                    Next
+                End If
+                c = last + 1
+                If w <= 4 OrElse t = "" Then Continue While
                 Dim flags As TextFormatFlags = TextFormatFlags.NoPrefix Or TextFormatFlags.TextBoxControl
                 If wrap Then flags = flags Or TextFormatFlags.WordBreak
                 h = Math.Max(h, TextRenderer.MeasureText(t, Font, New Size(w - 4, 0), flags).Height + 4)
-            Next
+            End While
             r.Height = h
             LayoutChanged()
         End Sub
