@@ -483,7 +483,7 @@ CREATE TABLE dbo.patient_lab_results (
     pat_aa_universal_id varchar(50) NULL,
     pat_aa_universal_type varchar(20) NULL,
     pat_identifier_type varchar(20) NULL,
-    create_dt datetime NULL,
+    create_dt datetime NULL DEFAULT (getdate()),
     message_created_dt datetime NULL,
     CONSTRAINT PK_patient_lab_results PRIMARY KEY (lab_result_id)
 )

@@ -165,6 +165,7 @@ Public Class LabResultsTests
         Assert.Equal(Today, Scalar("SELECT test_date FROM dbo.patient_lab_results WHERE lab_result_id = @p0", id))
         Dim grid As C1FlexGrid = Find(Of C1FlexGrid)(list, "fgPendingLabs")
         Assert.Equal({"Hemoglobin A1c"}, Column(grid, 3))
+        Assert.Equal({Today.ToShortDateString}, Column(grid, 1))
         Opened(Of swClinicalDecisions.ClinicalDecisionsViewer)().Close()
 
         grid.Row = 1
