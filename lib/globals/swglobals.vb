@@ -267,24 +267,28 @@ Namespace melralin.solutions.globals
 
         ' ---- Lab results (issue 12): the lists of the lab result's order and order item combos ----
 
-        ''' <summary>Sets combo 41 (PatientLabResultsEdit's order) to list the current patient's lab orders.</summary>
+        ''' <summary>Reloads combo 41 (PatientLabResultsEdit's order) with the current patient's lab orders.</summary>
         Public Sub ReLoadPatientLabs()
-            SetComboList(41, "SELECT patient_order_id, order_type + ' #' + CAST(patient_order_id AS varchar(10)) FROM dbo.patient_orders WHERE patient_id = " & gnCurrentPatientId.ToString & " AND order_type = 'Lab' ORDER BY patient_order_id DESC")
+            ReloadList(41, "SELECT patient_order_id, order_type + ' #' + CAST(patient_order_id AS varchar(10)) FROM dbo.patient_orders WHERE patient_id = @id AND order_type = 'Lab' ORDER BY patient_order_id DESC", gnCurrentPatientId)
         End Sub
 
-        ''' <summary>Sets combo 42 (PatientLabResultsEdit's linked item) to list the items of the patient order chosen.</summary>
+        ''' <summary>Reloads combo 42 (PatientLabResultsEdit's linked item) with the items of the patient order chosen.</summary>
         Public Sub ReLoadPatientLabsItems(ByVal patientOrderId As String)
-            SetComboList(42, "SELECT o.order_id, o.description FROM dbo.patient_orders_detail d, dbo.orders o WHERE d.order_id = o.order_id AND d.patient_order_id = " & CInt(patientOrderId).ToString & " ORDER BY o.description")
+            ReloadList(42, "SELECT o.order_id, o.description FROM dbo.patient_orders_detail d, dbo.orders o WHERE d.order_id = o.order_id AND d.patient_order_id = @id ORDER BY o.description", CInt(patientOrderId))
         End Sub
 
-        Private Sub SetComboList(ByVal comboBoxId As Integer, ByVal listSql As String)
+        Private Sub ReloadList(ByVal comboBoxId As Integer, ByVal listSql As String, ByVal id As Integer)
+            Dim items As New List(Of Melralin.Solutions.swWindowControls.swComboBox.Item)
             Using cn As SqlConnection = OpenConnection()
-                Using cmd As New SqlCommand("UPDATE dbo.combo_box_lists SET list_sql = @list_sql WHERE combo_box_id = @combo_box_id", cn)
-                    cmd.Parameters.AddWithValue("@list_sql", listSql)
-                    cmd.Parameters.AddWithValue("@combo_box_id", comboBoxId)
-                    cmd.ExecuteNonQuery()
+                Dim cmd As New SqlCommand(listSql, cn)
+                cmd.Parameters.AddWithValue("@id", id)
+                Using rdr As SqlDataReader = cmd.ExecuteReader()
+                    While rdr.Read()
+                        items.Add(New Melralin.Solutions.swWindowControls.swComboBox.Item(rdr(0), rdr(1).ToString()))
+                    End While
                 End Using
             End Using
+            Melralin.Solutions.swWindowControls.swComboBox.ReloadedLists(comboBoxId) = items
         End Sub
 
     End Module

@@ -37,7 +37,15 @@ Namespace Melralin.Solutions.swWindowControls
         End Class
 
         ''' <summary>Replaces the items with the rows of the list ZComboBoxId; without such a list the items stay.</summary>
+        ''' <summary>Lists the program reloaded for the current record (ReLoadPatientLabs...), by combo id: they stand in for the stored list.</summary>
+        Public Shared ReadOnly ReloadedLists As New Dictionary(Of Integer, List(Of Item))
+
         Public Sub LoadComboBox()
+            If ReloadedLists.ContainsKey(ZComboBoxId) Then
+                Items.Clear()
+                Items.AddRange(ReloadedLists(ZComboBoxId).ToArray())
+                Return
+            End If
             Using cn As New SqlConnection(swglobals.gConnectionString)
                 cn.Open()
                 Dim cmd As New SqlCommand("SELECT list_sql FROM dbo.combo_box_lists WHERE combo_box_id = @combo_box_id", cn)
