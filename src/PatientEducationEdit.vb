@@ -69,7 +69,7 @@ Public Class PatientEducationEdit
 
         ' An empty launch path means the material has no linked document, so nothing is opened.
         If sLaunchPath <> "" Then
-            Process.Start(sLaunchPath)
+            ShowDocument(sLaunchPath)
         End If
 
         Me.Close()

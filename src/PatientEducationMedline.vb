@@ -177,7 +177,7 @@ Public Class PatientEducationMedline
                 End If
                 ' Starting a URL string goes through the shell, so it opens in the default
                 ' browser.
-                System.Diagnostics.Process.Start(EducationName)
+                ShowDocument(EducationName)
             End If
             EducationName = ""
             Parameters = ""

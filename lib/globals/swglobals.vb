@@ -256,11 +256,20 @@ Namespace melralin.solutions.globals
                 MessageBox.Show("No active MedlinePlus education entry is set up.")
                 Return
             End If
-            ' The page is shown in a window with the embedded browser, as the Rcopia screen shows its pages.
-            Dim page As New Form With {.Text = "MedlinePlus", .Size = New Size(800, 600)}
+            ShowDocument(url, "MedlinePlus")
+        End Sub
+
+        ' ---- Orders, reports and patient education (issue 13) ----
+
+        ''' <summary>
+        ''' Shows a page (http) or a document (a file) in a window with the embedded browser, as the Rcopia screen
+        ''' shows its pages: Process.Start of a URL or of a file fails under Mono.
+        ''' </summary>
+        Public Sub ShowDocument(ByVal path As String, Optional ByVal title As String = "")
+            Dim page As New Form With {.Text = If(title = "", path, title), .Size = New Size(800, 600)}
             Dim browser As New AxSHDocVw.AxWebBrowser With {.Name = "wB", .Dock = DockStyle.Fill}
             page.Controls.Add(browser)
-            browser.Navigate(url)
+            browser.Navigate(path)
             CenterWindowInTab(page)
             page.Show()
         End Sub

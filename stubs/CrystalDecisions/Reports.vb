@@ -115,6 +115,18 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         Public Overridable Property ResourceName() As String = ""
 
+        ''' <summary>
+        ''' The parameters' names are in the layout file, which is not read: a typed report's accessor
+        ''' Parameter_X (which reaches its parameter by position) gives that parameter the name X.
+        ''' </summary>
+        Public Sub New()
+            For Each p As Reflection.PropertyInfo In [GetType]().GetProperties()
+                If p.Name.StartsWith("Parameter_") AndAlso p.PropertyType Is GetType(IParameterField) Then
+                    CType(p.GetValue(Me), IParameterField).Name = p.Name.Substring("Parameter_".Length)
+                End If
+            Next
+        End Sub
+
         Protected Overrides Function ReportName() As String
             Return Path.GetFileNameWithoutExtension(ResourceName)
         End Function
