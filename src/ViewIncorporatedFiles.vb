@@ -143,7 +143,7 @@ Public Class ViewIncorporatedFiles
                 myProcessStartInfo.UseShellExecute = True
                 myProcessStartInfo.WindowStyle = ProcessWindowStyle.Normal
                 myProcess.StartInfo = myProcessStartInfo
-                myProcess.Start()
+                ShowDocument(viewingTmp)
 
                 ' Now.Date sets the time to midnight. Substring(0, 19) drops the trailing "Z" that
                 ' the "u" format adds.

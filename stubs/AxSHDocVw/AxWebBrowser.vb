@@ -1,9 +1,12 @@
 ' Stands in for AxSHDocVw.AxWebBrowser, the Internet Explorer browser control. It shows the page
 ' it is sent to as plain text: an http(s) address is fetched with WebClient, anything else is read
-' as a file from disk. A page that cannot be had shows the error instead, as a browser would.
+' as a file from disk (an XML file naming a stylesheet is shown through it). A page that cannot be had shows the error instead, as a browser would.
 Imports System.ComponentModel
 Imports System.IO
 Imports System.Net
+Imports System.Text.RegularExpressions
+Imports System.Xml.XPath
+Imports System.Xml.Xsl
 
 Namespace AxSHDocVw
 
@@ -33,7 +36,17 @@ Namespace AxSHDocVw
                     If url.StartsWith("file://", StringComparison.OrdinalIgnoreCase) Then
                         url = New Uri(url).LocalPath
                     End If
+                    url = url.Replace("\"c, Path.DirectorySeparatorChar)
                     Text = File.ReadAllText(url)
+                    ' An XML page naming a stylesheet is shown through it, as the browser does.
+                    Dim sheet As Match = Regex.Match(Text, "<\?xml-stylesheet[^>]*href=""([^""]+)""")
+                    If sheet.Success Then
+                        Dim xslt As New XslCompiledTransform()
+                        xslt.Load(Path.Combine(Path.GetDirectoryName(url), sheet.Groups(1).Value))
+                        Dim page As New StringWriter()
+                        xslt.Transform(New XPathDocument(url), Nothing, page)
+                        Text = page.ToString()
+                    End If
                 End If
             Catch ex As Exception When TypeOf ex Is WebException OrElse TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
                 Text = "The page cannot be displayed: " & url & vbCrLf & ex.Message
