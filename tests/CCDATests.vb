@@ -14,7 +14,7 @@ Public Class CCDATests
     End Sub
 
     ''' <summary>A patient with a case, a visit diagnosed with low back pain, one medication and one allergy.</summary>
-    Private Shared Function NewPatient() As Integer
+    Private Shared Function NewPatientWithChart() As Integer
         Dim pid As Integer = CInt(TestSupport.Scalar("select isnull(max(patient_id), 0) + 1 from patient")) + 5000
         swglobals.gnCurrentPatientId = pid
         TestSupport.Exec("insert into patient (patient_id, first_name, last_name) values (@p0, 'Ann', 'Sample')", pid)
@@ -26,65 +26,57 @@ Public Class CCDATests
         Return pid
     End Function
 
-    Private Shared Function Find(Of T As Control)(frm As Form, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Column(grid As C1FlexGrid, name As String) As List(Of String)
-        Return Enumerable.Range(1, grid.Rows.Count - 1).Where(Function(r) grid.Rows(r).Visible).Select(Function(r) CStr(grid(r, name))).ToList()
-    End Function
-
     <Fact>
     Public Sub AmendmentAddAndEdit()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Using frm As New PatientAmendmentsEdit(0, pid)
             frm.Show()
-            Find(Of ComboBox)(frm, "cmbSource").Text = "Patient"
-            Find(Of TextBox)(frm, "txtRequestedBy").Text = "Ann Sample"
-            Find(Of ComboBox)(frm, "cmbEmployees").SelectedIndex = 0
-            Find(Of TextBox)(frm, "txtComment").Text = "Wrong birth date"
-            Find(Of Button)(frm, "swButtonSave").PerformClick()
+            Ctl(Of ComboBox)(frm, "cmbSource").Text = "Patient"
+            Ctl(Of TextBox)(frm, "txtRequestedBy").Text = "Ann Sample"
+            Ctl(Of ComboBox)(frm, "cmbEmployees").SelectedIndex = 0
+            Ctl(Of TextBox)(frm, "txtComment").Text = "Wrong birth date"
+            Ctl(Of Button)(frm, "swButtonSave").PerformClick()
         End Using
         Dim id As Integer = CInt(TestSupport.Scalar("select amendment_id from amendments where patient_id = @p0", pid))
         Assert.Equal("Accepted|Ann Sample|2", String.Join("|", TestSupport.Scalar("select status from amendments where amendment_id = @p0", id), TestSupport.Scalar("select requested_by from amendments where amendment_id = @p0", id), TestSupport.Scalar("select accepted_employee_id from amendments where amendment_id = @p0", id)))
         Using frm As New PatientAmendmentsEdit(id, pid)
             frm.Show()
-            Assert.Equal("Wrong birth date", Find(Of TextBox)(frm, "txtComment").Text)
-            Find(Of ComboBox)(frm, "cmbStatus").Text = "Denied"
-            Find(Of Button)(frm, "swButtonSave").PerformClick()
+            Assert.Equal("Wrong birth date", Ctl(Of TextBox)(frm, "txtComment").Text)
+            Ctl(Of ComboBox)(frm, "cmbStatus").Text = "Denied"
+            Ctl(Of Button)(frm, "swButtonSave").PerformClick()
         End Using
         Assert.Equal("Denied", TestSupport.Scalar("select status from amendments where amendment_id = @p0", id))
     End Sub
 
     <Fact>
     Public Sub AmendmentLinkUnlinkAndOpen()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Dim doc As String = Path.Combine(Path.GetTempPath(), "amendment-" & pid & ".pdf")
         TestSupport.Exec("insert into patient_images (image_id, patient_id, image_path, image_type_id) values (@p0, @p0, @p1, 1)", pid, doc)
         Using frm As New PatientAmendmentsEdit(0, pid)
             frm.Show()
-            Find(Of ComboBox)(frm, "cmbSource").Text = "Provider"
-            Find(Of ComboBox)(frm, "cmbEmployees").SelectedIndex = 1
-            Find(Of Button)(frm, "pbLinkDocuments").PerformClick()
+            Ctl(Of ComboBox)(frm, "cmbSource").Text = "Provider"
+            Ctl(Of ComboBox)(frm, "cmbEmployees").SelectedIndex = 1
+            Ctl(Of Button)(frm, "pbLinkDocuments").PerformClick()
             Dim picker As PatientImages = Application.OpenForms.OfType(Of PatientImages)().Single()
-            Find(Of ListView)(picker, "lvImages").Items(0).Selected = True
-            Find(Of Button)(picker, "pbLink").PerformClick()
-            Dim link = Find(Of LinkLabel)(frm, "lnkFilePath")
+            Ctl(Of ListView)(picker, "lvImages").Items(0).Selected = True
+            Ctl(Of Button)(picker, "pbLink").PerformClick()
+            Dim link = Ctl(Of LinkLabel)(frm, "lnkFilePath")
             Assert.Equal(doc, link.Text)
             ' The document is not on disk.
             Dim messages = TestSupport.AnswerDialogs(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))}))
             Assert.Equal({"Can not open file. File does not exist."}, messages)
-            Find(Of Button)(frm, "swButtonSave").PerformClick()
+            Ctl(Of Button)(frm, "swButtonSave").PerformClick()
         End Using
         Dim id As Integer = CInt(TestSupport.Scalar("select amendment_id from amendments where patient_id = @p0", pid))
         Assert.Equal(pid, CInt(TestSupport.Scalar("select image_id from amendments where amendment_id = @p0", id)))
         Assert.Equal("Amendment Linked Item - '" & doc & "'", TestSupport.Scalar("select original_version from audit_log where patient_id = @p0 and action = 'C'", pid))
         Using frm As New PatientAmendmentsEdit(id, pid)
             frm.Show()
-            Assert.Equal(doc, Find(Of LinkLabel)(frm, "lnkFilePath").Text)
-            Find(Of Button)(frm, "pbRemove").PerformClick()
-            Assert.Equal("None", Find(Of LinkLabel)(frm, "lnkFilePath").Text)
-            Find(Of Button)(frm, "swButtonSave").PerformClick()
+            Assert.Equal(doc, Ctl(Of LinkLabel)(frm, "lnkFilePath").Text)
+            Ctl(Of Button)(frm, "pbRemove").PerformClick()
+            Assert.Equal("None", Ctl(Of LinkLabel)(frm, "lnkFilePath").Text)
+            Ctl(Of Button)(frm, "swButtonSave").PerformClick()
         End Using
         Assert.Null(TestSupport.Scalar("select image_id from amendments where amendment_id = @p0", id))
     End Sub
@@ -104,19 +96,19 @@ Public Class CCDATests
 
     <Fact>
     Public Sub IncorporatedListViewAndRemove()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Dim folder As String = Incorporate(pid)
         Using frm As New ViewIncorporatedFiles()
             frm.Show()
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgIncorporated")
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgIncorporated")
             Assert.Equal({"CCDA", "CCR"}, Column(grid, "type"))
             Assert.Equal({"Referral", "Old record"}, Column(grid, "comment"))
 
             ' A CCDA opens in the CCD viewer, through the CDA stylesheet.
             grid.Row = 1
-            Find(Of Button)(frm, "btnView").PerformClick()
+            Ctl(Of Button)(frm, "btnView").PerformClick()
             Dim viewer As ViewCCDA = Application.OpenForms.OfType(Of ViewCCDA)().Single()
-            Dim page As String = Find(Of TextBox)(viewer, "txtDocument").Text
+            Dim page As String = Ctl(Of TextBox)(viewer, "txtDocument").Text
             Assert.Contains("Patient: Ann Sample", page)
             Assert.Contains("Allergies" & vbCrLf & "Penicillin G: Hives, moderate", page)
             viewer.Close()
@@ -124,7 +116,7 @@ Public Class CCDATests
             ' A CCR gets CCR.xsl beside it and a page naming it, handed to the desktop to open.
             grid.Row = 2
             Try
-                Find(Of Button)(frm, "btnView").PerformClick()
+                Ctl(Of Button)(frm, "btnView").PerformClick()
             Catch ex As ComponentModel.Win32Exception
                 ' No program here opens .xml files for the shell.
             End Try
@@ -137,7 +129,7 @@ Public Class CCDATests
             Assert.Contains("<li>Low back pain; Active</li>", html.ToString)
 
             grid.Row = 2
-            Find(Of Button)(frm, "btnRemove").PerformClick()
+            Ctl(Of Button)(frm, "btnRemove").PerformClick()
         End Using
         Assert.Equal(1, CInt(TestSupport.Scalar("select count(*) from patient_incorporated_data where patient_id = @p0", pid)))
         Assert.Equal(pid * 10 + 1 & " - CCR", TestSupport.Scalar("select original_version from audit_log where patient_id = @p0 and action = 'D'", pid))
@@ -148,10 +140,10 @@ Public Class CCDATests
         Incorporate(pid)
         Dim list As New ViewIncorporatedFiles()
         list.Show()
-        Find(Of C1FlexGrid)(list, "fgIncorporated").Row = 1
-        Find(Of Button)(list, "btnRecon").PerformClick()
+        Ctl(Of C1FlexGrid)(list, "fgIncorporated").Row = 1
+        Ctl(Of Button)(list, "btnRecon").PerformClick()
         Dim launcher As ReconciliateCDA = Application.OpenForms.OfType(Of ReconciliateCDA)().Single()
-        Find(Of Button)(launcher, button).PerformClick()
+        Ctl(Of Button)(launcher, button).PerformClick()
         launcher.Close()
         list.Close()
         Return Application.OpenForms.OfType(Of T)().Single()
@@ -163,17 +155,17 @@ Public Class CCDATests
 
     <Fact>
     Public Sub MergeMedicationsAddsAndInactivatesThenChecks()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         TestSupport.Exec("insert into patient_medication_allergy (medication_allergy_id, patient_id, medication, status) values (@p0 + 1, @p0, 'Lisinopril 10 MG Oral Tablet', 'Active')", pid)
         Dim frm = Reconcile(Of MergeMedicationsCCDA)(pid, "btnMed")
-        Dim current = Find(Of C1FlexGrid)(frm, "fgCurrent")
-        Dim file = Find(Of C1FlexGrid)(frm, "fgFile")
+        Dim current = Ctl(Of C1FlexGrid)(frm, "fgCurrent")
+        Dim file = Ctl(Of C1FlexGrid)(frm, "fgFile")
         Assert.Equal({"Ibuprofen" & vbCrLf & "400 mg" & vbCrLf & "RxNorm: 197806"}, Column(current, "medication"))
         Assert.Equal({"Lisinopril 10 MG Oral Tablet" & vbCrLf & "10 mg" & vbCrLf & "RxNorm: 314076"}, Column(file, "medication"))
         Assert.Equal({"Take one tablet by mouth daily"}, Column(file, "patient_notes"))
         file.Row = 1
-        Find(Of Button)(frm, "btnFileDown").PerformClick()
-        Find(Of Button)(frm, "swButtonSave").PerformClick()
+        Ctl(Of Button)(frm, "btnFileDown").PerformClick()
+        Ctl(Of Button)(frm, "swButtonSave").PerformClick()
 
         Assert.Equal("InActive", TestSupport.Scalar("select status from patient_medications where medications_id = @p0", pid))
         Assert.Equal("active|314076|10|mg|ORAL|TABLET|Take one tablet by mouth daily|2024-01-05", String.Join("|", {"status", "rxnorm_id", "strength_value", "strength_unit", "route", "form", "patient_notes"}.Select(Function(c) CStr(TestSupport.Scalar("select " & c & " from patient_medications where patient_id = @p0 and medications_id <> @p0", pid)))) & "|" & CDate(TestSupport.Scalar("select effective_dt from patient_medications where patient_id = @p0 and medications_id <> @p0", pid)).ToString("yyyy-MM-dd"))
@@ -185,18 +177,18 @@ Public Class CCDATests
 
     <Fact>
     Public Sub MergeAllergiesKeepsAndAdds()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Dim frm = Reconcile(Of MergeMedicationAllergiesCCDA)(pid, "btnMedAll")
-        Dim current = Find(Of C1FlexGrid)(frm, "fgCurrent")
-        Dim file = Find(Of C1FlexGrid)(frm, "fgFile")
+        Dim current = Ctl(Of C1FlexGrid)(frm, "fgCurrent")
+        Dim file = Ctl(Of C1FlexGrid)(frm, "fgFile")
         Assert.Equal({"Sulfa"}, Column(current, "medication"))
         Assert.Equal({"Penicillin G|Hives|Active|Moderate|7980"}, Enumerable.Range(1, file.Rows.Count - 1).Select(Function(r) String.Join("|", {"medication", "reaction", "status", "severity", "rxnorm"}.Select(Function(c) CStr(file(r, c))))))
         current.Row = 1
-        Find(Of Button)(frm, "btnCurrentDown").PerformClick()
+        Ctl(Of Button)(frm, "btnCurrentDown").PerformClick()
         file.Row = 1
-        Find(Of Button)(frm, "btnFileDown").PerformClick()
-        Assert.Equal({"Sulfa", "Penicillin G"}, Column(Find(Of C1FlexGrid)(frm, "fgNew"), "medication"))
-        Find(Of Button)(frm, "swButtonSave").PerformClick()
+        Ctl(Of Button)(frm, "btnFileDown").PerformClick()
+        Assert.Equal({"Sulfa", "Penicillin G"}, Column(Ctl(Of C1FlexGrid)(frm, "fgNew"), "medication"))
+        Ctl(Of Button)(frm, "swButtonSave").PerformClick()
 
         Assert.Equal("Active", TestSupport.Scalar("select status from patient_medication_allergy where medication_allergy_id = @p0", pid))
         Assert.NotNull(TestSupport.Scalar("select update_dt from patient_medication_allergy where medication_allergy_id = @p0", pid))
@@ -206,17 +198,17 @@ Public Class CCDATests
 
     <Fact>
     Public Sub MergeProblemsAddsAndResolves()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Dim frm = Reconcile(Of MergeProblemsCCDA)(pid, "btnProblems")
-        Dim current = Find(Of C1FlexGrid)(frm, "fgCurrent")
-        Dim file = Find(Of C1FlexGrid)(frm, "fgFile")
+        Dim current = Ctl(Of C1FlexGrid)(frm, "fgCurrent")
+        Dim file = Ctl(Of C1FlexGrid)(frm, "fgFile")
         Assert.Equal("Ann Sample Diagnostics", frm.Text)
         Assert.Equal({"Low back pain"}, Column(current, "description"))
         ' The SNOMED code of the document is mapped to its ICD9 code.
         Assert.Equal({"401.9|Essential hypertension|59621000|Active"}, Enumerable.Range(1, file.Rows.Count - 1).Select(Function(r) String.Join("|", {"code", "description", "snomed_ct_id", "status"}.Select(Function(c) CStr(file(r, c))))))
         file.Row = 1
-        Find(Of Button)(frm, "btnFileDown").PerformClick()
-        Find(Of Button)(frm, "swButtonSave").PerformClick()
+        Ctl(Of Button)(frm, "btnFileDown").PerformClick()
+        Ctl(Of Button)(frm, "swButtonSave").PerformClick()
 
         Assert.Equal(59621000L, CLng(TestSupport.Scalar("select snomed_ct_id from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id <> 1", pid)))
         Assert.Equal(0, CInt(TestSupport.Scalar("select count(*) from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id = 1", pid)))
@@ -226,7 +218,7 @@ Public Class CCDATests
 
     <Fact>
     Public Sub ClosingWithoutSavingRecordsNotPerformed()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Reconcile(Of MergeMedicationsCCDA)(pid, "btnMed").Close()
         Assert.Equal("Medication Reconciliation: Not Performed, provider 3", Transitions(pid))
         Assert.Equal("Active", TestSupport.Scalar("select status from patient_medications where medications_id = @p0", pid))
@@ -234,10 +226,10 @@ Public Class CCDATests
 
     <Fact>
     Public Sub AmendmentNeedsSourceAndEmployee()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Using frm As New PatientAmendmentsEdit(0, pid)
             frm.Show()
-            Dim messages = TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "swButtonSave").PerformClick())
+            Dim messages = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "swButtonSave").PerformClick())
             Assert.Equal({"Please enter a value for the Source field." & vbCrLf & "Please enter a value for the Accepted/Denied By field."}, messages)
         End Using
         Assert.Equal(0, CInt(TestSupport.Scalar("select count(*) from amendments where patient_id = @p0", pid)))
@@ -245,16 +237,16 @@ Public Class CCDATests
 
     <Fact>
     Public Sub OnlyACcdaIsReconciledAndMovingNeedsARow()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithChart()
         Incorporate(pid)
         Using frm As New ViewIncorporatedFiles()
             frm.Show()
-            Find(Of C1FlexGrid)(frm, "fgIncorporated").Row = 2
-            Assert.Equal({"File is not a CCDA."}, TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "btnRecon").PerformClick()))
+            Ctl(Of C1FlexGrid)(frm, "fgIncorporated").Row = 2
+            Assert.Equal({"File is not a CCDA."}, TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "btnRecon").PerformClick()))
         End Using
         Using frm As New MergeProblemsCCDA(Ccda)
             frm.Show()
-            Assert.Equal({"Select a row efore proceeding."}, TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "btnUp").PerformClick()))
+            Assert.Equal({"Select a row efore proceeding."}, TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "btnUp").PerformClick()))
         End Using
     End Sub
 

@@ -44,14 +44,6 @@ Public Class DiagnosisTests
                          v + n, diagnosticId, CShort(seq), snomed, updated, prior, If(prior Is Nothing, Nothing, CObj(#1/10/2012#)))
     End Sub
 
-    Private Shared Function Find(Of T As Control)(frm As Form, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Cells(grid As C1FlexGrid, col As Integer) As List(Of String)
-        Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, col))).ToList()
-    End Function
-
     ''' <summary>The codes of the visit n in their order.</summary>
     Private Function VisitCodes(n As Integer) As String
         Dim codes As New List(Of String)
@@ -71,13 +63,13 @@ Public Class DiagnosisTests
 
     ''' <summary>Ticks the code (column 1) at the given position (column 4, "" for none).</summary>
     Private Shared Sub TickCode(grid As C1FlexGrid, code As String, position As String)
-        Dim r As Integer = Cells(grid, 2).IndexOf(code) + 1
+        Dim r As Integer = Column(grid, 2).IndexOf(code) + 1
         grid(r, 1) = True
         grid(r, 4) = position
     End Sub
 
     Private Shared Sub TickVisit(frm As Form, text As String)
-        Find(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith(text)).Checked = True
+        Ctl(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith(text)).Checked = True
     End Sub
 
     Private Shared Sub KeyUp(box As Control)
@@ -88,23 +80,23 @@ Public Class DiagnosisTests
     Public Sub HistoryListsIcdAndSnomedWithAndWithoutRemoved()
         Using frm As New DiagnosisHistory()
             frm.Show()
-            Dim icd = Find(Of C1FlexGrid)(frm, "fgDiagnosisHistory")
-            Assert.Equal({"724.2", "723.1", "401.9"}, Cells(icd, 1))
-            Assert.Equal({Nothing, "1/3/2012", Nothing}, Cells(icd, 4))
-            Assert.Equal({Nothing, "Resolved", Nothing}, Cells(icd, 5))
+            Dim icd = Ctl(Of C1FlexGrid)(frm, "fgDiagnosisHistory")
+            Assert.Equal({"724.2", "723.1", "401.9"}, Column(icd, 1))
+            Assert.Equal({Nothing, "1/3/2012", Nothing}, Column(icd, 4))
+            Assert.Equal({Nothing, "Resolved", Nothing}, Column(icd, 5))
 
-            Find(Of RadioButton)(frm, "rbSnomed").Checked = True
-            Dim sno = Find(Of C1FlexGrid)(frm, "fgSnomedDiagnosis")
+            Ctl(Of RadioButton)(frm, "rbSnomed").Checked = True
+            Dim sno = Ctl(Of C1FlexGrid)(frm, "fgSnomedDiagnosis")
             ' Low back pain changed to plantar fasciitis at 1/10; its 1/1/1900 update date is no "LU:" line.
-            Assert.Equal({"202882003", "81680005"}, Cells(sno, 1))
-            Assert.Equal({"Plantar fasciitis (disorder)", "Neck pain (finding)"}, Cells(sno, 2))
-            Assert.Equal({"1/10/2012", Nothing}, Cells(sno, 4))
-            Assert.Equal({Nothing, "Resolved" & vbCrLf & "LU: 1/2/2012"}, Cells(sno, 6))
+            Assert.Equal({"202882003", "81680005"}, Column(sno, 1))
+            Assert.Equal({"Plantar fasciitis (disorder)", "Neck pain (finding)"}, Column(sno, 2))
+            Assert.Equal({"1/10/2012", Nothing}, Column(sno, 4))
+            Assert.Equal({Nothing, "Resolved" & vbCrLf & "LU: 1/2/2012"}, Column(sno, 6))
 
-            Find(Of CheckBox)(frm, "cbIncludeRemoved").Checked = False
-            Assert.Equal({"202882003"}, Cells(sno, 1))
-            Find(Of RadioButton)(frm, "rbICD").Checked = True
-            Assert.Equal({"724.2", "401.9"}, Cells(icd, 1))
+            Ctl(Of CheckBox)(frm, "cbIncludeRemoved").Checked = False
+            Assert.Equal({"202882003"}, Column(sno, 1))
+            Ctl(Of RadioButton)(frm, "rbICD").Checked = True
+            Assert.Equal({"724.2", "401.9"}, Column(icd, 1))
         End Using
     End Sub
 
@@ -112,33 +104,33 @@ Public Class DiagnosisTests
     Public Sub MassMaintenanceListsCasesVisitsAndFiltersCodes()
         Using frm As New MassMaintDiagnosis()
             frm.Show()
-            Dim cmbCase = Find(Of ComboBox)(frm, "cmbCase")
+            Dim cmbCase = Ctl(Of ComboBox)(frm, "cmbCase")
             Assert.Equal({"Low back,  First Visit: 1/2/2012", ""}, cmbCase.Items.Cast(Of Object).Select(Function(i) i.ToString))
-            Find(Of CheckBox)(frm, "cbIncludeInactive").Checked = True
+            Ctl(Of CheckBox)(frm, "cbIncludeInactive").Checked = True
             Assert.Equal({"Old neck,  First Visit: 12/1/2011", "Low back,  First Visit: 1/2/2012", ""}, cmbCase.Items.Cast(Of Object).Select(Function(i) i.ToString))
             Assert.Equal(1, cmbCase.SelectedIndex)
 
-            Dim visits = Find(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)()
+            Dim visits = Ctl(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)()
             Assert.Equal({"1/10/2012 - Office visit", "1/3/2012 - Office visit", "1/2/2012 - New patient exam"}, visits.Select(Function(i) i.Text))
             Assert.Equal({True, False, False}, visits.Select(Function(i) i.BackColor = Drawing.Color.LightSalmon))
 
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgAvailableCodes")
-            Dim cmbCategories = Find(Of ComboBox)(frm, "cmbCategories")
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes")
+            Dim cmbCategories = Ctl(Of ComboBox)(frm, "cmbCategories")
             cmbCategories.SelectedIndex = 0
-            Assert.Equal({"M54.5", "M54.2"}, Cells(grid, 2))
+            Assert.Equal({"M54.5", "M54.2"}, Column(grid, 2))
             cmbCategories.SelectedIndex = cmbCategories.Items.Count - 1
-            Dim txtContains = Find(Of TextBox)(frm, "txtContains")
+            Dim txtContains = Ctl(Of TextBox)(frm, "txtContains")
             txtContains.Text = "pain"
             KeyUp(txtContains)
-            Assert.Equal({"M25.571", "M54.5"}, Cells(grid, 2))
+            Assert.Equal({"M25.571", "M54.5"}, Column(grid, 2))
             txtContains.Text = ""
-            Dim txtIcdCode = Find(Of TextBox)(frm, "txtIcdCode")
+            Dim txtIcdCode = Ctl(Of TextBox)(frm, "txtIcdCode")
             txtIcdCode.Text = "72"
             KeyUp(txtIcdCode)
-            Assert.Equal({"723.1", "724.2"}, Cells(grid, 2))
+            Assert.Equal({"723.1", "724.2"}, Column(grid, 2))
             txtIcdCode.Text = ""
-            Find(Of ComboBox)(frm, "cmbVisits").SelectedIndex = 1
-            Assert.Equal({"724.2"}, Cells(grid, 2))
+            Ctl(Of ComboBox)(frm, "cmbVisits").SelectedIndex = 1
+            Assert.Equal({"724.2"}, Column(grid, 2))
         End Using
     End Sub
 
@@ -146,12 +138,12 @@ Public Class DiagnosisTests
     Public Sub MassMaintenanceAddsCodesAtTheTopOfUnlockedVisitsWithAudits()
         Using frm As New MassMaintDiagnosis()
             frm.Show()
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgAvailableCodes")
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes")
             TickCode(grid, "M25.571", "2")
             TickCode(grid, "M21.41", "1")
             TickVisit(frm, "1/2/2012")
             TickVisit(frm, "1/10/2012")
-            Dim texts = TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "pbAdd").PerformClick(), DialogResult.Yes)
+            Dim texts = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbAdd").PerformClick(), DialogResult.Yes)
             Assert.Single(texts)
         End Using
         Assert.Equal("5,3,8,9", VisitCodes(0))
@@ -164,14 +156,14 @@ Public Class DiagnosisTests
     Public Sub MassMaintenanceAddsOneCodeGivenAPositionAtTheBottomForAllCases()
         Using frm As New MassMaintDiagnosis()
             frm.Show()
-            Dim cmbCase = Find(Of ComboBox)(frm, "cmbCase")
+            Dim cmbCase = Ctl(Of ComboBox)(frm, "cmbCase")
             cmbCase.SelectedIndex = cmbCase.Items.Count - 1
-            Find(Of RadioButton)(frm, "rbBottom").Checked = True
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgAvailableCodes")
+            Ctl(Of RadioButton)(frm, "rbBottom").Checked = True
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes")
             TickCode(grid, "I10", "3")
-            grid(Cells(grid, 2).IndexOf("I10") + 1, 6) = #1/5/2012#
+            grid(Column(grid, 2).IndexOf("I10") + 1, 6) = #1/5/2012#
             TickVisit(frm, "1/3/2012")
-            TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "pbAdd").PerformClick(), DialogResult.Yes)
+            TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbAdd").PerformClick(), DialogResult.Yes)
         End Using
         Assert.Equal("8,7", VisitCodes(1))
         Assert.Equal(#1/5/2012#, TestSupport.Scalar("select onset_dt from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id = 7", v + 1))
@@ -182,10 +174,10 @@ Public Class DiagnosisTests
     Public Sub MassMaintenanceRemovesCodesFromUnlockedVisitsWithAudits()
         Using frm As New MassMaintDiagnosis()
             frm.Show()
-            TickCode(Find(Of C1FlexGrid)(frm, "fgAvailableCodes"), "724.2", "")
+            TickCode(Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes"), "724.2", "")
             TickVisit(frm, "1/2/2012")
             TickVisit(frm, "1/10/2012")
-            Dim texts = TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "pbRemove").PerformClick(), DialogResult.Yes)
+            Dim texts = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbRemove").PerformClick(), DialogResult.Yes)
             Assert.Equal(2, texts.Count)
         End Using
         Assert.Equal("9", VisitCodes(0))
@@ -198,9 +190,9 @@ Public Class DiagnosisTests
     Public Sub MassMaintenanceAddRefusesMissingCodesPositionsOrVisits()
         Using frm As New MassMaintDiagnosis()
             frm.Show()
-            Dim add As Action = Sub() Find(Of Button)(frm, "pbAdd").PerformClick()
+            Dim add As Action = Sub() Ctl(Of Button)(frm, "pbAdd").PerformClick()
             Assert.Equal("Please select at least one diagnosis to add to visits.", TestSupport.AnswerDialogs(add, DialogResult.Yes).Last)
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgAvailableCodes")
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes")
             TickCode(grid, "I10", "1")
             TickCode(grid, "E11.9", "3")
             Assert.Equal("Please select the position for each diagnosis being added and number sequentially.", TestSupport.AnswerDialogs(add, DialogResult.Yes).Last)
@@ -214,20 +206,16 @@ Public Class DiagnosisTests
     Public Sub SnomedMappingWritesThePickedConceptToAllThePatientsRows()
         Using frm As New MassMaintSnoMed()
             frm.Show()
-            Find(Of CheckBox)(frm, "cbIncludeInactive").Checked = True
-            Assert.Equal(3, Find(Of ComboBox)(frm, "cmbCase").Items.Count)
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgSnomedToUpdate")
-            Assert.Equal({"723.1", "724.2"}, Cells(grid, 2))
-            Assert.Equal({"81680005", "279039007"}, Cells(grid, 4))
+            Ctl(Of CheckBox)(frm, "cbIncludeInactive").Checked = True
+            Assert.Equal(3, Ctl(Of ComboBox)(frm, "cmbCase").Items.Count)
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgSnomedToUpdate")
+            Assert.Equal({"723.1", "724.2"}, Column(grid, 2))
+            Assert.Equal({"81680005", "279039007"}, Column(grid, 4))
             grid.Row = 2
-            TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "pbGetSnoMed").PerformClick(), DialogResult.OK,
-                                      Sub(dlg)
-                                          Find(Of TextBox)(dlg, "txtSearch").Text = "plantar"
-                                          Find(Of Button)(dlg, "pbSearch").PerformClick()
-                                      End Sub)
+            PickConcept(frm, "pbGetSnoMed", "plantar")
             Assert.Equal("Plantar fasciitis (disorder)", CStr(grid(2, 5)))
             grid(2, 1) = True
-            Dim texts = TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "pbUpdate").PerformClick(), DialogResult.Yes)
+            Dim texts = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbUpdate").PerformClick(), DialogResult.Yes)
             Assert.Equal("Diagnosis updated", texts.Last)
         End Using
         Assert.Equal(3, TestSupport.Scalar("select count(*) from phys_exam_diagnosis b, visits a where a.visit_id = b.visit_id and patient_id = @p0 and diagnostic_id = 8 and snomed_ct_id = 202882003", pid))
@@ -238,13 +226,13 @@ Public Class DiagnosisTests
         TestSupport.Exec("insert into phys_exam_diagnosis (visit_id, diagnostic_id, sequence_no, row_version) values (@p0, 3, 2, 1)", v + 3)
         Using frm As New MassMaintSnoMed()
             frm.Show()
-            Dim cmbCase = Find(Of ComboBox)(frm, "cmbCase")
+            Dim cmbCase = Ctl(Of ComboBox)(frm, "cmbCase")
             cmbCase.SelectedIndex = cmbCase.Items.Count - 1
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgSnomedToUpdate")
-            Assert.Equal({"401.9", "723.1", "724.2", "M25.571"}, Cells(grid, 2))
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgSnomedToUpdate")
+            Assert.Equal({"401.9", "723.1", "724.2", "M25.571"}, Column(grid, 2))
             grid(1, 1) = True
             grid(4, 1) = True
-            Dim texts = TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "pbUpdate").PerformClick(), DialogResult.Yes)
+            Dim texts = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbUpdate").PerformClick(), DialogResult.Yes)
             Assert.Equal("You have selected diagnosis codes to update but there is not a corresponding SNOMED code selected", texts.Last)
         End Using
         Assert.Null(TestSupport.Scalar("select snomed_ct_id from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id = 10", v + 3))

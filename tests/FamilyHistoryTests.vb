@@ -13,31 +13,9 @@ Public Class FamilyHistoryTests
         TestSupport.StartDatabase()
     End Sub
 
-    Private Shared Function NewPatient() As Integer
-        swglobals.gnCurrentPatientId = CInt(TestSupport.Scalar("select isnull(max(patient_id), 0) + 1000 from patient_family_history"))
-        Return swglobals.gnCurrentPatientId
-    End Function
-
     Private Shared Sub AddHistory(patientId As Integer, member As Long, condition As Long, created As Date)
         TestSupport.Exec("insert into patient_family_history (patient_id, snomed_ct_id, family_member_code, create_dt, row_version) values (@p0, @p1, @p2, @p3, 1)", patientId, condition, member, created)
     End Sub
-
-    Private Shared Function Find(Of T As Control)(frm As Form, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Cells(grid As C1FlexGrid, col As Integer) As List(Of String)
-        Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, col))).ToList()
-    End Function
-
-    ''' <summary>Picks the first concept found for the words in the look-up dialog the click opens.</summary>
-    Private Shared Function PickCondition(edit As Form, words As String) As List(Of String)
-        Return TestSupport.AnswerDialogs(Sub() Find(Of Button)(edit, "GetSnomed").PerformClick(), DialogResult.OK,
-                                         Sub(dlg)
-                                             Find(Of TextBox)(dlg, "txtSearch").Text = words
-                                             Find(Of Button)(dlg, "pbSearch").PerformClick()
-                                         End Sub)
-    End Function
 
     <Fact>
     Public Sub ListShowsRelativeConditionAndCode()
@@ -46,10 +24,10 @@ Public Class FamilyHistoryTests
         AddHistory(pid, Father, Diabetes, #1/6/2020#)
         Using frm As New FamilyHistory()
             frm.Show()
-            Dim grid = Find(Of C1FlexGrid)(frm, "fgFamilyHistory")
-            Assert.Equal({"Mother (person)", "Father (person)"}, Cells(grid, 1))
-            Assert.Equal({"Essential hypertension (disorder)", "Diabetes mellitus type 2 (disorder)"}, Cells(grid, 2))
-            Assert.Equal({Hypertension.ToString, Diabetes.ToString}, Cells(grid, 3))
+            Dim grid = Ctl(Of C1FlexGrid)(frm, "fgFamilyHistory")
+            Assert.Equal({"Mother (person)", "Father (person)"}, Column(grid, 1))
+            Assert.Equal({"Essential hypertension (disorder)", "Diabetes mellitus type 2 (disorder)"}, Column(grid, 2))
+            Assert.Equal({Hypertension.ToString, Diabetes.ToString}, Column(grid, 3))
         End Using
     End Sub
 
@@ -58,9 +36,9 @@ Public Class FamilyHistoryTests
         NewPatient()
         Using edit As New FamilyHistoryEdit()
             edit.Show()
-            PickCondition(edit, "essential hypert")
-            Assert.Equal(Hypertension.ToString, Find(Of TextBox)(edit, "txtSnomed").Text)
-            Assert.Equal("Essential hypertension (disorder)", Find(Of TextBox)(edit, "txtDescription").Text)
+            PickConcept(edit, "GetSnomed", "essential hypert")
+            Assert.Equal(Hypertension.ToString, Ctl(Of TextBox)(edit, "txtSnomed").Text)
+            Assert.Equal("Essential hypertension (disorder)", Ctl(Of TextBox)(edit, "txtDescription").Text)
         End Using
     End Sub
 
@@ -69,16 +47,16 @@ Public Class FamilyHistoryTests
         NewPatient()
         Using edit As New FamilyHistoryEdit()
             edit.Show()
-            PickCondition(edit, "diabetes")
-            Find(Of CheckBox)(edit, "cbMother").Checked = True
-            Find(Of CheckBox)(edit, "cbSon").Checked = True
-            Find(Of Button)(edit, "pbAdd").PerformClick()
-            Dim grid = Find(Of C1FlexGrid)(edit, "fgFamilyHistory")
+            PickConcept(edit, "GetSnomed", "diabetes")
+            Ctl(Of CheckBox)(edit, "cbMother").Checked = True
+            Ctl(Of CheckBox)(edit, "cbSon").Checked = True
+            Ctl(Of Button)(edit, "pbAdd").PerformClick()
+            Dim grid = Ctl(Of C1FlexGrid)(edit, "fgFamilyHistory")
             ' Rows come in the form's control order (Son before Mother).
-            Assert.Equal({"65616008", Mother.ToString}, Cells(grid, 0))
-            Assert.Equal({"Son", "Mother"}, Cells(grid, 1))
-            Assert.Equal({Diabetes.ToString, Diabetes.ToString}, Cells(grid, 3))
-            Assert.False(Find(Of CheckBox)(edit, "cbMother").Checked)
+            Assert.Equal({"65616008", Mother.ToString}, Column(grid, 0))
+            Assert.Equal({"Son", "Mother"}, Column(grid, 1))
+            Assert.Equal({Diabetes.ToString, Diabetes.ToString}, Column(grid, 3))
+            Assert.False(Ctl(Of CheckBox)(edit, "cbMother").Checked)
         End Using
     End Sub
 
@@ -89,22 +67,22 @@ Public Class FamilyHistoryTests
         AddHistory(pid, Father, Diabetes, #3/2/2019#)
         Using list As New FamilyHistory()
             list.Show()
-            Find(Of Button)(list, "pbManage").PerformClick()
+            Ctl(Of Button)(list, "pbManage").PerformClick()
             Dim edit As Form = Application.OpenForms.OfType(Of FamilyHistoryEdit)().Single()
-            Dim grid = Find(Of C1FlexGrid)(edit, "fgFamilyHistory")
-            grid.Row = Cells(grid, 1).IndexOf("Father (person)") + 1
-            Find(Of Button)(edit, "pbRemove").PerformClick()
-            PickCondition(edit, "hypertension")
-            Find(Of CheckBox)(edit, "cbSister").Checked = True
-            Find(Of Button)(edit, "pbAdd").PerformClick()
-            Find(Of Button)(edit, "swButtonSave").PerformClick()
+            Dim grid = Ctl(Of C1FlexGrid)(edit, "fgFamilyHistory")
+            grid.Row = Column(grid, 1).IndexOf("Father (person)") + 1
+            Ctl(Of Button)(edit, "pbRemove").PerformClick()
+            PickConcept(edit, "GetSnomed", "hypertension")
+            Ctl(Of CheckBox)(edit, "cbSister").Checked = True
+            Ctl(Of Button)(edit, "pbAdd").PerformClick()
+            Ctl(Of Button)(edit, "swButtonSave").PerformClick()
 
             Assert.True(edit.IsDisposed)
             Assert.Equal(2, CInt(TestSupport.Scalar("select count(*) from patient_family_history where patient_id = @p0", pid)))
             Assert.Equal(#3/1/2019#, CDate(TestSupport.Scalar("select create_dt from patient_family_history where patient_id = @p0 and family_member_code = @p1", pid, Mother)))
             Assert.Equal("Sister: Essential hypertension (disorder) " & Hypertension, TestSupport.Scalar("select current_version from audit_log where patient_id = @p0 and column_name = 'Add Family History'", pid))
             Assert.Equal("Father (person): Diabetes mellitus type 2 (disorder) " & Diabetes, TestSupport.Scalar("select original_version from audit_log where patient_id = @p0 and column_name = 'Remove Family History'", pid))
-            Assert.Equal({"Mother (person)", "Sister (person)"}, Cells(Find(Of C1FlexGrid)(list, "fgFamilyHistory"), 1))
+            Assert.Equal({"Mother (person)", "Sister (person)"}, Column(Ctl(Of C1FlexGrid)(list, "fgFamilyHistory"), 1))
         End Using
     End Sub
 
@@ -113,17 +91,17 @@ Public Class FamilyHistoryTests
         NewPatient()
         Using edit As New FamilyHistoryEdit()
             edit.Show()
-            Dim grid = Find(Of C1FlexGrid)(edit, "fgFamilyHistory")
+            Dim grid = Ctl(Of C1FlexGrid)(edit, "fgFamilyHistory")
             ' A cancelled look-up leaves no condition: Add refuses.
-            TestSupport.AnswerDialogs(Sub() Find(Of Button)(edit, "GetSnomed").PerformClick(), DialogResult.Cancel)
-            Find(Of CheckBox)(edit, "cbMother").Checked = True
-            Dim messages = TestSupport.AnswerDialogs(Sub() Find(Of Button)(edit, "pbAdd").PerformClick())
+            TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(edit, "GetSnomed").PerformClick(), DialogResult.Cancel)
+            Ctl(Of CheckBox)(edit, "cbMother").Checked = True
+            Dim messages = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(edit, "pbAdd").PerformClick())
             Assert.Equal({"Please select a SNOMED code before trying to add Family History"}, messages)
             Assert.Equal(1, grid.Rows.Count)
             ' A condition with no relative ticked adds nothing.
-            Find(Of CheckBox)(edit, "cbMother").Checked = False
-            PickCondition(edit, "hypertension")
-            Find(Of Button)(edit, "pbAdd").PerformClick()
+            Ctl(Of CheckBox)(edit, "cbMother").Checked = False
+            PickConcept(edit, "GetSnomed", "hypertension")
+            Ctl(Of Button)(edit, "pbAdd").PerformClick()
             Assert.Equal(1, grid.Rows.Count)
         End Using
     End Sub

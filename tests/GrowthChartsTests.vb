@@ -27,13 +27,9 @@ Public Class GrowthChartsTests
         Return pid
     End Function
 
-    Private Shared Function Find(Of T As Control)(frm As Form, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>Clicks Display Chart; returns the chart window it opened (or Nothing) and the messages shown.</summary>
     Private Shared Function Display(frm As GrowthCharting, ByRef messages As List(Of String)) As GrowthChartingImage
-        messages = TestSupport.AnswerDialogs(Sub() Find(Of Button)(frm, "pbDisplay").PerformClick())
+        messages = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbDisplay").PerformClick())
         Return Application.OpenForms.OfType(Of GrowthChartingImage)().LastOrDefault()
     End Function
 
@@ -42,8 +38,8 @@ Public Class GrowthChartsTests
         NewChild("Male", #6/15/2010#, {#6/20/2019#, 4, 6.5, 16.8, 70}, {#7/1/2021#, 4, 11, 18.5, 92})
         Using frm As New GrowthCharting()
             frm.Show()
-            Assert.StartsWith("Growth check,  First Visit: ", Find(Of ComboBox)(frm, "cmbCase").Text)
-            Dim rows = Find(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)().ToList()
+            Assert.StartsWith("Growth check,  First Visit: ", Ctl(Of ComboBox)(frm, "cmbCase").Text)
+            Dim rows = Ctl(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)().ToList()
             Assert.Equal({"54.5|16.8|70", "59|18.5|92"}, rows.Select(Function(r) r.SubItems(3).Text & "|" & r.SubItems(4).Text & "|" & r.SubItems(5).Text))
             Assert.True(rows.All(Function(r) r.Checked))
         End Using
@@ -55,11 +51,11 @@ Public Class GrowthChartsTests
         swglobals.gPMPVersion = True
         Using frm As New GrowthCharting()
             frm.Show()
-            Find(Of RadioButton)(frm, "rbStature").Checked = True
+            Ctl(Of RadioButton)(frm, "rbStature").Checked = True
             Dim messages As List(Of String) = Nothing
             Using chart = Display(frm, messages)
                 Assert.Empty(messages)
-                Dim pic = Find(Of PictureBox)(chart, "picChart")
+                Dim pic = Ctl(Of PictureBox)(chart, "picChart")
                 ' The 850 x 1100 chart fitted into the 600 x 560 box.
                 Assert.Equal(New Size(433, 560), pic.Image.Size)
             End Using
@@ -76,7 +72,7 @@ Public Class GrowthChartsTests
                 Dim doc = CType(chart.GetType().GetProperty("PrintDocument1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(chart), PrintDocument)
                 Dim preview As New PreviewPrintController()
                 doc.PrintController = preview
-                TestSupport.AnswerDialogs(Sub() Find(Of Button)(chart, "pbPrint").PerformClick())
+                TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(chart, "pbPrint").PerformClick())
                 Dim pages = preview.GetPreviewPageInfo()
                 Assert.Single(pages)
                 ' The page holds the 800 x 1035 print copy at its origin, and nothing below it.
@@ -96,7 +92,7 @@ Public Class GrowthChartsTests
             Dim messages As List(Of String) = Nothing
             Assert.Null(Display(frm, messages))
             Assert.Equal({"Validation Error: 4"}, messages)
-            Find(Of Button)(frm, "pbClearSelected").PerformClick()
+            Ctl(Of Button)(frm, "pbClearSelected").PerformClick()
             Assert.Null(Display(frm, messages))
             Assert.Equal({"Validation Error: 3"}, messages)
         End Using

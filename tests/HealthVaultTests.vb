@@ -14,10 +14,9 @@ Public Class HealthVaultTests
         config.Save(configFile)
     End Sub
 
-    Private Function NewPatient(question As Object, answer As Object, email As Object) As Integer
-        Dim id As Integer = CInt(Scalar("select isnull(max(patient_id),0)+1 from patient"))
-        Exec("insert into patient (patient_id, first_name, last_name, secret_question, secret_answer, email_address) values (@p0, 'Ann', 'Lee', @p1, @p2, @p3)", id, question, answer, email)
-        swglobals.gnCurrentPatientId = id
+    Private Function NewContact(question As Object, answer As Object, email As Object) As Integer
+        Dim id As Integer = NewPatient("Ann", "Lee")
+        Exec("update patient set secret_question = @p1, secret_answer = @p2, email_address = @p3 where patient_id = @p0", id, question, answer, email)
         Return id
     End Function
 
@@ -27,23 +26,19 @@ Public Class HealthVaultTests
         Return file
     End Function
 
-    Private Function Ctl(frm As Form, name As String) As Object
-        Return frm.Controls.Find(name, True)(0)
-    End Function
-
     Private Function Submit(frm As Form) As List(Of String)
-        Return AnswerDialogs(Sub() Ctl(frm, "pbSubmit").PerformClick(), DialogResult.Yes)
+        Return AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbSubmit").PerformClick(), DialogResult.Yes)
     End Function
 
     <Fact>
     Public Sub CcrDropOffSavesContactAndOpensTimelyAccessRecord()
-        Dim id As Integer = NewPatient("First pet?", "fluffy", "ann@example.org")
+        Dim id As Integer = NewContact("First pet?", "fluffy", "ann@example.org")
         Dim file As String = NewFile()
         Dim frm As New HealthVaultConnect(file, False, Today.ToShortDateString(), True, "Time")
         frm.Show()
-        Assert.Equal("ann@example.org", Ctl(frm, "txtEmailAddress").Text)
-        Ctl(frm, "txtSecretAnswer").Text = "fluffy2"
-        Ctl(frm, "cmbOffice").SelectedIndex = 0
+        Assert.Equal("ann@example.org", Ctl(Of TextBox)(frm, "txtEmailAddress").Text)
+        Ctl(Of TextBox)(frm, "txtSecretAnswer").Text = "fluffy2"
+        Ctl(Of ComboBox)(frm, "cmbOffice").SelectedIndex = 0
 
         Dim texts As List(Of String) = Submit(frm)
 
@@ -54,34 +49,34 @@ Public Class HealthVaultTests
         Assert.Contains("answer=fluffy2", System.IO.File.ReadAllLines(Path.Combine(folder, "dropoff.txt")))
         Assert.Equal("fluffy2", Scalar("select secret_answer from patient where patient_id = @p0", id))
         Dim record As RecordCommunication = Application.OpenForms.OfType(Of RecordCommunication)().Single()
-        Assert.StartsWith("Timely Access", Ctl(record, "lblInstructions").Text)
+        Assert.StartsWith("Timely Access", Ctl(Of Control)(record, "lblInstructions").Text)
         record.Close()
         Assert.Equal(1, Scalar("select count(*) from patient_communication where patient_id = @p0 and communication_type = 'TIME'", id))
     End Sub
 
     <Fact>
     Public Sub CcdSummaryDropOffOpensClinicalSummaryRecord()
-        Dim id As Integer = NewPatient("First pet?", "fluffy", "ann@example.org")
+        Dim id As Integer = NewContact("First pet?", "fluffy", "ann@example.org")
         Dim frm As New HealthVaultConnect(NewFile(), True, Today.ToShortDateString(), True, "Summ")
         frm.Show()
-        Ctl(frm, "cmbOffice").SelectedIndex = 0
+        Ctl(Of ComboBox)(frm, "cmbOffice").SelectedIndex = 0
 
         Submit(frm)
 
         Dim record As RecordCommunication = Application.OpenForms.OfType(Of RecordCommunication)().Single()
-        Assert.StartsWith("STAGE 1: clinical Summaries", Ctl(record, "lblInstructions").Text)
+        Assert.StartsWith("STAGE 1: clinical Summaries", Ctl(Of Control)(record, "lblInstructions").Text)
         record.Close()
         Assert.Equal(1, Scalar("select count(*) from patient_communication where patient_id = @p0 and communication_type = 'SUMM'", id))
     End Sub
 
     <Fact>
     Public Sub MissingFileIsReportedByTypeAndNothingIsSent()
-        Dim id As Integer = NewPatient("First pet?", "fluffy", "ann@example.org")
+        Dim id As Integer = NewContact("First pet?", "fluffy", "ann@example.org")
         Dim missing As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml")
         For Each isCDA As Boolean In {False, True}
             Dim frm As New HealthVaultConnect(missing, isCDA, Today.ToShortDateString(), True, "Time")
             frm.Show()
-            Ctl(frm, "cmbOffice").SelectedIndex = 0
+            Ctl(Of ComboBox)(frm, "cmbOffice").SelectedIndex = 0
             Assert.Equal("No Known " & If(isCDA, "CCD", "CCR") & " records Found.", Submit(frm).Last())
             frm.Close()
         Next
@@ -91,16 +86,16 @@ Public Class HealthVaultTests
 
     <Fact>
     Public Sub EmptyOrShortFieldsAreRefused()
-        NewPatient(Nothing, Nothing, Nothing)
+        NewContact(Nothing, Nothing, Nothing)
         Dim frm As New HealthVaultConnect(NewFile(), False, Today.ToShortDateString(), True, "Time")
         frm.Show()
         Assert.Equal({"Please enter a email address for the email field."}, Submit(frm))
-        Ctl(frm, "txtEmailAddress").Text = "ann@example.org"
+        Ctl(Of TextBox)(frm, "txtEmailAddress").Text = "ann@example.org"
         Assert.Equal({"Please enter a question for the Secret Question field."}, Submit(frm))
-        Ctl(frm, "txtSecretQuestion").Text = "First pet?"
-        Ctl(frm, "txtSecretAnswer").Text = "abc"
+        Ctl(Of TextBox)(frm, "txtSecretQuestion").Text = "First pet?"
+        Ctl(Of TextBox)(frm, "txtSecretAnswer").Text = "abc"
         Assert.Equal({"Secret Answer needs to be at least 6 characters long."}, Submit(frm))
-        Ctl(frm, "txtSecretAnswer").Text = "abcdef"
+        Ctl(Of TextBox)(frm, "txtSecretAnswer").Text = "abcdef"
         Assert.Equal({"Please select the office which this this clinical information is being sent from."}, Submit(frm))
         frm.Close()
     End Sub

@@ -10,13 +10,6 @@ Public Class LabResultsTests
         TestSupport.StartDatabase()
     End Sub
 
-    Private Shared Function NewPatient() As Integer
-        Dim id As Integer = CInt(Scalar("SELECT ISNULL(MAX(patient_id), 0) + 1 FROM dbo.patient"))
-        Exec("INSERT INTO dbo.patient (patient_id, first_name, last_name) VALUES (@p0, 'Test', 'Labs')", id)
-        swglobals.gnCurrentPatientId = id
-        Return id
-    End Function
-
     ''' <summary>An imported result (patient id or Nothing for unmatched): one test, a low observation and its child, notes and a specimen.</summary>
     Private Shared Function AddImported(patientId As Object, Optional flag As String = "L") As Integer
         Dim id As Integer = CInt(Scalar("SELECT ISNULL(MAX(lab_result_id), 0) + 1 FROM dbo.patient_lab_results"))
@@ -34,27 +27,9 @@ Public Class LabResultsTests
         Return id
     End Function
 
-    Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    Private Shared Function Column(grid As C1FlexGrid, col As Object) As List(Of String)
-        Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, col))).ToList()
-    End Function
-
     Private Shared Function RowOf(grid As C1FlexGrid, col As Object, value As Object) As Integer
         Return Enumerable.Range(1, grid.Rows.Count - 1).First(Function(r) Convert.ToString(grid(r, col)) = value.ToString())
     End Function
-
-    Private Shared Sub Click(frm As Form, name As String)
-        Find(Of Button)(frm, name).PerformClick()
-        Application.DoEvents()
-    End Sub
 
     <Fact>
     Public Sub ListsThePatientsResults()
@@ -63,12 +38,12 @@ Public Class LabResultsTests
         Exec("INSERT INTO dbo.patient_lab_results (lab_result_id, patient_id, test_date, test_name, create_dt) VALUES ((SELECT MAX(lab_result_id) + 1 FROM dbo.patient_lab_results), @p0, '2024-02-01', 'Glucose', '2024-02-01')", pid)
         Dim list As New PatientPendingLabResults(pid, 2)
         list.Show()
-        Dim grid As C1FlexGrid = Find(Of C1FlexGrid)(list, "fgPendingLabs")
+        Dim grid As C1FlexGrid = Ctl(Of C1FlexGrid)(list, "fgPendingLabs")
         Assert.Equal({"Complete blood count", "Glucose"}, Column(grid, 3))
         Assert.Equal({"3/6/2024", "2/1/2024"}, Column(grid, 1))
         Assert.Equal({"3/5/2024", "2/1/2024"}, Column(grid, 2))
         Assert.False(grid.Cols(4).Visible)
-        Assert.True(Find(Of Button)(list, "btnNew").Visible)
+        Assert.True(Ctl(Of Button)(list, "btnNew").Visible)
         list.Close()
     End Sub
 
@@ -78,14 +53,14 @@ Public Class LabResultsTests
         Dim id As Integer = AddImported(Nothing, "H")
         Dim queue As New PatientPendingLabResults(0, 1)
         queue.Show()
-        Dim r As Integer = RowOf(Find(Of C1FlexGrid)(queue, "fgPendingLabs"), 0, id)
-        Assert.Equal("Ann Lee Jr", Find(Of C1FlexGrid)(queue, "fgPendingLabs")(r, 3))
-        Assert.False(Find(Of Button)(queue, "pbSelect").Visible)
+        Dim r As Integer = RowOf(Ctl(Of C1FlexGrid)(queue, "fgPendingLabs"), 0, id)
+        Assert.Equal("Ann Lee Jr", Ctl(Of C1FlexGrid)(queue, "fgPendingLabs")(r, 3))
+        Assert.False(Ctl(Of Button)(queue, "pbSelect").Visible)
         queue.Close()
 
         Dim link As New PatientPendingLabResults(pid, 3)
         link.Show()
-        Dim grid As C1FlexGrid = Find(Of C1FlexGrid)(link, "fgPendingLabs")
+        Dim grid As C1FlexGrid = Ctl(Of C1FlexGrid)(link, "fgPendingLabs")
         grid.Row = RowOf(grid, 0, id)
         Dim texts As List(Of String) = AnswerDialogs(Sub() Click(link, "pbSelect"), DialogResult.Yes)
         Assert.Equal({"Do you wish to link the selected lab result(s) to this patient."}, texts)
@@ -103,10 +78,10 @@ Public Class LabResultsTests
         Dim id As Integer = AddImported(pid)
         Dim list As New PatientPendingLabResults(pid, 2)
         list.Show()
-        Find(Of C1FlexGrid)(list, "fgPendingLabs").Row = 1
+        Ctl(Of C1FlexGrid)(list, "fgPendingLabs").Row = 1
         Click(list, "pbViewDetails")
         Dim result As PatientLabResults = Opened(Of PatientLabResults)()
-        Dim grid As C1FlexGrid = Find(Of C1FlexGrid)(result, "fgLabResults")
+        Dim grid As C1FlexGrid = Ctl(Of C1FlexGrid)(result, "fgLabResults")
         Assert.Equal({"Test Name/Report Date", "Hemoglobin", "Erythrocytes"}, Column(grid, "observation"))
         Assert.Equal({"Complete blood count / 20240305", "10.1", "4.5"}, Column(grid, "result"))
         Assert.Equal({Nothing, "718-7", "789-8"}, Column(grid, "loinc_code"))
@@ -122,20 +97,20 @@ Public Class LabResultsTests
         Dim id As Integer = AddImported(pid)
         Dim result As New PatientLabResults(id, pid)
         result.Show()
-        Find(Of C1FlexGrid)(result, "fgLabResults").Row = 2
+        Ctl(Of C1FlexGrid)(result, "fgLabResults").Row = 2
         Click(result, "pbLabDetails")
         Dim details As PatientLabResultsDetails = Opened(Of PatientLabResultsDetails)()
         Assert.Equal({"Ann", "M", "4/2/1970", "FO-9", "Acme Lab", "House", "Smith", "Repeat in 3 months."},
-                     {"txtPatFirstName", "txtPatMiddleName", "txtPatDateofBirth", "txtOrdFillerNumber", "txtPOName", "txtDirLastName", "txtOPLastName", "txtComment"}.Select(Function(n) Find(Of TextBox)(details, n).Text))
+                     {"txtPatFirstName", "txtPatMiddleName", "txtPatDateofBirth", "txtOrdFillerNumber", "txtPOName", "txtDirLastName", "txtOPLastName", "txtComment"}.Select(Function(n) Ctl(Of TextBox)(details, n).Text))
         details.Close()
         Click(result, "pbSpecimen")
         Dim specimen As PatientLabResultsSpecimen = Opened(Of PatientLabResultsSpecimen)()
-        Assert.Equal("Blood venous", Find(Of TextBox)(specimen, "txtSpecimenType").Text)
-        Assert.Equal("Good", Find(Of TextBox)(specimen, "txtCondition").Text)
+        Assert.Equal("Blood venous", Ctl(Of TextBox)(specimen, "txtSpecimenType").Text)
+        Assert.Equal("Good", Ctl(Of TextBox)(specimen, "txtCondition").Text)
         specimen.Close()
         Click(result, "pbNotes")
         Dim note As PatientLabResultsNote = Opened(Of PatientLabResultsNote)()
-        Assert.Equal("Fasting sample.", Find(Of TextBox)(note, "txtComment").Text)
+        Assert.Equal("Fasting sample.", Ctl(Of TextBox)(note, "txtComment").Text)
         note.Close()
         result.Close()
     End Sub
@@ -153,17 +128,17 @@ Public Class LabResultsTests
         For Each pair As String() In {({"txtTestName", "Hemoglobin A1c"}), ({"txtTestResultValue", "8.2"}), ({"txtTestUnitMeasure", "%"}), ({"txtNormalRange", "4.0-5.6"}),
                                      ({"txtAbnormalFlag", "H"}), ({"txtLoincCode", "4548-4"}), ({"txtFacilityName", "Clinic lab"}), ({"txtFacilityStreet", "1 Main St"}),
                                      ({"txtFacilityCity", "Springfield"}), ({"txtFacilityState", "IL"}), ({"txtFacilityZipCode", "62701"})}
-            Find(Of TextBox)(edit, pair(0)).Text = pair(1)
+            Ctl(Of TextBox)(edit, pair(0)).Text = pair(1)
         Next
-        Find(Of swComboBox)(edit, "cmbOrder").SelectedValue = orderId
-        Dim item As swComboBox = Find(Of swComboBox)(edit, "cmbLinkedItem")
+        Ctl(Of swComboBox)(edit, "cmbOrder").SelectedValue = orderId
+        Dim item As swComboBox = Ctl(Of swComboBox)(edit, "cmbLinkedItem")
         Assert.Equal({"Hemoglobin A1c"}, item.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
         item.SelectedIndex = 0
         Assert.Empty(AnswerDialogs(Sub() Click(edit, "swButtonSave")))
         Dim id As Integer = CInt(Scalar("SELECT lab_result_id FROM dbo.patient_lab_results WHERE patient_id = @p0", pid))
         Assert.Equal("Y|3|" & orderId, Scalar("SELECT numeric_result + '|' + CAST(order_id AS varchar(10)) + '|' + CAST(patient_order_id AS varchar(10)) FROM dbo.patient_lab_results WHERE lab_result_id = @p0", id))
         Assert.Equal(Today, Scalar("SELECT test_date FROM dbo.patient_lab_results WHERE lab_result_id = @p0", id))
-        Dim grid As C1FlexGrid = Find(Of C1FlexGrid)(list, "fgPendingLabs")
+        Dim grid As C1FlexGrid = Ctl(Of C1FlexGrid)(list, "fgPendingLabs")
         Assert.Equal({"Hemoglobin A1c"}, Column(grid, 3))
         Assert.Equal({Today.ToShortDateString}, Column(grid, 1))
         Opened(Of swClinicalDecisions.ClinicalDecisionsViewer)().Close()
@@ -171,8 +146,8 @@ Public Class LabResultsTests
         grid.Row = 1
         Click(list, "btnEdit")
         edit = Opened(Of PatientLabResultsEdit)()
-        Assert.Equal("Hemoglobin A1c", Find(Of swComboBox)(edit, "cmbLinkedItem").Text)
-        Find(Of TextBox)(edit, "txtTestResultValue").Text = "positive"
+        Assert.Equal("Hemoglobin A1c", Ctl(Of swComboBox)(edit, "cmbLinkedItem").Text)
+        Ctl(Of TextBox)(edit, "txtTestResultValue").Text = "positive"
         Assert.Empty(AnswerDialogs(Sub() Click(edit, "swButtonSave")))
         Assert.Equal("positive|N", Scalar("SELECT test_result_value + '|' + numeric_result FROM dbo.patient_lab_results WHERE lab_result_id = @p0", id))
         For Each f As Form In Application.OpenForms.OfType(Of swClinicalDecisions.ClinicalDecisionsViewer)().ToList()
@@ -186,14 +161,14 @@ Public Class LabResultsTests
         Dim pid As Integer = NewPatient()
         Dim result As New PatientLabResults(AddImported(pid), pid)
         result.Show()
-        Dim grid As C1FlexGrid = Find(Of C1FlexGrid)(result, "fgLabResults")
+        Dim grid As C1FlexGrid = Ctl(Of C1FlexGrid)(result, "fgLabResults")
         grid.Row = 2
         ' The mouse over the info column (column 0), then a click.
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         GetType(Control).GetMethod("OnMouseMove", flags).Invoke(grid, {New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0)})
         GetType(Control).GetMethod("OnClick", flags).Invoke(grid, {EventArgs.Empty})
         Dim page As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Text = "MedlinePlus")
-        Dim text As String = Find(Of Control)(page, "wB").Text
+        Dim text As String = Ctl(Of Control)(page, "wB").Text
         Assert.Contains("2.16.840.1.113883.6.1", text)
         Assert.Contains("718-7", text)
         page.Close()

@@ -9,17 +9,6 @@ Public Class NoGridScreensTests
         TestSupport.StartDatabase()
     End Sub
 
-    ''' <summary>A new patient id, made current as the start does.</summary>
-    Private Function NewPatient() As Integer
-        Dim pid As Integer = CInt(Scalar("SELECT ISNULL(MAX(patient_id), 0) + 1 FROM (SELECT patient_id FROM dbo.patient_medication_allergy UNION ALL SELECT patient_id FROM dbo.patient_transition_of_care UNION ALL SELECT patient_id FROM dbo.patient_communication UNION ALL SELECT patient_id FROM dbo.cases UNION ALL SELECT patient_id FROM dbo.visits) x"))
-        swglobals.gnCurrentPatientId = pid
-        Return pid
-    End Function
-
-    Private Shared Sub Pick(ByVal cmb As ComboBox, ByVal text As String)
-        cmb.SelectedIndex = cmb.FindStringExact(text)
-    End Sub
-
     <Fact>
     Public Sub AllergyAddedThenMadeInactive()
         Dim pid As Integer = NewPatient()

@@ -10,13 +10,6 @@ Public Class OrthoticsTests
         TestSupport.StartDatabase()
     End Sub
 
-    Private Shared Function NewPatient() As Integer
-        Dim pid As Integer = CInt(TestSupport.Scalar("select isnull(max(patient_id), 0) + 1 from patient"))
-        TestSupport.Exec("insert into patient (patient_id, first_name, last_name) values (@p0, 'Olga', 'Footman')", pid)
-        swglobals.gnCurrentPatientId = pid
-        Return pid
-    End Function
-
     ''' <summary>An order of type 1 by provider 1 at office 1, with two findings and the diagnosis codes given.</summary>
     Private Shared Function AddOrder(pid As Integer, description As String, examDt As Date, ParamArray diagnosticIds() As Integer) As Integer
         Dim id As Integer = CInt(TestSupport.Scalar("select isnull(max(orthotic_id), 0) + 1 from patient_orthotics"))
@@ -40,18 +33,6 @@ Public Class OrthoticsTests
         End Using
     End Function
 
-    Private Shared Function Find(Of T As Control)(frm As Form, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function Cells(grid As C1FlexGrid, col As Integer) As List(Of String)
-        Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, col))).ToList()
-    End Function
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
     ''' <summary>A mouse click on a cell, as the grid sees it (MouseRow/MouseCol, then Click).</summary>
     Private Shared Sub ClickCell(grid As C1FlexGrid, r As Integer, c As Integer)
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -62,8 +43,8 @@ Public Class OrthoticsTests
     End Sub
 
     Private Shared Function PrintedText(list As PatientOrthotics, button As String) As String
-        Find(Of C1FlexGrid)(list, "fgOrthotics").Row = 1
-        Find(Of Button)(list, button).PerformClick()
+        Ctl(Of C1FlexGrid)(list, "fgOrthotics").Row = 1
+        Ctl(Of Button)(list, button).PerformClick()
         Dim viewer As Form = Opened(Of SchedulerShared.ReportViewer)()
         Dim text As String = viewer.Controls("txtReport").Text
         viewer.Close()
@@ -72,48 +53,48 @@ Public Class OrthoticsTests
 
     <Fact>
     Public Sub ListShowsOrdersNewestExamFirst()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatient("Olga", "Footman")
         AddOrder(pid, "Older pair", #1/5/2023#)
         AddOrder(pid, "Newer pair", #2/5/2024#)
         Using list As New PatientOrthotics()
             list.Show()
-            Dim grid = Find(Of C1FlexGrid)(list, "fgOrthotics")
-            Assert.Equal({"Newer pair", "Older pair"}, Cells(grid, 1))
-            Assert.Equal({#2/5/2024#.ToShortDateString, #1/5/2023#.ToShortDateString}, Cells(grid, 2))
+            Dim grid = Ctl(Of C1FlexGrid)(list, "fgOrthotics")
+            Assert.Equal({"Newer pair", "Older pair"}, Column(grid, 1))
+            Assert.Equal({#2/5/2024#.ToShortDateString, #1/5/2023#.ToShortDateString}, Column(grid, 2))
         End Using
     End Sub
 
     <Fact>
     Public Sub NewOrderSavesFindingsCodesPriceAndPrognosis()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatient("Olga", "Footman")
         Using list As New PatientOrthotics()
             list.Show()
-            Find(Of Button)(list, "pbNew").PerformClick()
+            Ctl(Of Button)(list, "pbNew").PerformClick()
             Dim edit = Opened(Of PatientOrthoticsEdit)()
             Assert.Equal("Add New Orthotic Order", edit.Text)
-            Find(Of swComboBox)(edit, "cmbOrthoticType").SelectedValue = 2
-            Find(Of TextBox)(edit, "txtDescription").Text = "Dress insoles"
-            Find(Of swComboBox)(edit, "cmbProvider").SelectedValue = 2
-            Find(Of swComboBox)(edit, "cmbOffice").SelectedValue = 1
-            Dim tabs = Find(Of TabControl)(edit, "TabControl1")
+            Ctl(Of swComboBox)(edit, "cmbOrthoticType").SelectedValue = 2
+            Ctl(Of TextBox)(edit, "txtDescription").Text = "Dress insoles"
+            Ctl(Of swComboBox)(edit, "cmbProvider").SelectedValue = 2
+            Ctl(Of swComboBox)(edit, "cmbOffice").SelectedValue = 1
+            Dim tabs = Ctl(Of TabControl)(edit, "TabControl1")
             tabs.SelectedIndex = 1
-            Find(Of swComboBox)(edit, "cmbFootRotL").SelectedValue = "External (out-toeing)"
+            Ctl(Of swComboBox)(edit, "cmbFootRotL").SelectedValue = "External (out-toeing)"
             tabs.SelectedIndex = 2
-            Find(Of CheckBox)(edit, "SwCheckBox15").Checked = True
-            Find(Of TextBox)(edit, "SwTextBox1").Text = "2 cm"
+            Ctl(Of CheckBox)(edit, "SwCheckBox15").Checked = True
+            Ctl(Of TextBox)(edit, "SwTextBox1").Text = "2 cm"
             tabs.SelectedIndex = 3
-            Find(Of swComboBox)(edit, "cmbAdductLeft").SelectedValue = "Hypermobile"
+            Ctl(Of swComboBox)(edit, "cmbAdductLeft").SelectedValue = "Hypermobile"
             tabs.SelectedIndex = 4
-            Find(Of swComboBox)(edit, "cmbCategories").SelectedIndex = 1
-            Dim available = Find(Of C1FlexGrid)(edit, "fgAvailableCodes")
-            Assert.Equal({"M25.571", "M72.2", "M21.41"}, Cells(available, 2))
+            Ctl(Of swComboBox)(edit, "cmbCategories").SelectedIndex = 1
+            Dim available = Ctl(Of C1FlexGrid)(edit, "fgAvailableCodes")
+            Assert.Equal({"M25.571", "M72.2", "M21.41"}, Column(available, 2))
             ClickCell(available, 2, 1)
             tabs.SelectedIndex = 5
-            Find(Of TextBox)(edit, "SwTextBox5").Text = "95"
-            Find(Of swComboBox)(edit, "cmbPaidInFull").SelectedValue = "Yes"
-            Find(Of swComboBox)(edit, "cmbPrognosisType").SelectedValue = "Good"
-            Find(Of TextBox)(edit, "SwTextBox3").Text = "Wear daily"
-            Find(Of Button)(edit, "swButtonSave").PerformClick()
+            Ctl(Of TextBox)(edit, "SwTextBox5").Text = "95"
+            Ctl(Of swComboBox)(edit, "cmbPaidInFull").SelectedValue = "Yes"
+            Ctl(Of swComboBox)(edit, "cmbPrognosisType").SelectedValue = "Good"
+            Ctl(Of TextBox)(edit, "SwTextBox3").Text = "Wear daily"
+            Ctl(Of Button)(edit, "swButtonSave").PerformClick()
 
             Dim saved As DataRow = Row("select * from patient_orthotics where patient_id = @p0", pid)
             Assert.Equal({"Dress insoles", "2", "2", "1"}, {saved("description"), saved("orthotic_type_id"), saved("provider_id"), saved("office_id")}.Select(Function(v) v.ToString()))
@@ -121,42 +102,42 @@ Public Class OrthoticsTests
             Assert.Equal({"95", "Yes", "Good", "Wear daily"}, {saved("exam_price"), saved("paid_in_full"), saved("prognosis"), saved("misc_note")}.Select(Function(v) v.ToString()))
             Assert.Equal(Today, CDate(saved("exam_dt")).Date)
             Assert.Equal(4, CInt(TestSupport.Scalar("select diagnostic_id from patient_orthotics_diagnosis where patient_id = @p0 and sequence_no = 1", pid)))
-            Assert.Equal({"Dress insoles"}, Cells(Find(Of C1FlexGrid)(list, "fgOrthotics"), 1))
+            Assert.Equal({"Dress insoles"}, Column(Ctl(Of C1FlexGrid)(list, "fgOrthotics"), 1))
         End Using
     End Sub
 
     <Fact>
     Public Sub EditChangesTheOrderAndRemovesACode()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatient("Olga", "Footman")
         Dim id As Integer = AddOrder(pid, "Running insoles", #3/1/2024#, 4, 5)
         Using list As New PatientOrthotics()
             list.Show()
-            Find(Of C1FlexGrid)(list, "fgOrthotics").Row = 1
-            Find(Of Button)(list, "pbEdit").PerformClick()
+            Ctl(Of C1FlexGrid)(list, "fgOrthotics").Row = 1
+            Ctl(Of Button)(list, "pbEdit").PerformClick()
             Dim edit = Opened(Of PatientOrthoticsEdit)()
             Assert.Equal("Edit Existing Orthotic Order", edit.Text)
-            Assert.Equal("Running insoles", Find(Of TextBox)(edit, "txtDescription").Text)
-            Assert.Equal("Good", Find(Of swComboBox)(edit, "cmbPrognosisType").Text)
-            Dim selected = Find(Of C1FlexGrid)(edit, "fgSelectedCodes")
-            Assert.Equal({"M21.41", "M72.2"}, Cells(selected, 2))
+            Assert.Equal("Running insoles", Ctl(Of TextBox)(edit, "txtDescription").Text)
+            Assert.Equal("Good", Ctl(Of swComboBox)(edit, "cmbPrognosisType").Text)
+            Dim selected = Ctl(Of C1FlexGrid)(edit, "fgSelectedCodes")
+            Assert.Equal({"M21.41", "M72.2"}, Column(selected, 2))
             ClickCell(selected, 1, 1)
-            Assert.Equal({"M72.2"}, Cells(selected, 2))
-            Find(Of TextBox)(edit, "txtDescription").Text = "Running insoles, pair 2"
-            Find(Of swComboBox)(edit, "cmbHeelL").SelectedValue = "Medial"
-            Find(Of swComboBox)(edit, "cmbPrognosisType").SelectedValue = "Fair"
-            Find(Of Button)(edit, "swButtonSave").PerformClick()
+            Assert.Equal({"M72.2"}, Column(selected, 2))
+            Ctl(Of TextBox)(edit, "txtDescription").Text = "Running insoles, pair 2"
+            Ctl(Of swComboBox)(edit, "cmbHeelL").SelectedValue = "Medial"
+            Ctl(Of swComboBox)(edit, "cmbPrognosisType").SelectedValue = "Fair"
+            Ctl(Of Button)(edit, "swButtonSave").PerformClick()
 
             Dim saved As DataRow = Row("select * from patient_orthotics where orthotic_id = @p0", id)
             Assert.Equal({"Running insoles, pair 2", "Medial", "Fair"}, {saved("description"), saved("heel_pattern_l"), saved("prognosis")}.Select(Function(v) v.ToString()))
             Assert.Equal(1, CInt(TestSupport.Scalar("select count(*) from patient_orthotics_diagnosis where orthotic_id = @p0", id)))
             Assert.Equal(4, CInt(TestSupport.Scalar("select diagnostic_id from patient_orthotics_diagnosis where orthotic_id = @p0 and sequence_no = 1", id)))
-            Assert.Equal({"Running insoles, pair 2"}, Cells(Find(Of C1FlexGrid)(list, "fgOrthotics"), 1))
+            Assert.Equal({"Running insoles, pair 2"}, Column(Ctl(Of C1FlexGrid)(list, "fgOrthotics"), 1))
         End Using
     End Sub
 
     <Fact>
     Public Sub PrintOrderShowsTheOrderAndItsCodes()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatient("Olga", "Footman")
         AddOrder(pid, "Running insoles", #3/1/2024#, 4)
         Using list As New PatientOrthotics()
             list.Show()
@@ -170,7 +151,7 @@ Public Class OrthoticsTests
 
     <Fact>
     Public Sub PrintExamAddsTheFindings()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatient("Olga", "Footman")
         AddOrder(pid, "Running insoles", #3/1/2024#, 4)
         Using list As New PatientOrthotics()
             list.Show()
@@ -183,13 +164,13 @@ Public Class OrthoticsTests
 
     <Fact>
     Public Sub NothingSelectedAsksForARow()
-        NewPatient()
+        NewPatient("Olga", "Footman")
         Using list As New PatientOrthotics()
             list.Show()
             Dim texts = TestSupport.AnswerDialogs(Sub()
-                                                      Find(Of Button)(list, "pbEdit").PerformClick()
-                                                      Find(Of Button)(list, "pbPrint").PerformClick()
-                                                      Find(Of Button)(list, "pbPrintExam").PerformClick()
+                                                      Ctl(Of Button)(list, "pbEdit").PerformClick()
+                                                      Ctl(Of Button)(list, "pbPrint").PerformClick()
+                                                      Ctl(Of Button)(list, "pbPrintExam").PerformClick()
                                                   End Sub)
             Assert.Equal({"Please choose a row before pressing Edit", "Please choose a row before pressing Print", "Please choose a row before pressing Print"}, texts)
             Assert.Empty(Application.OpenForms.OfType(Of PatientOrthoticsEdit)())
@@ -198,10 +179,10 @@ Public Class OrthoticsTests
 
     <Fact>
     Public Sub SaveWithoutTypeProviderOrDescriptionIsRefused()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatient("Olga", "Footman")
         Using edit As New PatientOrthoticsEdit(pid, 0)
             edit.Show()
-            Dim texts = TestSupport.AnswerDialogs(Sub() Find(Of Button)(edit, "swButtonSave").PerformClick())
+            Dim texts = TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(edit, "swButtonSave").PerformClick())
             Assert.Equal({"Please enter a value for the Type field." & vbCrLf & "Please enter a value for the Provider field." & vbCrLf & "Please enter a value for the Description field."}, texts)
             Assert.Equal(0, CInt(TestSupport.Scalar("select count(*) from patient_orthotics where patient_id = @p0", pid)))
             Assert.False(edit.IsDisposed)
@@ -210,19 +191,19 @@ Public Class OrthoticsTests
 
     <Fact>
     Public Sub CodeListKeepsToIcd10AndAddsACodeOnce()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatient("Olga", "Footman")
         Using edit As New PatientOrthoticsEdit(pid, 0)
             edit.Show()
-            Dim available = Find(Of C1FlexGrid)(edit, "fgAvailableCodes")
-            Dim codes = Cells(available, 2)
+            Dim available = Ctl(Of C1FlexGrid)(edit, "fgAvailableCodes")
+            Dim codes = Column(available, 2)
             Assert.Contains("M54.5", codes)
             Assert.DoesNotContain("724.2", codes)
-            Dim selected = Find(Of C1FlexGrid)(edit, "fgSelectedCodes")
+            Dim selected = Ctl(Of C1FlexGrid)(edit, "fgSelectedCodes")
             ClickCell(available, 1, 2)
-            Assert.Empty(Cells(selected, 2))
+            Assert.Empty(Column(selected, 2))
             ClickCell(available, 1, 1)
             ClickCell(available, 1, 1)
-            Assert.Equal({codes(0)}, Cells(selected, 2))
+            Assert.Equal({codes(0)}, Column(selected, 2))
         End Using
     End Sub
 

@@ -26,11 +26,10 @@ Public Class RcopiaTests
         swglobals.gDrFirstEnabled = False
     End Sub
 
-    Private Shared Function NewPatient(Optional complete As Boolean = True) As Integer
-        Dim id As Integer = CInt(Scalar("SELECT ISNULL(MAX(patient_id), 0) + 1 FROM dbo.patient"))
-        Exec("INSERT INTO dbo.patient (patient_id, first_name, last_name) VALUES (@p0, 'Rose', 'Rcopia')", id)
+    ''' <summary>A patient with (or without) the demographics Rcopia asks for.</summary>
+    Private Shared Function NewRcopiaPatient(Optional complete As Boolean = True) As Integer
+        Dim id As Integer = NewPatient("Rose", "Rcopia")
         If complete Then Exec("UPDATE dbo.patient SET sex = 'F', date_of_birth = '1970-04-01', address_1 = '1 Main St', city = 'Springfield', state = 'IL', zip = '62701', mobile_phone_1 = '555-0100' WHERE patient_id = @p0", id)
-        swglobals.gnCurrentPatientId = id
         Return id
     End Function
 
@@ -51,7 +50,7 @@ Public Class RcopiaTests
 
     <Fact>
     Public Sub ProviderPickerSetsRcopiaUser()
-        NewPatient()
+        NewRcopiaPatient()
         Dim frm As New ActiveMedication()
         frm.Show()
         Assert.Equal(-1, Ctl(Of ComboBox)(frm, "cmbProvider").SelectedIndex)
@@ -62,7 +61,7 @@ Public Class RcopiaTests
 
     <Fact>
     Public Sub SendsPatientAndProblemList()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewRcopiaPatient()
         Exec("UPDATE dbo.patient SET update_diagnosis = 'Y' WHERE patient_id = @p0", pid)
         Dim visitId As Integer = CInt(Scalar("SELECT ISNULL(MAX(visit_id), 0) + 1 FROM dbo.visits"))
         Exec("INSERT INTO dbo.visits (visit_id, patient_id, visit_date) VALUES (@p0, @p1, '2024-05-02')", visitId, pid)
@@ -77,7 +76,7 @@ Public Class RcopiaTests
 
     <Fact>
     Public Sub OpensSignOnPage()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewRcopiaPatient()
         Dim page As String = Nothing
         Dim frm As New ActiveMedication()
         Manage(frm, Sub(dlg) page = dlg.Controls.OfType(Of TextBox)().Single().Text)
@@ -89,7 +88,7 @@ Public Class RcopiaTests
 
     <Fact>
     Public Sub PullsAllergiesMedicationsAndPrescriptionsOnClose()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewRcopiaPatient()
         Exec("INSERT INTO dbo.patient_medication_allergy (medication_allergy_id, patient_id, medication, reaction, status) VALUES ((SELECT ISNULL(MAX(medication_allergy_id), 0) + 1 FROM dbo.patient_medication_allergy), @p0, 'nkda', '', 'Active')", pid)
         Dim p As String = "<Patient><ExternalID>" & pid & "</ExternalID></Patient>"
         Send("send_allergy", "<AllergyList><Allergy>" & p & "<Allergen><Name>Penicillin</Name><Drug><NDCID>0001,0002</NDCID></Drug></Allergen><Reaction><Description>Hives</Description></Reaction><Status><Active/></Status><OnsetDate>03/01/2020</OnsetDate></Allergy></AllergyList>")
@@ -113,7 +112,7 @@ Public Class RcopiaTests
 
     <Fact>
     Public Sub PrescriptionListRefreshesAfterManage()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewRcopiaPatient()
         Send("send_prescription", "<PrescriptionList><Prescription><Patient><ExternalID>" & pid & "</ExternalID></Patient><CompletionAction>Sent</CompletionAction><Sig><Drug><BrandName>Naproxen 500 MG</BrandName></Drug></Sig></Prescription></PrescriptionList>")
         Dim frm As New ActivePrescription()
         Manage(frm)
@@ -126,7 +125,7 @@ Public Class RcopiaTests
 
     <Fact>
     Public Sub ManageNeedsProvider()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewRcopiaPatient()
         Dim frm As New ActiveMedication()
         Assert.Equal({"Please select a provider to continue"}, Manage(frm, pick:=False))
         Assert.Null(Scalar("SELECT rcopia_id FROM dbo.patient WHERE patient_id = @p0", pid))
@@ -135,7 +134,7 @@ Public Class RcopiaTests
 
     <Fact>
     Public Sub MissingDemographicsAreNamedAndNothingIsSent()
-        Dim pid As Integer = NewPatient(complete:=False)
+        Dim pid As Integer = NewRcopiaPatient(complete:=False)
         Dim frm As New ActiveMedication()
         Dim texts As List(Of String) = Manage(frm)
         Assert.Equal("Missing Info: The current patient is missing the following demographic information: " & vbCrLf & "Sex" & vbCrLf & "Date of Birth" & vbCrLf &

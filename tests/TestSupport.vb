@@ -97,8 +97,46 @@ Public Module TestSupport
     End Function
 
     ''' <summary>A control of a form by its name (the Designer's controls are Friend, so tests reach them this way).</summary>
-    Public Function Ctl(Of T As Control)(frm As Form, name As String) As T
-        Return CType(frm.Controls.Find(name, True).Single(), T)
+    Public Function Ctl(Of T As Control)(parent As Control, name As String) As T
+        Return CType(parent.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>Clicks the button and lets the window handle what the click posted.</summary>
+    Public Sub Click(frm As Form, name As String)
+        Ctl(Of Button)(frm, name).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The last open window of the type.</summary>
+    Public Function Opened(Of T As Form)() As T
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>The texts of a grid column (by index or name) in the rows shown, header left out.</summary>
+    Public Function Column(grid As C1.Win.C1FlexGrid.C1FlexGrid, col As Object) As List(Of String)
+        Return Enumerable.Range(1, grid.Rows.Count - 1).Where(Function(r) grid.Rows(r).Visible).Select(Function(r) CStr(grid(r, col))).ToList()
+    End Function
+
+    Public Sub Pick(combo As ComboBox, text As String)
+        combo.SelectedIndex = combo.FindStringExact(text)
+    End Sub
+
+    ''' <summary>A new patient row, its id used by no patient, case or visit yet, made current as the start does.</summary>
+    Public Function NewPatient(Optional firstName As String = "Test", Optional lastName As String = "Patient") As Integer
+        Dim id As Integer = CInt(Scalar("SELECT ISNULL(MAX(patient_id), 0) + 1 FROM (SELECT patient_id FROM dbo.patient UNION ALL SELECT patient_id FROM dbo.cases UNION ALL SELECT patient_id FROM dbo.visits) x"))
+        Exec("INSERT INTO dbo.patient (patient_id, first_name, last_name) VALUES (@p0, @p1, @p2)", id, firstName, lastName)
+        swglobals.gnCurrentPatientId = id
+        Return id
+    End Function
+
+    ''' <summary>Clicks the button that opens the SNOMED look-up and picks the first concept found for the words.</summary>
+    Public Function PickConcept(frm As Form, button As String, words As String) As List(Of String)
+        Return AnswerDialogs(Sub() Ctl(Of Button)(frm, button).PerformClick(), DialogResult.OK,
+                             Sub(dlg)
+                                 Ctl(Of TextBox)(dlg, "txtSearch").Text = words
+                                 Ctl(Of Button)(dlg, "pbSearch").PerformClick()
+                             End Sub)
     End Function
 
 End Module

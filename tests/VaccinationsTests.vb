@@ -4,16 +4,9 @@ Imports melralin.solutions.globals
 
 Public Class VaccinationsTests
 
-    Private Shared nextPatient As Integer = 7700
-
     Public Sub New()
         TestSupport.StartDatabase()
     End Sub
-
-    Private Shared Function NewPatient() As Integer
-        nextPatient += 1
-        Return nextPatient
-    End Function
 
     ''' <summary>A vaccination row as the edit form would leave it (Tdap, IM, left deltoid, office 1).</summary>
     Private Shared Function AddVaccination(patientId As Integer, status As String) As Integer
@@ -23,39 +16,27 @@ Public Class VaccinationsTests
         Return id
     End Function
 
-    Private Shared Function C(Of T As Control)(frm As Control, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function OpenEdit() As Form
-        Return Application.OpenForms.Cast(Of Form)().Last(Function(f) TypeOf f Is PatientVaccinationsEdit)
-    End Function
-
     Private Shared Sub Raise(ctrl As Control, method As String, e As EventArgs)
         ctrl.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, {e})
     End Sub
 
-    Private Shared Sub Pick(combo As ComboBox, text As String)
-        combo.SelectedIndex = combo.FindStringExact(text)
-    End Sub
-
     ''' <summary>Fills what a save needs: vaccination, route, site, office and completion status.</summary>
     Private Shared Sub FillRequired(frm As Form, status As String)
-        Pick(C(Of ComboBox)(frm, "cmbVaccinations"), "Tdap")
-        Pick(C(Of ComboBox)(frm, "cmbRoute"), "Intramuscular")
-        Pick(C(Of ComboBox)(frm, "cmbSite"), "Left deltoid")
+        Pick(Ctl(Of ComboBox)(frm, "cmbVaccinations"), "Tdap")
+        Pick(Ctl(Of ComboBox)(frm, "cmbRoute"), "Intramuscular")
+        Pick(Ctl(Of ComboBox)(frm, "cmbSite"), "Left deltoid")
         ShowPage(frm, 1)
-        Pick(C(Of ComboBox)(frm, "cmbOffice"), "Main Street Office")
-        Pick(C(Of ComboBox)(frm, "cmbCompletionStatus"), status)
+        Pick(Ctl(Of ComboBox)(frm, "cmbOffice"), "Main Street Office")
+        Pick(Ctl(Of ComboBox)(frm, "cmbCompletionStatus"), status)
     End Sub
 
     ''' <summary>Brings a tab page to the front, as the user does before using its fields.</summary>
     Private Shared Sub ShowPage(frm As Form, index As Integer)
-        C(Of TabControl)(frm, "TabControl1").SelectedIndex = index
+        Ctl(Of TabControl)(frm, "TabControl1").SelectedIndex = index
     End Sub
 
     Private Shared Function Save(frm As Form) As List(Of String)
-        Return AnswerDialogs(Sub() C(Of Button)(frm, "swButtonSave").PerformClick())
+        Return AnswerDialogs(Sub() Ctl(Of Button)(frm, "swButtonSave").PerformClick())
     End Function
 
     ''' <summary>Types text into a grid cell as the user does: F2, the editor, Enter.</summary>
@@ -74,7 +55,7 @@ Public Class VaccinationsTests
         AddVaccination(pid + 1000, "Complete")
         Dim list As New PatientVaccinations(pid)
         list.Show()
-        Dim grid = C(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations")
+        Dim grid = Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations")
         Assert.Equal(2, grid.Rows.Count)
         Assert.Equal("Tdap", grid(1, 2))
         Assert.Equal("IM", grid(1, 5))
@@ -88,19 +69,19 @@ Public Class VaccinationsTests
         Dim pid As Integer = NewPatient()
         Dim list As New PatientVaccinations(pid)
         list.Show()
-        C(Of Button)(list, "pbNew").PerformClick()
-        Dim frm As Form = OpenEdit()
+        Ctl(Of Button)(list, "pbNew").PerformClick()
+        Dim frm As Form = Opened(Of PatientVaccinationsEdit)()
         Assert.Equal("Add New Vaccination", frm.Text)
         FillRequired(frm, "Complete")
-        C(Of TextBox)(frm, "txtAmount").Text = "0.5"
-        C(Of TextBox)(frm, "txtLot").Text = "A17"
+        Ctl(Of TextBox)(frm, "txtAmount").Text = "0.5"
+        Ctl(Of TextBox)(frm, "txtLot").Text = "A17"
         Assert.Empty(Save(frm))
 
         Assert.Equal("IM", Scalar("SELECT injection_route FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid))
         Assert.Equal("LD", Scalar("SELECT injection_site FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid))
         Assert.Equal("A17|0.5|millileters|1|Complete", Scalar("SELECT vaccination_lot + '|' + injection_amount + '|' + injection_units + '|' + CAST(office_id AS varchar(10)) + '|' + completion_status FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid))
         Assert.Equal(Today, CDate(Scalar("SELECT start_dt FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid)).Date)
-        Dim grid = C(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations")
+        Dim grid = Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations")
         Assert.Equal(2, grid.Rows.Count)
         Assert.Equal("Tdap", grid(1, 2))
         list.Close()
@@ -112,16 +93,16 @@ Public Class VaccinationsTests
         Dim vid As Integer = AddVaccination(pid, "Complete")
         Dim list As New PatientVaccinations(pid)
         list.Show()
-        C(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations").Row = 1
-        C(Of Button)(list, "pbEdit").PerformClick()
-        Dim frm As Form = OpenEdit()
+        Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations").Row = 1
+        Ctl(Of Button)(list, "pbEdit").PerformClick()
+        Dim frm As Form = Opened(Of PatientVaccinationsEdit)()
         Assert.Equal("Edit Existing Vaccination", frm.Text)
-        Assert.Equal("LOT7", C(Of TextBox)(frm, "txtLot").Text)
-        C(Of TextBox)(frm, "txtAmount").Text = "1.0"
+        Assert.Equal("LOT7", Ctl(Of TextBox)(frm, "txtLot").Text)
+        Ctl(Of TextBox)(frm, "txtAmount").Text = "1.0"
         Assert.Empty(Save(frm))
 
         Assert.Equal("1.0", Scalar("SELECT injection_amount FROM dbo.patient_vaccinations WHERE vaccination_id = @p0", vid))
-        Assert.Equal("1.0", C(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations")(1, 3))
+        Assert.Equal("1.0", Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations")(1, 3))
         list.Close()
     End Sub
 
@@ -132,11 +113,11 @@ Public Class VaccinationsTests
         Dim frm As New PatientVaccinationsEdit(pid, 0)
         frm.Show()
         FillRequired(frm, "Complete")
-        Dim vaccine = C(Of ComboBox)(frm, "cmbVaccinations")
+        Dim vaccine = Ctl(Of ComboBox)(frm, "cmbVaccinations")
         Raise(vaccine, "OnClick", EventArgs.Empty)
         Pick(vaccine, "Influenza, injectable, quadrivalent")
         ShowPage(frm, 2)
-        Dim grid = C(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgPublicationPresented")
+        Dim grid = Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgPublicationPresented")
         Assert.Equal(2, grid.Rows.Count)
         Assert.Equal("Influenza", grid(1, "description_cvx"))
         EditCell(grid, 1, "description", "253088698300012711150815")
@@ -150,11 +131,11 @@ Public Class VaccinationsTests
 
         frm = New PatientVaccinationsEdit(pid, CInt(vid))
         frm.Show()
-        grid = C(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgPublicationPresented")
+        grid = Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgPublicationPresented")
         Assert.Equal(2, grid.Rows.Count)
         ShowPage(frm, 2)
         grid.Row = 1
-        C(Of Button)(frm, "btnRemovePublication").PerformClick()
+        Ctl(Of Button)(frm, "btnRemovePublication").PerformClick()
         Assert.Equal(1, grid.Rows.Count)
         Assert.Equal(0, Scalar("SELECT COUNT(*) FROM dbo.publication_presented WHERE vaccination_id = @p0", vid))
         frm.Close()
@@ -167,21 +148,21 @@ Public Class VaccinationsTests
         Dim vid As Integer = AddVaccination(pid, "Mistake")
         Dim frm As New PatientVaccinationsEdit(pid, vid)
         frm.Show()
-        Assert.Equal(Drawing.Color.Red, C(Of Label)(frm, "lblLot").ForeColor)
+        Assert.Equal(Drawing.Color.Red, Ctl(Of Label)(frm, "lblLot").ForeColor)
 
-        C(Of TextBox)(frm, "txtLot").Select(0, 3)
-        Dim mark = C(Of Button)(frm, "btnMark")
+        Ctl(Of TextBox)(frm, "txtLot").Select(0, 3)
+        Dim mark = Ctl(Of Button)(frm, "btnMark")
         Raise(mark, "OnMouseEnter", EventArgs.Empty)
         Dim asked = AnswerDialogs(Sub() mark.PerformClick(), DialogResult.Yes)
         Assert.Equal({"Mark LOT as error?"}, asked)
-        Assert.Equal("LOT7", C(Of TextBox)(frm, "txtLot").Text)
+        Assert.Equal("LOT7", Ctl(Of TextBox)(frm, "txtLot").Text)
         Assert.Empty(Save(frm))
         Assert.Equal("LOT|Lot:", Scalar("SELECT word + '|' + field_name FROM dbo.mark_error_vaccination WHERE vaccination_id = @p0", vid))
 
         frm = New PatientVaccinationsEdit(pid, vid)
         frm.Show()
-        Assert.Equal("LOT", C(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgErrors")(1, "word"))
-        Assert.Equal({"Highlight the word you wish to mark as error."}, AnswerDialogs(Sub() C(Of Button)(frm, "btnMark").PerformClick()))
+        Assert.Equal("LOT", Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(frm, "fgErrors")(1, "word"))
+        Assert.Equal({"Highlight the word you wish to mark as error."}, AnswerDialogs(Sub() Ctl(Of Button)(frm, "btnMark").PerformClick()))
         frm.Close()
     End Sub
 
@@ -190,12 +171,12 @@ Public Class VaccinationsTests
         Dim pid As Integer = NewPatient()
         Dim frm As New PatientVaccinationsEdit(pid, 0)
         frm.Show()
-        Dim start = C(Of TextBox)(frm, "dtpStart")
-        C(Of Button)(frm, "SwButtonGeneric4").PerformClick()
+        Dim start = Ctl(Of TextBox)(frm, "dtpStart")
+        Ctl(Of Button)(frm, "SwButtonGeneric4").PerformClick()
         Assert.True(start.ReadOnly)
-        C(Of Button)(frm, "SwButtonGeneric4").PerformClick()
+        Ctl(Of Button)(frm, "SwButtonGeneric4").PerformClick()
         Assert.False(start.ReadOnly)
-        C(Of Button)(frm, "SwButtonGeneric11").PerformClick()
+        Ctl(Of Button)(frm, "SwButtonGeneric11").PerformClick()
         Assert.Equal("", start.Text)
         FillRequired(frm, "Complete")
         Assert.Empty(Save(frm))
@@ -214,11 +195,11 @@ Public Class VaccinationsTests
         Next
         Assert.Equal(0, Scalar("SELECT COUNT(*) FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid))
 
-        C(Of CheckBox)(frm, "cbHistoricalRecord").Checked = True
-        Pick(C(Of ComboBox)(frm, "cmbVaccinations"), "MMR")
+        Ctl(Of CheckBox)(frm, "cbHistoricalRecord").Checked = True
+        Pick(Ctl(Of ComboBox)(frm, "cmbVaccinations"), "MMR")
         ShowPage(frm, 1)
-        Pick(C(Of ComboBox)(frm, "cmbOffice"), "Main Street Office")
-        Pick(C(Of ComboBox)(frm, "cmbCompletionStatus"), "Complete")
+        Pick(Ctl(Of ComboBox)(frm, "cmbOffice"), "Main Street Office")
+        Pick(Ctl(Of ComboBox)(frm, "cmbCompletionStatus"), "Complete")
         Assert.Empty(Save(frm))
         Assert.Equal("Y", Scalar("SELECT historical_record FROM dbo.patient_vaccinations WHERE patient_id = @p0 AND ISNULL(injection_route, '') = ''", pid))
     End Sub
@@ -229,7 +210,7 @@ Public Class VaccinationsTests
         Dim frm As New PatientVaccinationsEdit(pid, 0)
         frm.Show()
         FillRequired(frm, "Complete")
-        Dim vaccine = C(Of ComboBox)(frm, "cmbVaccinations")
+        Dim vaccine = Ctl(Of ComboBox)(frm, "cmbVaccinations")
         Raise(vaccine, "OnClick", EventArgs.Empty)
         Pick(vaccine, "MMR")
         Assert.Equal({"Please make sure that all the fields in the publications tab have a value before proceeding."}, Save(frm))
