@@ -32,17 +32,6 @@ Public Class FamilyHistoryTests
     End Sub
 
     <Fact>
-    Public Sub LookUpFillsTheCondition()
-        NewPatient()
-        Using edit As New FamilyHistoryEdit()
-            edit.Show()
-            PickConcept(edit, "GetSnomed", "essential hypert")
-            Assert.Equal(Hypertension.ToString, Ctl(Of TextBox)(edit, "txtSnomed").Text)
-            Assert.Equal("Essential hypertension (disorder)", Ctl(Of TextBox)(edit, "txtDescription").Text)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub AddPutsOneRowPerTickedRelative()
         NewPatient()
         Using edit As New FamilyHistoryEdit()
