@@ -113,20 +113,12 @@ Public Class CCDATests
             Assert.Contains("Allergies" & vbCrLf & "Penicillin G: Hives, moderate", page)
             viewer.Close()
 
-            ' A CCR gets CCR.xsl beside it and a page naming it, handed to the desktop to open.
+            ' A CCR gets CCR.xsl beside it and a page naming it, shown through the stylesheet.
             grid.Row = 2
-            Try
-                Ctl(Of Button)(frm, "btnView").PerformClick()
-            Catch ex As ComponentModel.Win32Exception
-                ' No program here opens .xml files for the shell.
-            End Try
-            Dim tmp As String = Path.Combine(folder, "viewingTmp.xml")
-            Assert.StartsWith("<?xml version=""1.0""?><?xml-stylesheet type=""text/xsl"" href=""CCR.xsl""?>", File.ReadAllText(tmp))
-            Dim xslt As New Xml.Xsl.XslCompiledTransform()
-            xslt.Load(Path.Combine(folder, "CCR.xsl"))
-            Dim html As New StringWriter()
-            xslt.Transform(New Xml.XPath.XPathDocument(tmp), Nothing, html)
-            Assert.Contains("<li>Low back pain; Active</li>", html.ToString)
+            Ctl(Of Button)(frm, "btnView").PerformClick()
+            Dim shown As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Controls.ContainsKey("wB"))
+            Assert.Contains("<li>Low back pain; Active</li>", shown.Controls("wB").Text)
+            shown.Close()
 
             grid.Row = 2
             Ctl(Of Button)(frm, "btnRemove").PerformClick()

@@ -12,10 +12,8 @@ Public Class OrdersEducationTests
     End Sub
 
     ''' <summary>A patient with a case and two visits with diagnoses (the later one: M54.5 then M54.2); returns its id.</summary>
-    Private Shared Function NewPatient(Optional withVisits As Boolean = True) As Integer
-        Dim pid As Integer = CInt(Scalar("SELECT ISNULL(MAX(patient_id), 0) + 1 FROM dbo.patient"))
-        Exec("INSERT INTO dbo.patient (patient_id, first_name, last_name) VALUES (@p0, 'Test', 'Orders')", pid)
-        swglobals.gnCurrentPatientId = pid
+    Private Shared Function NewPatientWithVisits(Optional withVisits As Boolean = True) As Integer
+        Dim pid As Integer = NewPatient("Test", "Orders")
         If withVisits Then
             Dim caseId As Integer = CInt(Scalar("SELECT ISNULL(MAX(case_id), 0) + 1 FROM dbo.cases"))
             Exec("INSERT INTO dbo.cases (case_id, patient_id, case_type_id, provider_id, case_description) VALUES (@p0, @p1, 1, 1, 'Low back')", caseId, pid)
@@ -26,23 +24,18 @@ Public Class OrdersEducationTests
         Return pid
     End Function
 
-    Private Shared Sub Save(frm As Form)
-        Ctl(Of Button)(frm, "swButtonSave").PerformClick()
-        Application.DoEvents()
-    End Sub
-
     Private Shared Function Page(text As String) As Control
         Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Controls.ContainsKey("wB")).Select(Function(f) f.Controls("wB")).Last(Function(b) b.Text.Contains(text))
     End Function
 
     <Fact>
     Public Sub CreatesAndEditsAnOrderWithDiagnosesInItsNotes()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithVisits()
         Dim frm As New PatientOrdersEdit(0)
         frm.Show()
         Ctl(Of RadioButton)(frm, "rbLab").Checked = True
         Dim grid As C1FlexGrid = Ctl(Of C1FlexGrid)(frm, "fgOrders")
-        Assert.Equal({"Basic metabolic panel", "Complete blood count", "Follow-up examination", "Hemoglobin A1c"}, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 2))))
+        Assert.Equal({"Basic metabolic panel", "Complete blood count", "Follow-up examination", "Hemoglobin A1c"}, Column(grid, 2))
         grid(4, 1) = True
         grid(4, 3) = "Fasting"
         grid(4, 4) = "Diabetes monitoring"
@@ -53,7 +46,7 @@ Public Class OrdersEducationTests
         Ctl(Of TextBox)(frm, "txtNotes").Text = "Fasting 8 hours." & vbNewLine
         Ctl(Of Button)(frm, "pbGetDiagnosis").PerformClick()
         Assert.Equal("Fasting 8 hours." & vbNewLine & "DIAGNOSIS:" & vbNewLine & "M54.5 - Low back pain" & vbNewLine & "M54.2 - Cervicalgia", Ctl(Of TextBox)(frm, "txtNotes").Text)
-        Save(frm)
+        Click(frm, "swButtonSave")
         Dim orderId As Integer = CInt(Scalar("SELECT patient_order_id FROM dbo.patient_orders WHERE patient_id = @p0", pid))
         Assert.Equal("Lab|2|1|Ordered", CStr(Scalar("SELECT order_type + '|' + CAST(provider_id AS varchar) + '|' + CAST(office_id AS varchar) + '|' + status FROM dbo.patient_orders WHERE patient_order_id = @p0", orderId)))
         Assert.Equal(#5/6/2024#, CDate(Scalar("SELECT test_dt FROM dbo.patient_orders WHERE patient_order_id = @p0", orderId)).Date)
@@ -68,7 +61,7 @@ Public Class OrdersEducationTests
         grid(4, 1) = False
         grid(1, 1) = True
         Ctl(Of ComboBox)(edit, "cmbStatus").Text = "Completed"
-        Save(edit)
+        Click(edit, "swButtonSave")
         Assert.Equal("Completed", Scalar("SELECT status FROM dbo.patient_orders WHERE patient_order_id = @p0", orderId))
         Assert.Equal(2, CInt(Scalar("SELECT order_id FROM dbo.patient_orders_detail WHERE patient_order_id = @p0", orderId)))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM dbo.patient_orders_detail WHERE patient_order_id = @p0", orderId)))
@@ -76,28 +69,28 @@ Public Class OrdersEducationTests
 
     <Fact>
     Public Sub OrderNeedsTypeOfficeProviderAndItemsAndDiagnosisNeedsAVisit()
-        Dim pid As Integer = NewPatient(False)
+        Dim pid As Integer = NewPatientWithVisits(False)
         Dim frm As New PatientOrdersEdit(0)
         frm.Show()
         Assert.Equal({"No diagnosis found for this patient"}, AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbGetDiagnosis").PerformClick()))
         Assert.Equal({"Please select a Type (XRay, MRI, Lab)." & vbCrLf & "Please select an office." & vbCrLf & "Please select a provider." & vbCrLf & "Please select one or more orders."},
-                     AnswerDialogs(Sub() Save(frm)))
+                     AnswerDialogs(Sub() Click(frm, "swButtonSave")))
         Ctl(Of RadioButton)(frm, "rbMRI").Checked = True
         Ctl(Of swComboBox)(frm, "cmbProvider").SelectedValue = 1
         Ctl(Of swComboBox)(frm, "cmbOffice").SelectedValue = 1
-        Assert.Equal({"Please select one or more orders."}, AnswerDialogs(Sub() Save(frm)))
+        Assert.Equal({"Please select one or more orders."}, AnswerDialogs(Sub() Click(frm, "swButtonSave")))
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM dbo.patient_orders WHERE patient_id = @p0", pid)))
         frm.Close()
     End Sub
 
     <Fact>
     Public Sub MedlinePlusEducationNeedsASelectedRow()
-        Dim pid As Integer = NewPatient(False)
+        Dim pid As Integer = NewPatientWithVisits(False)
         Dim frm As New PatientEducationMedline(pid)
         frm.Show()
         Ctl(Of RadioButton)(frm, "rbMedications").Checked = True
         Assert.Equal(0, Ctl(Of C1FlexGrid)(frm, "fgActiveMedications").Rows.Count - 1)
-        Assert.Empty(AnswerDialogs(Sub() Save(frm)))
+        Assert.Empty(AnswerDialogs(Sub() Click(frm, "swButtonSave")))
         Assert.False(frm.IsDisposed)
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM dbo.patient_education WHERE patient_id = @p0", pid)))
         frm.Close()
@@ -105,7 +98,7 @@ Public Class OrdersEducationTests
 
     <Fact>
     Public Sub MakesAndExportsTheOrdersAndPatientSummaryReports()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithVisits()
         Exec("INSERT INTO dbo.patient_orders (patient_order_id, patient_id, order_type, provider_id, office_id, status, test_dt) VALUES ((SELECT ISNULL(MAX(patient_order_id), 0) + 1 FROM dbo.patient_orders), @p0, 'XRay', 1, 2, 'Ordered', '2024-05-06')", pid)
         Exec("INSERT INTO dbo.patient_orders_detail (patient_id, patient_order_id, order_id, indication, option_description) SELECT patient_id, patient_order_id, 6, 'Low back pain', 'With flexion/extension views' FROM dbo.patient_orders WHERE patient_id = @p0", pid)
         Dim data As New DataSet
@@ -143,7 +136,7 @@ Public Class OrdersEducationTests
 
     <Fact>
     Public Sub RecordsEducationFromTheLocalLibraryAndOpensItsDocument()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithVisits()
         Exec("INSERT INTO dbo.patient_medications (medications_id, patient_id, medication, status) VALUES ((SELECT ISNULL(MAX(medications_id), 0) + 1 FROM dbo.patient_medications), @p0, 'Metformin 500 MG', 'Active')", pid)
         Dim doc As String = Path.GetTempFileName()
         File.WriteAllText(doc, "Taking metformin with meals.")
@@ -156,10 +149,10 @@ Public Class OrdersEducationTests
         Assert.Contains("Low back exercises", list.Items.Cast(Of String)())
         Ctl(Of CheckBox)(frm, "cbDiagnosis").Checked = False
         Assert.Equal({"Metformin handout " & eduId}, list.Items.Cast(Of String)())
-        Assert.Equal({"Please enter an education that will be given/was given to the patient."}, AnswerDialogs(Sub() Save(frm)))
+        Assert.Equal({"Please enter an education that will be given/was given to the patient."}, AnswerDialogs(Sub() Click(frm, "swButtonSave")))
         list.SelectedIndex = 0
         Ctl(Of TextBox)(frm, "txtDescription").Text = "Reviewed with patient"
-        Save(frm)
+        Click(frm, "swButtonSave")
         Assert.Equal(eduId & "|Reviewed with patient", CStr(Scalar("SELECT CAST(education_id AS varchar) + '|' + description FROM dbo.patient_education WHERE patient_id = @p0", pid)))
         Page("Taking metformin with meals.").FindForm().Close()
         Assert.True(frm.IsDisposed)
@@ -167,7 +160,7 @@ Public Class OrdersEducationTests
 
     <Fact>
     Public Sub RecordsMedlinePlusEducationForADiagnosisAndOpensItsPage()
-        Dim pid As Integer = NewPatient()
+        Dim pid As Integer = NewPatientWithVisits()
         Dim port As Integer = FreePort()
         Dim services = ServicesStandIn.ServiceHost.Start(port)
         Dim oldPath As String = CStr(Scalar("SELECT launch_path FROM dbo.education WHERE education_id = 1"))
@@ -178,7 +171,7 @@ Public Class OrdersEducationTests
             Dim codes As C1FlexGrid = Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes")
             Assert.Equal({"M54.2", "M54.5"}, {codes(1, 0), codes(2, 0)})
             codes.Row = 2
-            Save(frm)
+            Click(frm, "swButtonSave")
             Assert.Equal("1|ICD: M54.5 - Low back pain", CStr(Scalar("SELECT CAST(education_id AS varchar) + '|' + description FROM dbo.patient_education WHERE patient_id = @p0", pid)))
             Dim browser As Control = Page("Code: M54.5")
             Assert.Contains("Code system: ICD-9-CM (2.16.840.1.113883.6.103)", browser.Text)
