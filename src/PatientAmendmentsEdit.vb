@@ -238,7 +238,7 @@ Partial Public Class PatientAmendmentsEdit
         ' Only acts on a real link. The placeholder text "None" is never opened as a file.
         If _ImageId > 0 Then
             If System.IO.File.Exists(_FilePath) Then
-                Process.Start(_FilePath)
+                ShowDocument(_FilePath)
             Else
                 MessageBox.Show("Can not open file. File does not exist.", "Warning", MessageBoxButtons.OK)
             End If

@@ -51,7 +51,7 @@ Public Class CCDATests
     <Fact>
     Public Sub AmendmentLinkUnlinkAndOpen()
         Dim pid As Integer = NewPatientWithChart()
-        Dim doc As String = Path.Combine(Path.GetTempPath(), "amendment-" & pid & ".pdf")
+        Dim doc As String = Path.Combine(Path.GetTempPath(), "amendment-" & pid & ".txt")
         TestSupport.Exec("insert into patient_images (image_id, patient_id, image_path, image_type_id) values (@p0, @p0, @p1, 1)", pid, doc)
         Using frm As New PatientAmendmentsEdit(0, pid)
             frm.Show()
@@ -63,9 +63,15 @@ Public Class CCDATests
             Ctl(Of Button)(picker, "pbLink").PerformClick()
             Dim link = Ctl(Of LinkLabel)(frm, "lnkFilePath")
             Assert.Equal(doc, link.Text)
-            ' The document is not on disk.
-            Dim messages = TestSupport.AnswerDialogs(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))}))
-            Assert.Equal({"Can not open file. File does not exist."}, messages)
+            ' The linked document opens in the program's browser window; a missing one gives the message.
+            Dim clickLink As Action = Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+            File.WriteAllText(doc, "Letter: corrected birth date")
+            clickLink()
+            Dim shown As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Controls.ContainsKey("wB"))
+            Assert.Equal("Letter: corrected birth date", shown.Controls("wB").Text)
+            shown.Close()
+            File.Delete(doc)
+            Assert.Equal({"Can not open file. File does not exist."}, TestSupport.AnswerDialogs(clickLink))
             Ctl(Of Button)(frm, "swButtonSave").PerformClick()
         End Using
         Dim id As Integer = CInt(TestSupport.Scalar("select amendment_id from amendments where patient_id = @p0", pid))
