@@ -116,11 +116,10 @@ Public Class OrdersEducationTests
         orderReport.SetParameterValue("OrderDate", #5/6/2024#.ToShortDateString())
         orderReport.SetParameterValue("Provider", "Carter, Anna")
         orderReport.SetParameterValue("Office", "Riverside Office")
-        Dim file1 As String = Path.GetTempFileName()
-        orderReport.ExportToDisk(ExportFormatType.Text, file1)
+        Dim lines As String() = New StreamReader(orderReport.ExportToStream(ExportFormatType.Text)).ReadToEnd().TrimEnd().Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
         Assert.Equal({"Report: PatientOrdersReport", "OrderDate: 5/6/2024", "Provider: Carter, Anna", "Office: Riverside Office", "",
                       "orders (1 rows)", "description" & vbTab & "option_description" & vbTab & "indication",
-                      "X-ray lumbar spine, 2 views" & vbTab & "With flexion/extension views" & vbTab & "Low back pain"}, File.ReadAllLines(file1))
+                      "X-ray lumbar spine, 2 views" & vbTab & "With flexion/extension views" & vbTab & "Low back pain"}, lines)
 
         Dim summary As New patientSummary()
         summary.SetDataSource(data.Tables("diagnoses"))

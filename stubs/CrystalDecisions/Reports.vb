@@ -15,9 +15,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Private ReadOnly myTables As New List(Of DataTable)
         Private ReadOnly myReportDefinition As New ReportDefinition
         Private ReadOnly myDataDefinition As New DataDefinition
-        Private ReadOnly myExportOptions As New ExportOptions
-
-        Public Property FileName As String = ""
+        Private myFileName As String = ""
 
         Public ReadOnly Property ReportDefinition() As ReportDefinition
             Get
@@ -31,19 +29,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Public ReadOnly Property ExportOptions() As ExportOptions
-            Get
-                Return myExportOptions
-            End Get
-        End Property
-
         ''' <summary>The name shown at the top of the page: the report file's name without folder or extension.</summary>
         Protected Overridable Function ReportName() As String
-            Return Path.GetFileNameWithoutExtension(FileName)
+            Return Path.GetFileNameWithoutExtension(myFileName)
         End Function
 
         Public Sub Load(ByVal fileName As String)
-            Me.FileName = fileName
+            myFileName = fileName
         End Sub
 
         ''' <summary>Takes every table of a DataSet, or one DataTable, in place of what was given before.</summary>
@@ -64,22 +56,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
             myDataDefinition.ParameterFields(name).Value = value
         End Sub
 
-        Public Sub SetParameterValue(ByVal index As Integer, ByVal value As Object)
-            myDataDefinition.ParameterFields(index).Value = value
-        End Sub
-
         Public Function ExportToStream(ByVal formatType As ExportFormatType) As Stream
             Return New MemoryStream(Encoding.UTF8.GetBytes(TextPage(formatType)))
         End Function
-
-        Public Sub ExportToDisk(ByVal formatType As ExportFormatType, ByVal fileName As String)
-            File.WriteAllText(fileName, TextPage(formatType), Encoding.UTF8)
-        End Sub
-
-        ''' <summary>Exports as ExportOptions says: its format, to the file named in its DiskFileDestinationOptions.</summary>
-        Public Sub Export()
-            ExportToDisk(myExportOptions.ExportFormatType, CType(myExportOptions.DestinationOptions, DiskFileDestinationOptions).DiskFileName)
-        End Sub
 
         Private Function TextPage(ByVal formatType As ExportFormatType) As String
             If formatType <> ExportFormatType.Text Then
@@ -134,7 +113,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class Section
-        Public Property Name As String
     End Class
 
     Public Class ReportDefinition
@@ -148,7 +126,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Default Public ReadOnly Property Item(ByVal index As Integer) As Section
             Get
                 While myItems.Count <= index
-                    myItems.Add(New Section With {.Name = "Section" & (myItems.Count + 1)})
+                    myItems.Add(New Section)
                 End While
                 Return myItems(index)
             End Get
@@ -211,12 +189,6 @@ Namespace CrystalDecisions.Shared
     End Enum
 
     Public Class ExportOptions
-        Public Property ExportFormatType As ExportFormatType
-        Public Property DestinationOptions As Object
-    End Class
-
-    Public Class DiskFileDestinationOptions
-        Public Property DiskFileName As String
     End Class
 
     Public Class RequestContext
