@@ -574,9 +574,7 @@ Namespace C1.Win.C1FlexGrid
 
         Private Sub StartEdit(r As Integer, c As Integer, firstChar As String)
             If Not AllowEditing OrElse r < Rows.Fixed OrElse r >= mRows.Count OrElse c < 0 OrElse c >= mCols.Count OrElse Not mCols(c).AllowEditing Then Return
-            Dim args As New RowColEventArgs(r, c)
-            RaiseEvent BeforeEdit(Me, args)
-            If args.Cancel Then Return
+            RaiseEvent BeforeEdit(Me, New RowColEventArgs(r, c))
             If mCols(c).DataType Is GetType(Boolean) Then
                 Dim v As Object = mRows(r)(c)
                 mRows(r)(c) = Not (TypeOf v Is Boolean AndAlso CBool(v))

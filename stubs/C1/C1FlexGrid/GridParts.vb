@@ -13,7 +13,6 @@ Namespace C1.Win.C1FlexGrid
         End Sub
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Col As Integer
-        Public Property Cancel As Boolean
     End Class
 
     Public Enum SelectionModeEnum
