@@ -50,7 +50,10 @@ Namespace SqlServerStandIn
             Con = New SqliteConnection("Data Source=" & main & ";Version=3")
             Con.Open()
             For Each db In {"codes", "rxnorm"}
-                Exec("ATTACH DATABASE '" & Path.Combine(dataDir, db & ".db").Replace("'", "''") & "' AS " & db)
+                Using cmd = New SqliteCommand("ATTACH DATABASE @file AS " & db, Con)
+                    cmd.Parameters.AddWithValue("@file", Path.Combine(dataDir, db & ".db"))
+                    cmd.ExecuteNonQuery()
+                End Using
             Next
             LoadTypes()
             If isNew AndAlso dbFolder IsNot Nothing Then
