@@ -36,10 +36,10 @@ Namespace Melralin.Solutions.swWindowControls
             End Function
         End Class
 
-        ''' <summary>Replaces the items with the rows of the list ZComboBoxId; without such a list the items stay.</summary>
         ''' <summary>Lists the program reloaded for the current record (ReLoadPatientLabs...), by combo id: they stand in for the stored list.</summary>
         Public Shared ReadOnly ReloadedLists As New Dictionary(Of Integer, List(Of Item))
 
+        ''' <summary>Replaces the items with the rows of the list ZComboBoxId; without such a list the items stay.</summary>
         Public Sub LoadComboBox()
             If ReloadedLists.ContainsKey(ZComboBoxId) Then
                 Items.Clear()
