@@ -217,7 +217,7 @@ Partial Public Class PatientVaccinationsEdit
 
 #Region "Administering Pv"
 
-    Private Sub cmbCompletionStatus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbCompletionStatus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCompletionStatus.SelectedIndexChanged
 
         CheckIfMistake()
 
