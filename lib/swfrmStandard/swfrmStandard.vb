@@ -20,6 +20,8 @@ Namespace Melralin.Solutions.swfrmStandard
             pnlStandard = New Panel()
             swButtonClose = New swWindowControls.swButtonGeneric()
             myDataset = New DataSet("myDataset")
+            ' The screens' layouts were measured with this font (AutoScaleBaseSize 7 x 17, AutoScaleDimensions 9 x 18).
+            Font = New Font("Microsoft Sans Serif", 11.25!)
             pnlStandard.SuspendLayout()
             SuspendLayout()
             swButtonClose.Name = "swButtonClose"
