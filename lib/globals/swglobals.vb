@@ -82,7 +82,7 @@ Namespace melralin.solutions.globals
         End Function
 
         ''' <summary>A connection of its own, so a reader left open on gDBConnection1/2 does not block it.</summary>
-        Private Function OpenConnection() As SqlConnection
+        Public Function OpenConnection() As SqlConnection
             Dim cn As New SqlConnection(gConnectionString)
             cn.Open()
             Return cn
@@ -287,17 +287,11 @@ Namespace melralin.solutions.globals
         End Sub
 
         Private Sub ReloadList(ByVal comboBoxId As Integer, ByVal listSql As String, ByVal id As Integer)
-            Dim items As New List(Of Melralin.Solutions.swWindowControls.swComboBox.Item)
             Using cn As SqlConnection = OpenConnection()
                 Dim cmd As New SqlCommand(listSql, cn)
                 cmd.Parameters.AddWithValue("@id", id)
-                Using rdr As SqlDataReader = cmd.ExecuteReader()
-                    While rdr.Read()
-                        items.Add(New Melralin.Solutions.swWindowControls.swComboBox.Item(rdr(0), rdr(1).ToString()))
-                    End While
-                End Using
+                Melralin.Solutions.swWindowControls.swComboBox.ReloadedLists(comboBoxId) = Melralin.Solutions.swWindowControls.swComboBox.ReadItems(cmd)
             End Using
-            Melralin.Solutions.swWindowControls.swComboBox.ReloadedLists(comboBoxId) = items
         End Sub
 
     End Module

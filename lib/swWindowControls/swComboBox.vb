@@ -46,8 +46,7 @@ Namespace Melralin.Solutions.swWindowControls
                 Items.AddRange(ReloadedLists(ZComboBoxId).ToArray())
                 Return
             End If
-            Using cn As New SqlConnection(swglobals.gConnectionString)
-                cn.Open()
+            Using cn As SqlConnection = swglobals.OpenConnection()
                 Dim cmd As New SqlCommand("SELECT list_sql FROM dbo.combo_box_lists WHERE combo_box_id = @combo_box_id", cn)
                 cmd.Parameters.AddWithValue("@combo_box_id", ZComboBoxId)
                 Dim listSql As Object = cmd.ExecuteScalar()
@@ -57,17 +56,25 @@ Namespace Melralin.Solutions.swWindowControls
                 If CStr(listSql).IndexOf("@PatientId", StringComparison.OrdinalIgnoreCase) >= 0 Then
                     cmd.Parameters.AddWithValue("@PatientId", swglobals.gnCurrentPatientId)
                 End If
+                Dim rows As List(Of Item) = ReadItems(cmd)
                 BeginUpdate()
                 Items.Clear()
-                Using rdr As SqlDataReader = cmd.ExecuteReader()
-                    Dim textCol As Integer = Math.Min(1, rdr.FieldCount - 1)
-                    While rdr.Read()
-                        Items.Add(New Item(rdr(0), If(rdr.IsDBNull(textCol), "", rdr(textCol).ToString())))
-                    End While
-                End Using
+                Items.AddRange(rows.ToArray())
                 EndUpdate()
             End Using
         End Sub
+
+        ''' <summary>The items a list query gives: its first column the value, its second (else the first) the text.</summary>
+        Public Shared Function ReadItems(ByVal cmd As SqlCommand) As List(Of Item)
+            Dim rows As New List(Of Item)
+            Using rdr As SqlDataReader = cmd.ExecuteReader()
+                Dim textCol As Integer = Math.Min(1, rdr.FieldCount - 1)
+                While rdr.Read()
+                    rows.Add(New Item(rdr(0), If(rdr.IsDBNull(textCol), "", rdr(textCol).ToString())))
+                End While
+            End Using
+            Return rows
+        End Function
 
         ''' <summary>Empties the list and its text, then loads it again.</summary>
         Public Sub LoadComboBoxClearAllFirst()

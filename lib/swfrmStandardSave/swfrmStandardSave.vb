@@ -60,8 +60,7 @@ Namespace melralin.solutions.swfrmStandardSave
             If keys.Count = 0 Then Return bNew
 
             Dim table As New DataTable(ZTableName)
-            Using cn As New SqlConnection(swglobals.gConnectionString)
-                cn.Open()
+            Using cn As SqlConnection = swglobals.OpenConnection()
                 Dim adapter As New SqlDataAdapter("SELECT * FROM dbo." & ZTableName & " WHERE 1 = 0", cn)
                 adapter.Fill(table)
                 Dim cmd As New SqlCommand("", cn)
@@ -194,8 +193,7 @@ Namespace melralin.solutions.swfrmStandardSave
             Else
                 Return
             End If
-            Using cn As New SqlConnection(swglobals.gConnectionString)
-                cn.Open()
+            Using cn As SqlConnection = swglobals.OpenConnection()
                 cmd.Connection = cn
                 cmd.ExecuteNonQuery()
             End Using
