@@ -45,26 +45,23 @@ Public Module TestSupport
 
     ''' <summary>Runs a statement on the test's own connection.</summary>
     Public Function Exec(sql As String, ParamArray values() As Object) As Integer
-        Using cn As New SqlClient.SqlConnection(swglobals.gConnectionString)
-            cn.Open()
-            Dim cmd As New SqlClient.SqlCommand(sql, cn)
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(values(i), DBNull.Value))
-            Next
-            Return cmd.ExecuteNonQuery()
-        End Using
+        Return Run(sql, values, Function(cmd) cmd.ExecuteNonQuery())
     End Function
 
     ''' <summary>The first column of the first row, or Nothing.</summary>
     Public Function Scalar(sql As String, ParamArray values() As Object) As Object
-        Using cn As New SqlClient.SqlConnection(swglobals.gConnectionString)
-            cn.Open()
+        Dim value As Object = Run(sql, values, Function(cmd) cmd.ExecuteScalar())
+        Return If(TypeOf value Is DBNull, Nothing, value)
+    End Function
+
+    ''' <summary>The statement with its values as @p0, @p1, ..., run on a connection of its own.</summary>
+    Private Function Run(Of T)(sql As String, values() As Object, execute As Func(Of SqlClient.SqlCommand, T)) As T
+        Using cn As SqlClient.SqlConnection = swglobals.OpenConnection()
             Dim cmd As New SqlClient.SqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, If(values(i), DBNull.Value))
             Next
-            Dim value As Object = cmd.ExecuteScalar()
-            Return If(TypeOf value Is DBNull, Nothing, value)
+            Return execute(cmd)
         End Using
     End Function
 
