@@ -54,6 +54,7 @@ Public Class RecordCommunication
             lblClinicalSummary.Visible = True
             cmbVisit.Visible = True
             LoadVisitDates()
+            GetProviderStage()
         ElseIf CommType = 3 Then
             lblInstructions.Text = "Timely Access: This must be provided within 4 business days of information being available."
 
