@@ -211,6 +211,7 @@ Public Class ActivePrescription
         ' The grid is reloaded after the modal dialog closes so that it shows the current
         ' prescriptions.
         PopulateMeds()
+        ClinicalDecision()
     End Sub
 
     Private Sub ClinicalDecision()

@@ -114,12 +114,16 @@ Public Class RcopiaTests
     Public Sub PrescriptionListRefreshesAfterManage()
         Dim pid As Integer = NewRcopiaPatient()
         Send("send_prescription", "<PrescriptionList><Prescription><Patient><ExternalID>" & pid & "</ExternalID></Patient><CompletionAction>Sent</CompletionAction><Sig><Drug><BrandName>Naproxen 500 MG</BrandName></Drug></Sig></Prescription></PrescriptionList>")
+        Exec("INSERT INTO dbo.patient_lab_results (lab_result_id, patient_id, abnormal_flag) VALUES ((SELECT ISNULL(MAX(lab_result_id), 0) + 1 FROM dbo.patient_lab_results), @p0, 'H')", pid)
         Dim frm As New ActivePrescription()
         Manage(frm)
         Dim grid As C1FlexGrid = Ctl(Of C1FlexGrid)(frm, "fgActiveMedication")
         Assert.Equal(1, grid.Rows.Count - 1)
         Assert.StartsWith("Naproxen 500 MG", CStr(grid(1, "medication")))
         Assert.StartsWith("Patient Medications    *Last Rcopia Update: ", frm.Text)
+        Dim alerts As swClinicalDecisions.ClinicalDecisionsViewer = Opened(Of swClinicalDecisions.ClinicalDecisionsViewer)()
+        Assert.Equal({"A lab result of the patient is flagged abnormal (high or low)."}, alerts.lstAlerts.Items.Cast(Of String)())
+        alerts.Close()
         frm.Close()
     End Sub
 
