@@ -199,6 +199,7 @@ Public Class ActiveMedication
         CType(Me.fgActiveMedication, C1.Win.C1FlexGrid.C1FlexGrid).AutoSizeRows()
         ' Rows.Count > 1 means at least one data row exists beyond the header.
         If CType(Me.fgActiveMedication, C1.Win.C1FlexGrid.C1FlexGrid).Rows.Count > 1 Then
+            Me.pbRemove.Enabled = True
             EnableDisableRemoveButton()
         Else
             Me.pbRemove.Enabled = False

@@ -91,6 +91,11 @@ Public Class ActiveMedicationEdit
             BindingContext(myDataset, ZTableName).Current()("effective_dt") = Today()
             dtpEffectiveDt.Value = Today()
         Else
+            ' The caller passes the list's display text (name plus strength, refills, notes lines): the
+            ' record's own name is shown and saved, and its stored details are kept.
+            RemoveHandler cmbMedication.SelectedIndexChanged, AddressOf cmbMedication_SelectedIndexChanged
+            cmbMedication.Text = txtMedication.Text
+            AddHandler cmbMedication.SelectedIndexChanged, AddressOf cmbMedication_SelectedIndexChanged
             If cmbStatus.Text = "InActive" Then
                 dtpStopDate.Visible = True
                 labCloseDt.Visible = True
