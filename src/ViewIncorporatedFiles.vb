@@ -73,6 +73,7 @@ Public Class ViewIncorporatedFiles
             dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSQL)
             ' The audit entry records the deleted id and document type, taken from the grid row.
             AuditInsert(Me.ZScreenId, gnCurrentPatientId, 0, 0, fgIncorporated(fgIncorporated.Row, "incorporated_id").ToString + " - " + fgIncorporated(fgIncorporated.Row, "type").ToString, "", "patient_incorporated_data", "Remove Incorporated File", "D")
+            Populate()
         End If
 
     End Sub

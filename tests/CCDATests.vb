@@ -128,6 +128,7 @@ Public Class CCDATests
 
             grid.Row = 2
             Ctl(Of Button)(frm, "btnRemove").PerformClick()
+            Assert.Equal({"CCDA"}, Column(grid, "type"))
         End Using
         Assert.Equal(1, CInt(TestSupport.Scalar("select count(*) from patient_incorporated_data where patient_id = @p0", pid)))
         Assert.Equal(pid * 10 + 1 & " - CCR", TestSupport.Scalar("select original_version from audit_log where patient_id = @p0 and action = 'D'", pid))
