@@ -302,6 +302,14 @@ Public Class PatientEducationMedline
         PopulateAvailableCodes()
     End Sub
 
+    Private Sub cbIncludeInactive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbIncludeInactive.CheckedChanged
+        loadCaseCombo()
+    End Sub
+
+    Private Sub cmbVisits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVisits.SelectedIndexChanged
+        PopulateAvailableCodes()
+    End Sub
+
     Private Sub LoadVisits()
         Dim oReader As SqlClient.SqlDataReader
         Dim lvItem As ListViewItem

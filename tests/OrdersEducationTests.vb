@@ -164,11 +164,17 @@ Public Class OrdersEducationTests
         Dim services = ServicesStandIn.ServiceHost.Start(port)
         Dim oldPath As String = CStr(Scalar("SELECT launch_path FROM dbo.education WHERE education_id = 1"))
         Exec("UPDATE dbo.education SET launch_path = @p0 WHERE education_id = 1", "http://127.0.0.1:" & port & "/medlineplus")
+        Exec("UPDATE dbo.cases SET status = 'InActive' WHERE patient_id = @p0", pid)
         Try
             Dim frm As New PatientEducationMedline(pid)
             frm.Show()
             Dim codes As C1FlexGrid = Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes")
             Assert.Equal({"M54.2", "M54.5"}, {codes(1, 0), codes(2, 0)})
+            Ctl(Of CheckBox)(frm, "cbIncludeInactive").Checked = True
+            Assert.StartsWith("Low back", Ctl(Of ComboBox)(frm, "cmbCase").Text)
+            Ctl(Of ComboBox)(frm, "cmbVisits").SelectedIndex = 1
+            Assert.Equal({"I10"}, Column(codes, 0))
+            Ctl(Of ComboBox)(frm, "cmbVisits").SelectedIndex = 0
             codes.Row = 2
             Click(frm, "swButtonSave")
             Assert.Equal("1|ICD: M54.5 - Low back pain", CStr(Scalar("SELECT CAST(education_id AS varchar) + '|' + description FROM dbo.patient_education WHERE patient_id = @p0", pid)))
