@@ -63,7 +63,7 @@ Partial Class GrowthCharting
         Me.lvVisits.MultiSelect = False
         Me.lvVisits.Name = "lvVisits"
         Me.lvVisits.Size = New System.Drawing.Size(464, 312)
-        Me.lvVisits.Sorting = System.Windows.Forms.SortOrder.Ascending
+        Me.lvVisits.Sorting = System.Windows.Forms.SortOrder.None
         Me.lvVisits.TabIndex = 10
         Me.lvVisits.View = System.Windows.Forms.View.Details
         lvVisits.ZAllowDelete = False

@@ -35,12 +35,14 @@ Public Class GrowthChartsTests
 
     <Fact>
     Public Sub CaseAndVisitsListedWithHeightInInches()
-        NewChild("Male", #6/15/2010#, {#6/20/2019#, 4, 6.5, 16.8, 70}, {#7/1/2021#, 4, 11, 18.5, 92})
+        Dim later = Enumerable.Range(1, 18).Select(Function(i) #7/1/2021#.AddDays(7 * i))
+        NewChild("Male", #6/15/2010#, New Object()() {New Object() {#6/20/2019#, 4, 6.5, 16.8, 70}, New Object() {#7/1/2021#, 4, 11, 18.5, 92}}.Concat(later.Select(Function(d) New Object() {d, 5, 0, 19, 100})).ToArray())
         Using frm As New GrowthCharting()
             frm.Show()
             Assert.StartsWith("Growth check,  First Visit: ", Ctl(Of ComboBox)(frm, "cmbCase").Text)
             Dim rows = Ctl(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)().ToList()
-            Assert.Equal({"54.5|16.8|70", "59|18.5|92"}, rows.Select(Function(r) r.SubItems(3).Text & "|" & r.SubItems(4).Text & "|" & r.SubItems(5).Text))
+            Assert.Equal({"54.5|16.8|70", "59|18.5|92"}, rows.Take(2).Select(Function(r) r.SubItems(3).Text & "|" & r.SubItems(4).Text & "|" & r.SubItems(5).Text))
+            Assert.Equal(later.Select(Function(d) d.ToShortDateString()), rows.Skip(2).Select(Function(r) r.SubItems(1).Text))
             Assert.True(rows.All(Function(r) r.Checked))
         End Using
     End Sub
