@@ -378,7 +378,7 @@ Public Class MassMaintDiagnosis
     End Sub
 
     Private Sub fgAvailableCodes_BeforeEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles fgAvailableCodes.BeforeEdit
-        If e.Col = 4 Then fgAvailableCodes.ComboList = DiagCount
+        If e.Col = 4 Then fgAvailableCodes.ComboList = DiagCount Else fgAvailableCodes.ComboList = ""
     End Sub
 
     Private Sub pbAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbAdd.Click

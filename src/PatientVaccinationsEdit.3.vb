@@ -250,7 +250,7 @@ Partial Public Class PatientVaccinationsEdit
 #End Region
 
 #Region "Publication Presented"
-    Private Sub dtpStart_TextChanged(sender As Object, e As EventArgs)
+    Private Sub dtpStart_TextChanged(sender As Object, e As EventArgs) Handles dtpStart.TextChanged
         If Me.dtpStart.Value Is System.DBNull.Value Then
             'do nothing
         Else

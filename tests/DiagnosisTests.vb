@@ -160,8 +160,9 @@ Public Class DiagnosisTests
             cmbCase.SelectedIndex = cmbCase.Items.Count - 1
             Ctl(Of RadioButton)(frm, "rbBottom").Checked = True
             Dim grid = Ctl(Of C1FlexGrid)(frm, "fgAvailableCodes")
-            TickCode(grid, "I10", "3")
-            grid(Column(grid, 2).IndexOf("I10") + 1, 6) = #1/5/2012#
+            TickCode(grid, "I10", "")
+            EditCell(grid, Column(grid, 2).IndexOf("I10") + 1, "position", "3")
+            EditCell(grid, Column(grid, 2).IndexOf("I10") + 1, "onset", "1/5/2012")
             TickVisit(frm, "1/3/2012")
             TestSupport.AnswerDialogs(Sub() Ctl(Of Button)(frm, "pbAdd").PerformClick(), DialogResult.Yes)
         End Using

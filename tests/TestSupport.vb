@@ -119,6 +119,19 @@ Public Module TestSupport
         combo.SelectedIndex = combo.FindStringExact(text)
     End Sub
 
+    Public Sub Raise(ctrl As Control, method As String, e As EventArgs)
+        ctrl.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, {e})
+    End Sub
+
+    ''' <summary>Types text into a grid cell as the user does: F2, the editor, Enter.</summary>
+    Public Sub EditCell(grid As C1.Win.C1FlexGrid.C1FlexGrid, row As Integer, col As String, text As String)
+        grid.GetType().GetMethod("MoveTo", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {row, grid.Cols(col).Index})
+        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.F2))
+        Dim editor As Control = grid.Controls.Cast(Of Control)().First(Function(x) TypeOf x Is ComboBox OrElse TypeOf x Is TextBox)
+        If TypeOf editor Is ComboBox Then Pick(CType(editor, ComboBox), text) Else editor.Text = text
+        Raise(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
+
     ''' <summary>A new patient row, its id used by no patient, case or visit yet, made current as the start does.</summary>
     Public Function NewPatient(Optional firstName As String = "Test", Optional lastName As String = "Patient") As Integer
         Dim id As Integer = CInt(Scalar("SELECT ISNULL(MAX(patient_id), 0) + 1 FROM (SELECT patient_id FROM dbo.patient UNION ALL SELECT patient_id FROM dbo.cases UNION ALL SELECT patient_id FROM dbo.visits) x"))

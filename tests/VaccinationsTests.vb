@@ -16,10 +16,6 @@ Public Class VaccinationsTests
         Return id
     End Function
 
-    Private Shared Sub Raise(ctrl As Control, method As String, e As EventArgs)
-        ctrl.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, {e})
-    End Sub
-
     ''' <summary>Fills what a save needs: vaccination, route, site, office and completion status.</summary>
     Private Shared Sub FillRequired(frm As Form, status As String)
         Pick(Ctl(Of ComboBox)(frm, "cmbVaccinations"), "Tdap")
@@ -38,15 +34,6 @@ Public Class VaccinationsTests
     Private Shared Function Save(frm As Form) As List(Of String)
         Return AnswerDialogs(Sub() Ctl(Of Button)(frm, "swButtonSave").PerformClick())
     End Function
-
-    ''' <summary>Types text into a grid cell as the user does: F2, the editor, Enter.</summary>
-    Private Shared Sub EditCell(grid As C1.Win.C1FlexGrid.C1FlexGrid, row As Integer, col As String, text As String)
-        grid.GetType().GetMethod("MoveTo", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {row, grid.Cols(col).Index})
-        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.F2))
-        Dim editor As Control = grid.Controls.Cast(Of Control)().First(Function(x) TypeOf x Is ComboBox OrElse TypeOf x Is TextBox)
-        If TypeOf editor Is ComboBox Then Pick(CType(editor, ComboBox), text) Else editor.Text = text
-        Raise(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-    End Sub
 
     <Fact>
     Public Sub ListShowsThePatientsVaccinations()
@@ -81,6 +68,7 @@ Public Class VaccinationsTests
         Assert.Equal("LD", Scalar("SELECT injection_site FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid))
         Assert.Equal("A17|0.5|millileters|1|Complete", Scalar("SELECT vaccination_lot + '|' + injection_amount + '|' + injection_units + '|' + CAST(office_id AS varchar(10)) + '|' + completion_status FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid))
         Assert.Equal(Today, CDate(Scalar("SELECT start_dt FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid)).Date)
+        Assert.Equal("RE|IZ-000000^NDA|NIST MPI|NIST-AA-1|1", Scalar("SELECT order_control + '|' + filler_order_number + '|' + assigning_authority + '|' + ordering_pr_authority + '|' + vaccine_type FROM dbo.patient_vaccinations WHERE patient_id = @p0", pid))
         Dim grid = Ctl(Of C1.Win.C1FlexGrid.C1FlexGrid)(list, "fgVaccinations")
         Assert.Equal(2, grid.Rows.Count)
         Assert.Equal("Tdap", grid(1, 2))
@@ -176,6 +164,8 @@ Public Class VaccinationsTests
         Assert.True(start.ReadOnly)
         Ctl(Of Button)(frm, "SwButtonGeneric4").PerformClick()
         Assert.False(start.ReadOnly)
+        start.Text = #3/4/2024#.ToShortDateString()
+        Assert.Equal(start.Text, Ctl(Of TextBox)(frm, "dtpEnd").Text)
         Ctl(Of Button)(frm, "SwButtonGeneric11").PerformClick()
         Assert.Equal("", start.Text)
         FillRequired(frm, "Complete")

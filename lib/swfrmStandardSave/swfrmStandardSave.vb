@@ -84,6 +84,10 @@ Namespace melralin.solutions.swfrmStandardSave
                 For Each c As Control In keys
                     If table.Columns.Contains(CObj(c).ZColumnName) Then row(CObj(c).ZColumnName) = ToColumnType(c.Text, table.Columns(CObj(c).ZColumnName))
                 Next
+                ' A text box's own text (the Designer's default) fills its column where the new row has no value.
+                For Each c As Control In bound
+                    If TypeOf c Is swTextBox AndAlso c.Text <> "" AndAlso table.Columns.Contains(CObj(c).ZColumnName) AndAlso IsDBNull(row(CObj(c).ZColumnName)) Then row(CObj(c).ZColumnName) = ToColumnType(c.Text, table.Columns(CObj(c).ZColumnName))
+                Next
                 table.Rows.Add(row)
             Else
                 bNew = False
