@@ -272,10 +272,15 @@ Public Class ActiveMedicationEdit
         Dim j As Integer = 0
         ' Exact, case-sensitive match; the first row with this name decides which branch runs.
         Dim i As Integer = arDISPLAY_NAME.IndexOf(Mystr)
+        If i < 0 AndAlso arDISPLAY_NAME_SYNONYM.IndexOf(Mystr) >= 0 Then
+            ' A synonym maps to the display name of its own RxNorm row.
+            Mystr = arDISPLAY_NAME(arDISPLAY_NAME_SYNONYM.IndexOf(Mystr))
+            i = arDISPLAY_NAME.IndexOf(Mystr)
+        End If
 
         If i < 0 Then Exit Sub ' text is not in the medication list
 
-        If arDISPLAY_NAME(i) = cmbMedication.Text And arTTY(i) = "*" Then
+        If arDISPLAY_NAME(i) = Mystr And arTTY(i) = "*" Then
 
             txtForm.Text = arNEW_DOSE_FORM(i.ToString)
             txtDose.Text = arSTRENGTH(i)
@@ -284,11 +289,11 @@ Public Class ActiveMedicationEdit
             txtGenericName.Text = arFULL_GENERIC_NAME(i)
             Me.txtFrequency.Text = arFREQUENCY(i)
 
-        ElseIf arDISPLAY_NAME(i) = cmbMedication.Text And arTTY(i) <> "*" Then
-            ' Lists every row sharing the display name. Hidden column 0 holds the list index, and
+        ElseIf arDISPLAY_NAME(i) = Mystr And arTTY(i) <> "*" Then
+            ' Lists every RxNorm row sharing the display name. Hidden column 0 holds the list index, and
             ' the double-click handler reads details back through it.
-            While (j < arDISPLAY_NAME.Count)
-                If arDISPLAY_NAME(j) = cmbMedication.Text Then
+            While (j < arFULL_NAME.Count)
+                If arDISPLAY_NAME(j) = Mystr Then
                     row = fgMedOption.Rows.Add()
                     row(0) = j ' index 
                     row(1) = arFULL_NAME(j)
