@@ -35,6 +35,7 @@ Public Class FamilyHistoryEdit
         ' queued earlier by pbRemove.
         SaveFamilyHistory()
         PerformAudits()
+        PopulateFamilyHistory()
         RaiseEvent Populate()
         Return True
     End Function
@@ -161,6 +162,7 @@ Public Class FamilyHistoryEdit
             AuditInsert(ZScreenId, gnCurrentPatientId, gnCurrentCaseId, 0, Audits.OriginalValue, Audits.CurrentValue, "visits", Audits.Column, "M")
             i = i + 1
         End While
+        PlanAudit.Clear()
     End Sub
 
 
