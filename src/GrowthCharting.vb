@@ -144,8 +144,11 @@ Public Class GrowthCharting
             If sNullToEmpty(rdr("vital_height_feet")) <> "" Then
                 If sNullToEmpty(rdr("vital_height_inches")) <> "" Then
                     ' Height is kept in inches. For example, 4 ft 3 in gives 4 * 12 + 3 = 51. With
-                    ' no inches the feet value is used as it stands.
+                    ' no inches, English units convert the feet value alone to inches, and metric
+                    ' units hold the height in centimetres there, used as it stands.
                     dTotalHeight = (CDbl(rdr("vital_height_feet")) * 12) + CDbl(rdr("vital_height_inches"))
+                ElseIf gPMPVersion Then
+                    dTotalHeight = CDbl(rdr("vital_height_feet")) * 12
                 Else
                     dTotalHeight = CDbl(rdr("vital_height_feet"))
                 End If
