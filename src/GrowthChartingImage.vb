@@ -87,7 +87,9 @@ Public Class GrowthChartingImage
     Private Sub pbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbPrint.Click
         PrintDialog1.PrinterSettings = New System.Drawing.Printing.PrinterSettings
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
             Try
+                RemoveHandler PrintDocument1.PrintPage, New System.Drawing.Printing.PrintPageEventHandler(AddressOf Me.GraphicPrint)
                 AddHandler PrintDocument1.PrintPage, New System.Drawing.Printing.PrintPageEventHandler(AddressOf Me.GraphicPrint)
                 PrintDocument1.Print()
             Catch ex As Exception
