@@ -142,8 +142,8 @@ Public Class MassMaintSnoMed
 
         Loop
         dr.Close()
-        ' This trailing blank entry has no _CaseId. Choosing it makes cmbCase.Text empty, which
-        ' drops the case filter in every query so all the patient's visits are covered.
+        ' This trailing blank entry has no _CaseId. Choosing it drops the case filter in every
+        ' query so all the patient's visits are covered.
         cmbCase.Items.Add("")
 
         ' index stays 0 when no case matches gnCurrentCaseId, selecting the first case, or the
@@ -193,7 +193,7 @@ Public Class MassMaintSnoMed
         ' The inner join to visit_type leaves out visits whose type has no match. Newest first, so
         ' item 0 is the latest visit.
         Dim sSql As String = "select visit_date, visit_id, description from visits a, visit_type b where patient_id = " & swglobals.gnCurrentPatientId.ToString & " and a.visit_type_id = b.visit_type_id "
-        If Me.cmbCase.Text <> "" Then
+        If cmbCase.SelectedIndex >= 0 AndAlso cmbCase.SelectedIndex < _CaseId.Count Then
             sSql &= " and case_id = " & _CaseId(cmbCase.SelectedIndex).ToString()
         End If
         sSql &= " order by visit_date desc, visit_id desc"
@@ -233,7 +233,7 @@ Public Class MassMaintSnoMed
         sSql &= "where diagnostic_id in ( "
         sSql &= "select diagnostic_id from visits a, phys_exam_diagnosis b where a.patient_id = " & swglobals.gnCurrentPatientId.ToString
         sSql &= " and a.visit_id = b.visit_id "
-        If Me.cmbCase.Text <> "" Then
+        If cmbCase.SelectedIndex >= 0 AndAlso cmbCase.SelectedIndex < _CaseId.Count Then
             sSql &= " and case_id = " & _CaseId(cmbCase.SelectedIndex).ToString()
         End If
         sSql &= " ) "
@@ -273,7 +273,7 @@ Public Class MassMaintSnoMed
         sSql &= "where diagnostic_id in ( "
         sSql &= "select diagnostic_id from visits a, phys_exam_diagnosis b where a.patient_id = " & swglobals.gnCurrentPatientId.ToString
         sSql &= " and a.visit_id = b.visit_id "
-        If Me.cmbCase.Text <> "" Then
+        If cmbCase.SelectedIndex >= 0 AndAlso cmbCase.SelectedIndex < _CaseId.Count Then
             sSql &= " and case_id = " & _CaseId(cmbCase.SelectedIndex).ToString()
         End If
         sSql &= " ) "
@@ -330,7 +330,7 @@ Public Class MassMaintSnoMed
                         Dim sSql As String = "update phys_exam_diagnosis set snomed_ct_id = " & CType(r("Snomedcode"), Object).ToString
                         sSql &= " where diagnostic_id = " & CType(r(0), Object).ToString
                         sSql &= " and visit_id in (select visit_id from visits where patient_id = " & swglobals.gnCurrentPatientId.ToString
-                        If Me.cmbCase.Text <> "" Then
+                        If cmbCase.SelectedIndex >= 0 AndAlso cmbCase.SelectedIndex < _CaseId.Count Then
                             sSql &= " and case_id = " & _CaseId(cmbCase.SelectedIndex).ToString()
                         End If
                         sSql &= " ) "
