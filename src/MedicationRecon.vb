@@ -224,7 +224,7 @@ Public Class MedicationRecon
     Private Sub pbRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbRemove.Click
 
         ' Make sure a row is selected
-        If fgActiveMedication.RowSel >= 0 Then
+        If fgActiveMedication.RowSel > 0 Then
 
             ' Check to see if it is an external medication
             If fgActiveMedication.Item(fgActiveMedication.RowSel, 1) Then
