@@ -248,7 +248,10 @@ Public Class MedicationsAdministered
         Dim rcopia_id As String
 
         If bLoading Then Exit Sub
-        If cmbProvider.Text = "" Then MessageBox.Show("You must select a provider")
+        If cmbProvider.Text = "" OrElse cmbProvider.SelectedValue Is Nothing Then
+            MessageBox.Show("You must select a provider")
+            Exit Sub
+        End If
         cmd = "select rcopia_user_id from providers where provider_id = " & cmbProvider.SelectedValue.ToString
         drg = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, cmd)
         If drg.Read Then
