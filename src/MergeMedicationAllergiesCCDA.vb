@@ -13,6 +13,7 @@ Public Class MergeMedicationAllergiesCCDA
     Private _xml As String = ""
     Private xmlDoc As New XmlDocument
     Private bSaveCompleted As Boolean
+    Private bSaveFailed As Boolean
     Private _providerId As Integer
 
 
@@ -105,7 +106,7 @@ Public Class MergeMedicationAllergiesCCDA
                 fgNew(row.Index, "severity") = fgCurrent(fgCurrent.Row, "severity")
                 fgNew(row.Index, "effective_dt") = fgCurrent(fgCurrent.Row, "effective_dt")
                 fgNew(row.Index, "closed_dt") = fgCurrent(fgCurrent.Row, "closed_dt")
-                fgNew(row.Index, "snomed_code") = fgCurrent(fgCurrent.Row, "closed_dt")
+                fgNew(row.Index, "snomed_code") = ""
                 fgNew(row.Index, "rxnorm") = fgCurrent(fgCurrent.Row, "rxnorm")
 
                 ' The row is hidden, not removed, because RemoveMedicationAllergy inactivates
@@ -194,10 +195,13 @@ Public Class MergeMedicationAllergiesCCDA
     ''' <summary>
     ''' Order matters: new allergies are inserted and left-out ones inactivated before the decision
     ''' checks run, so the checks see the merged list. SaveMedicationAllergies catches its own
-    ''' errors, so the later steps still run after a failed insert.
+    ''' errors; after a failed insert the later steps are skipped, and closing logs the
+    ''' reconciliation as Not Performed.
     ''' </summary>
     Public Overrides Function SaveComplete() As Boolean
+        bSaveFailed = False
         SaveMedicationAllergies()
+        If bSaveFailed Then Return False
         RemoveMedicationAllergy()
         ClinicalDecision()
         InsertTransitionOfCare(True)
@@ -294,6 +298,7 @@ Public Class MergeMedicationAllergiesCCDA
 
             Next
         Catch ex As Exception
+            bSaveFailed = True
             MessageBox.Show("Error saving element from CCDA. File might not be a valid CCDA.")
         End Try
 
@@ -411,9 +416,9 @@ Public Class MergeMedicationAllergiesCCDA
     End Sub
 
     ''' <summary>
-    ''' Fills fgFile from the allergies section of the CCDA. Any exception, for example from a
-    ''' section or act with no templateId, ends the whole walk through the outer Catch; rows added
-    ''' so far are kept.
+    ''' Fills fgFile from the allergies section of the CCDA. Sections with no templateId are passed
+    ''' over. Any exception, for example from an act with no templateId, ends the whole walk through
+    ''' the outer Catch; rows added so far are kept.
     ''' </summary>
     Private Sub ExtractFromCCDA()
         Dim nodelist As XmlNodeList
@@ -433,7 +438,7 @@ Public Class MergeMedicationAllergiesCCDA
                 For Each nodeSection As XmlNode In nodeComponent.SelectNodes("a:section", ns)
 
                     ' if section is allergies (2.16.840.1.113883.10.20.22.2.6.1)
-                    If nodeSection.SelectSingleNode("a:templateId", ns).Attributes("root").Value = "2.16.840.1.113883.10.20.22.2.6.1" Then
+                    If nodeSection.SelectSingleNode("a:templateId", ns) IsNot Nothing AndAlso nodeSection.SelectSingleNode("a:templateId", ns).Attributes("root").Value = "2.16.840.1.113883.10.20.22.2.6.1" Then
 
                         For Each nodeEntries As XmlNode In nodeSection.SelectNodes("a:entry", ns)
                             For Each nodeAct As XmlNode In nodeEntries.SelectNodes("a:act", ns)
@@ -443,6 +448,7 @@ Public Class MergeMedicationAllergiesCCDA
 
                                     For Each nodeEntryRelationship As XmlNode In nodeAct.SelectNodes("a:entryRelationship", ns)
                                         For Each nodeAdverseObservation As XmlNode In nodeEntryRelationship.SelectNodes("a:observation", ns)
+                                            row = Nothing
                                             If nodeAdverseObservation.SelectSingleNode("a:templateId", ns).Attributes("root").Value = "2.16.840.1.113883.10.20.22.4.7" Then
                                                 'Get Medication
                                                 For Each nodeParticipant As XmlNode In nodeAdverseObservation.SelectNodes("a:participant", ns)
@@ -495,6 +501,7 @@ Public Class MergeMedicationAllergiesCCDA
                                             End If
 
                                             'get status, reaction and severity
+                                            If row IsNot Nothing Then
                                             For Each nodeEntryRelationshipTwo As XmlNode In nodeAdverseObservation.SelectNodes("a:entryRelationship", ns)
                                                 For Each nodeObsTwo As XmlNode In nodeEntryRelationshipTwo.SelectNodes("a:observation", ns)
                                                     ' Status, reaction and severity come from nested
@@ -508,12 +515,13 @@ Public Class MergeMedicationAllergiesCCDA
                                                     End If
                                                     If nodeObsTwo.SelectSingleNode("a:templateId", ns).Attributes("root").Value = "2.16.840.1.113883.10.20.22.4.8" Then
                                                         fgFile(row.Index, "severity") = nodeObsTwo.SelectSingleNode("a:value", ns).Attributes("displayName").Value
-                                                    Else
+                                                    ElseIf fgFile(row.Index, "severity") Is Nothing Then
                                                         fgFile(row.Index, "severity") = ""
                                                     End If
 
                                                 Next
                                             Next
+                                            End If
                                         Next
                                     Next
                                 End If
