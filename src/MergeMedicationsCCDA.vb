@@ -12,6 +12,7 @@ Public Class MergeMedicationsCCDA
     Private xmlDoc As XmlDocument = New XmlDocument()
     Private _providerId As Integer
     Private bSaveCompleted As Boolean
+    Private bSaveFailed As Boolean
 
 #Region "Base Events"
 
@@ -34,7 +35,9 @@ Public Class MergeMedicationsCCDA
     End Function
 
     Public Overrides Function SaveComplete() As Boolean
+        bSaveFailed = False
         SaveMedication()
+        If bSaveFailed Then Return False
         RemoveMedication()
         ClinicalDecision()
         InsertTransitionOfCare(True)
@@ -57,8 +60,8 @@ Public Class MergeMedicationsCCDA
                 fgNew(row.Index, "medication") = fgCurrent(fgCurrent.Row, "medication")
                 fgNew(row.Index, "effective_dt") = fgCurrent(fgCurrent.Row, "effective_dt")
                 fgNew(row.Index, "route") = fgCurrent(fgCurrent.Row, "route")
-                fgNew(row.Index, "form") = fgFile(fgFile.Row, "form")
-                fgNew(row.Index, "patient_notes") = fgFile(fgFile.Row, "patient_notes")
+                fgNew(row.Index, "form") = ""
+                fgNew(row.Index, "patient_notes") = ""
 
                 fgNew.AutoSizeRow(row.Index)
 
@@ -236,6 +239,7 @@ Public Class MergeMedicationsCCDA
                 End If
             Next
         Catch ex As Exception
+            bSaveFailed = True
             MessageBox.Show("Error saving element from CCDA. File might not be a valid CCDA.")
         End Try
     End Sub
@@ -267,7 +271,7 @@ Public Class MergeMedicationsCCDA
 
             For Each node As XmlNode In nodeList
                 For Each subNode As XmlNode In node.SelectNodes("a:section", nsmgr)
-                    If subNode.SelectSingleNode("a:templateId", nsmgr).Attributes("root").Value = "2.16.840.1.113883.10.20.22.2.1.1" Then
+                    If subNode.SelectSingleNode("a:templateId", nsmgr) IsNot Nothing AndAlso subNode.SelectSingleNode("a:templateId", nsmgr).Attributes("root").Value = "2.16.840.1.113883.10.20.22.2.1.1" Then
                         For Each entry As XmlNode In subNode.SelectNodes("a:entry", nsmgr)
                             For Each medication As XmlNode In entry.SelectNodes("a:substanceAdministration", nsmgr)
 
