@@ -222,10 +222,10 @@ Public Class MergeProblemsCCDA
             "visits.visit_id, diagnostic_codes.status, visits.visit_date, phys_exam_diagnosis.sequence_no, " & _
             "cases.case_id FROM patient, visits, phys_exam_diagnosis, diagnostic_codes, cases " & _
             "WHERE  Visits.visit_date  =   (SELECT MAX(c.visit_date) FROM visits c WHERE patient.patient_id = c.patient_id " & _
-            "  AND  Visits.visit_date BETWEEN '1900-01-01 '  AND  '" & (Today + New TimeSpan(24, 0, 0)).ToString("u").Substring(0, 10) & "' ) " & _
+            "  AND  c.visit_date BETWEEN '1900-01-01 '  AND  '" & (Today + New TimeSpan(24, 0, 0)).ToString("u").Substring(0, 10) & "' ) " & _
             "AND patient.patient_id = visits.patient_id AND phys_exam_diagnosis.visit_id = visits.visit_id " & _
             "AND phys_exam_diagnosis.diagnostic_id = diagnostic_codes.diagnostic_id AND patient.patient_id = " & swglobals.gnCurrentPatientId.ToString & " " & _
-            "AND cases.patient_id = patient.patient_id " & _
+            "AND cases.patient_id = patient.patient_id AND cases.case_id = visits.case_id " & _
             "GROUP BY Patient.first_name, Patient.last_name, diagnostic_codes.description," & _
             "diagnostic_codes.code, phys_exam_diagnosis.snomed_ct_id, diagnostic_codes.diagnostic_id, " & _
             "visits.visit_id, diagnostic_codes.status, visits.visit_date, phys_exam_diagnosis.sequence_no, " & _
@@ -321,7 +321,7 @@ Public Class MergeProblemsCCDA
                     fgNew.Item(row.Index, "status") = fgCurrent.Item(fgCurrent.Row, "status")
                     ' The source row is hidden rather than removed. btnUp makes it visible again,
                     ' and RemoveDiagnostic treats hidden current rows as kept and visible ones as
-                    ' resolved.
+                    ' resolved unless the merged list holds their diagnostic.
                     fgCurrent.Rows(fgCurrent.Row).Visible = False
                 Else
                     MessageBox.Show("Select new column.")
@@ -335,9 +335,9 @@ Public Class MergeProblemsCCDA
             If fgNew.Item(fgNew.Row, "ccda") = "Y" Then
                 For Each row As Row In fgFile.Rows
                     If row.Index > 0 Then
-                        ' File rows are matched by SNOMED id. When several rows share one id, the
-                        ' first of them in fgFile is the one made visible.
-                        If fgNew.Item(fgNew.Row, "snomed_ct_id") = row.Item("snomed_ct_id") Then
+                        ' File rows are matched by SNOMED id and code. When several rows share one
+                        ' id, only a hidden row with the same code is made visible.
+                        If fgNew.Item(fgNew.Row, "snomed_ct_id") = row.Item("snomed_ct_id") And fgNew.Item(fgNew.Row, "code") = row.Item("code") And Not row.Visible Then
                             row.Visible = True
                             fgNew.Rows.Remove(fgNew.Row)
                             Exit For
@@ -471,7 +471,7 @@ Public Class MergeProblemsCCDA
         Dim i As Integer = 1
         For Each row As Row In fgCurrent.Rows
             If row.Index > 0 Then
-                If row.Visible Then
+                If row.Visible And Not InMergedList(row.Item("diagnostic_id")) Then
                     Dim sQuery As String = "" & _
                         "DELETE FROM phys_exam_diagnosis WHERE diagnostic_id = " & row.Item("diagnostic_id").ToString & _
                         " AND visit_id IN (SELECT visit_id FROM visits WHERE patient_id = " & swglobals.gnCurrentPatientId.ToString & "); " & _
@@ -496,10 +496,18 @@ Public Class MergeProblemsCCDA
         Next
 
     End Sub
+    Private Function InMergedList(ByVal diagnosticId As Object) As Boolean
+        For Each r As Row In fgNew.Rows
+            If r.Index > 0 Then
+                If r.Item("diagnostic_id") = diagnosticId Then Return True
+            End If
+        Next
+        Return False
+    End Function
     Private bSaveCompleted As Boolean
     Public Overrides Function SaveComplete() As Boolean
         SaveFromCCDA()
-        ' Every fgCurrent row still visible was not moved into the merged list, so it is deleted
+        ' Every fgCurrent row still visible whose diagnostic is not in the merged list is deleted
         ' from all of this patient's visits and recorded as Resolved. This must run after
         ' SaveFromCCDA, which may create the visit whose id the status rows use.
         RemoveDiagnostic()
