@@ -180,9 +180,10 @@ Public Class PatientEducationEdit
         If FilteredWords.Count > 0 Then
             While iTemp < FilteredWords.Count
                 swGlobals.LogErrorToFile("Patient Education populate - Filtered Words " & iTemp.ToString & ": " & FilteredWords(iTemp).ToString)
-                If sWhere = "" Then
-                    ' Each word becomes a LIKE '%word%' term, and the terms are joined with OR. An
-                    ' empty word produces '%%', which matches every non-null key_words.
+                If FilteredWords(iTemp).ToString = "" Then
+                    ' Empty words are skipped, since '%%' would match every non-null key_words.
+                ElseIf sWhere = "" Then
+                    ' Each word becomes a LIKE '%word%' term, and the terms are joined with OR.
                     sWhere = " key_words like '%" & FilteredWords(iTemp).ToString & "%'"
                 Else
                     sWhere = sWhere & " or key_words like '%" & FilteredWords(iTemp).ToString & "%'"
