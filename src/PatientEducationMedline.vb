@@ -91,9 +91,9 @@ Public Class PatientEducationMedline
                 End If
 
                 If txtDescription.Text = "" Then
-                    txtDescription.Text = EducationType + " - " + fgActiveMedications(fgActiveMedications.RowSel, 1)
+                    txtDescription.Text = EducationType + " - " + fgActiveMedications(fgActiveMedications.RowSel, 2)
                 Else
-                    txtDescription.Text = EducationType + " - " + fgActiveMedications(fgActiveMedications.RowSel, 1) + ", " + txtDescription.Text
+                    txtDescription.Text = EducationType + " - " + fgActiveMedications(fgActiveMedications.RowSel, 2) + ", " + txtDescription.Text
                 End If
             End If
         ElseIf rbLabResults.Checked Then
@@ -469,7 +469,11 @@ Public Class PatientEducationMedline
             Dim oRow As C1.Win.C1FlexGrid.Row
             oRow = fgLabResults.Rows.Add()
             oRow(0) = swglobals.sNullToEmpty(oReader.Item("loinc_code"))
-            oRow(1) = swglobals.dtNullToEmpty(oReader.Item("test_date")).ToShortDateString
+            If swglobals.dtNullToEmpty(oReader.Item("test_date")) = Nothing Then
+                oRow(1) = ""
+            Else
+                oRow(1) = swglobals.dtNullToEmpty(oReader.Item("test_date")).ToShortDateString
+            End If
             oRow(2) = swglobals.sNullToEmpty(oReader.Item("test_name"))
             oRow(3) = swglobals.sNullToEmpty(oReader.Item("test_result_value"))
             oRow(4) = swglobals.sNullToEmpty(oReader.Item("test_unit_measure"))
@@ -483,18 +487,26 @@ Public Class PatientEducationMedline
                    " FROM patient_lab_results a, patient_lab_results_observ b" & _
                    " WHERE a.lab_result_id = b.lab_result_id and a.patient_id =  " & gnCurrentPatientId.ToString & " "
         oReader = swdbhelper.dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text, strQuery)
-        While oReader.Read
-            Dim oRow As C1.Win.C1FlexGrid.Row
-            oRow = fgLabResults.Rows.Add()
-            oRow(0) = swglobals.sNullToEmpty(oReader.Item("obs_identifier"))
-            ' obs_dt is read as text. Its first ten characters must form a date, otherwise
-            ' Substring or CDate throws.
-            oRow(1) = CDate(swglobals.sNullToEmpty(oReader.Item("obs_dt")).Substring(0, 10)).ToShortDateString
-            oRow(2) = swglobals.sNullToEmpty(oReader.Item("obs_text"))
-            oRow(3) = swglobals.sNullToEmpty(oReader.Item("obs_result"))
-            oRow(4) = swglobals.sNullToEmpty(oReader.Item("unit_identifier"))
-        End While
-        oReader.Close()
+        Try
+            While oReader.Read
+                Dim oRow As C1.Win.C1FlexGrid.Row
+                oRow = fgLabResults.Rows.Add()
+                oRow(0) = swglobals.sNullToEmpty(oReader.Item("obs_identifier"))
+                ' obs_dt is read as text. Values shorter than ten characters are shown blank.
+                ' Otherwise the first ten characters must form a date, or CDate throws.
+                Dim strObsDt As String = swglobals.sNullToEmpty(oReader.Item("obs_dt"))
+                If strObsDt.Length < 10 Then
+                    oRow(1) = ""
+                Else
+                    oRow(1) = CDate(strObsDt.Substring(0, 10)).ToShortDateString
+                End If
+                oRow(2) = swglobals.sNullToEmpty(oReader.Item("obs_text"))
+                oRow(3) = swglobals.sNullToEmpty(oReader.Item("obs_result"))
+                oRow(4) = swglobals.sNullToEmpty(oReader.Item("unit_identifier"))
+            End While
+        Finally
+            oReader.Close()
+        End Try
     End Sub
 
     ''' <summary>
