@@ -129,7 +129,6 @@ Public Class PatientLabResults
             r = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, SQL)
             While r.Read
                 row = fgLabResults.Rows.Add()
-                Me.Name = sNullToEmpty(r("test_name"))
                 ' Setting -1 marks rows read straight from patient_lab_results. They are tied to
                 ' no test or observation, so they never join a parent/child pair.
                 row("LabResultTestId") = -1
@@ -230,6 +229,7 @@ Public Class PatientLabResults
     Private Sub pbLabDetails_Click(sender As Object, e As EventArgs) Handles pbLabDetails.Click
         ' The ids come from the selected row. On a header row these cells are empty, and on
         ' patient_lab_results rows they are -1.
+        If fgLabResults.Row < fgLabResults.Rows.Fixed Then Exit Sub
         Dim fPatientLabResultsDetail As New PatientLabResultsDetails(_LabResultId, CInt(fgLabResults(fgLabResults.Row, "LabResultTestId")), CInt(fgLabResults(fgLabResults.Row, "LabResultObservId")))
         If _PatientId > 0 Then
             CenterWindowInTab(fPatientLabResultsDetail)
