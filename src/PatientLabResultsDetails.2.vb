@@ -107,7 +107,7 @@ Partial Public Class PatientLabResultsDetails
 			txtDirNamespace.Text = sNullToEmpty(dtrResults("org_dir_aa_namespace_id"))
 			txtDirUniversalId.Text = sNullToEmpty(dtrResults("org_dir_aa_universal_id"))
 			txtDirUniversalType.Text = sNullToEmpty(dtrResults("org_dir_aa_universal_type"))
-			txtDirIdentifierType.Text = sNullToEmpty(dtrResults("org_dir_identifier"))
+			txtDirIdentifierType.Text = sNullToEmpty(dtrResults("org_dir_type_code"))
 
 			txtOPPrefix.Text = sNullToEmpty(dtrResults("op_prefix"))
 			txtOPFirstName.Text = sNullToEmpty(dtrResults("op_given_name"))
