@@ -100,7 +100,7 @@ Public Class PatientLabResultsEdit
     Public Overrides Function ValidateForm() As Boolean
 
         Dim txttestdatestr As Date = dtpTestDate.Value
-        If txttestdatestr.ToShortDateString = "No Value" Then
+        If dtpTestDate.Text = "No Value" Then
             AddErrorMessage("Please enter a date for the test date field.")
         End If
 
