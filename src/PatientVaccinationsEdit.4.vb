@@ -68,15 +68,15 @@ Partial Public Class PatientVaccinationsEdit
                                                     "vaccine_group_name" + ", " + _
                                                     "uncertain_formulation_cvx" + ") " + _
             "VALUES(" + lKey.ToString + "," + SqlInteger(fgPublicationPresented(row, "vis_barcodes_id")) + ", " + _
-                     "'" + CDate(fgPublicationPresented(row, "date_presented")).ToShortDateString + "'," + _
+                     "'" + CDate(fgPublicationPresented(row, "date_presented")).ToString("u").Substring(0, 10) + "'," + _
                        gnCurrentPatientId.ToString + ", " + _
                        SqlInteger(txtVaccinationID.Text) + ", '" + _
                        fgPublicationPresented(row, "description_cvx").ToString.Replace("'", "''") + "', " + _
                        SqlInteger(fgPublicationPresented(row, "uncertain_formulation_cvx")) + ") "
-            ' The key is written back before the insert runs, so saving the same row again
-            ' takes the UPDATE branch. If the insert fails, the row still keeps this key.
-            fgPublicationPresented(row, "publication_presented_id") = lKey
+            ' The key is written back after the insert runs, so saving the same row again
+            ' takes the UPDATE branch. If the insert fails, the row keeps no key.
             dbHelper.ExecuteNonQuery(gDBConnection2, CommandType.Text, sql)
+            fgPublicationPresented(row, "publication_presented_id") = lKey
 
         End If
 
