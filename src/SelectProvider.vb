@@ -29,15 +29,15 @@ Public Class SelectProvider
         patient_id = patientId
         providerId = selectedProviderId
         PopulateCmb()
-        ' Needs at least one returned row, since index 0 must exist.
-        cmbProviders.SelectedIndex = 0
+        ' Index 0 exists only when at least one row was returned.
+        If cmbProviders.Items.Count > 0 Then cmbProviders.SelectedIndex = 0
 
     End Sub
 
     Private Sub PopulateCmb()
 
         ' Without DISTINCT, a provider on several of this patient's cases is listed once per case.
-        Dim sql As String = "SELECT p.provider_id, p.first_name, p.last_name FROM providers p, cases c WHERE patient_id =  " & patient_id.ToString & " AND p.provider_id = c.provider_id "
+        Dim sql As String = "SELECT DISTINCT p.provider_id, p.first_name, p.last_name FROM providers p, cases c WHERE patient_id =  " & patient_id.ToString & " AND p.provider_id = c.provider_id "
         Dim dr As SqlClient.SqlDataReader = ExecuteReader(gDBConnection1, CommandType.Text, sql)
         Do While dr.Read
 
@@ -52,6 +52,7 @@ Public Class SelectProvider
     End Sub
 
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
+        If cmbProviders.SelectedIndex < 0 Then Exit Sub
         selectedProviderId = provider_id(cmbProviders.SelectedIndex)
         selectedProviderFirstName = provider_first_name(cmbProviders.SelectedIndex)
         selectedProviderLastName = provider_last_name(cmbProviders.SelectedIndex)
