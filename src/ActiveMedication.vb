@@ -296,8 +296,9 @@ Public Class ActiveMedication
         If bLoading Then
             Exit Sub
         End If
-        If Me.cmbProvider.Text = "" Then
+        If Me.cmbProvider.Text = "" OrElse Me.cmbProvider.SelectedValue Is Nothing Then
             MessageBox.Show("You must select a provider")
+            Exit Sub
         End If
         strSql = "select rcopia_user_id from providers where provider_id = " & Me.cmbProvider.SelectedValue.ToString
         sdr = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, strSql)

@@ -258,7 +258,10 @@ Public Class ActivePrescription
         ' SetProvider and LoadComplete set the selection before bLoading clears, so gRcopiaUserID
         ' is only changed by a user's pick.
         If bLoading Then Exit Sub   'don't let the rcopia user id change on load
-        If cmbProvider.Text = "" Then MessageBox.Show("You must select a provider")
+        If cmbProvider.Text = "" OrElse cmbProvider.SelectedValue Is Nothing Then
+            MessageBox.Show("You must select a provider")
+            Exit Sub
+        End If
         sSQL = "select rcopia_user_id from providers where provider_id = @provider_id"
         drPrivacy = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, sSQL, New SqlParameter("@provider_id", cmbProvider.SelectedValue.ToString))
 
