@@ -198,6 +198,9 @@ Public Class CCDATests
     <Fact>
     Public Sub MergeProblemsAddsAndResolves()
         Dim pid As Integer = NewPatientWithChart()
+        ' A second case and a visit booked ahead leave the current list as it is.
+        TestSupport.Exec("insert into cases (case_id, patient_id, provider_id) values (@p0 + 1, @p0, 3)", pid)
+        TestSupport.Exec("insert into visits (visit_id, patient_id, case_id, visit_date, visit_type_id) values (@p0 + 1, @p0, @p0, @p1, 1)", pid, Today.AddDays(10))
         Dim frm = Reconcile(Of MergeProblemsCCDA)(pid, "btnProblems")
         Dim current = Ctl(Of C1FlexGrid)(frm, "fgCurrent")
         Dim file = Ctl(Of C1FlexGrid)(frm, "fgFile")
@@ -213,6 +216,19 @@ Public Class CCDATests
         Assert.Equal(0, CInt(TestSupport.Scalar("select count(*) from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id = 1", pid)))
         Assert.Equal("Resolved", TestSupport.Scalar("select status from phys_exam_diagnosis_status where visit_id = @p0 and diagnostic_id = 1", pid))
         Assert.Equal("Medication Reconciliation: Performed, provider 3", Transitions(pid))
+    End Sub
+
+    <Fact>
+    Public Sub MergeProblemsKeepsAProblemLeftInBothLists()
+        Dim pid As Integer = NewPatientWithChart()
+        TestSupport.Exec("insert into phys_exam_diagnosis (visit_id, diagnostic_id, sequence_no, snomed_ct_id, onset_dt, row_version) values (@p0, 10, 2, 59621000, '2024-02-01', 1)", pid)
+        Dim frm = Reconcile(Of MergeProblemsCCDA)(pid, "btnProblems")
+        Ctl(Of C1FlexGrid)(frm, "fgFile").Row = 1
+        Ctl(Of Button)(frm, "btnFileDown").PerformClick()
+        Ctl(Of Button)(frm, "swButtonSave").PerformClick()
+
+        Assert.Equal(1, CInt(TestSupport.Scalar("select count(*) from phys_exam_diagnosis where visit_id = @p0 and diagnostic_id = 10", pid)))
+        Assert.Equal(0, CInt(TestSupport.Scalar("select count(*) from phys_exam_diagnosis_status where diagnostic_id = 10 and visit_id = @p0", pid)))
     End Sub
 
     <Fact>

@@ -35,14 +35,17 @@ Public Class GrowthChartsTests
 
     <Fact>
     Public Sub CaseAndVisitsListedWithHeightInInches()
+        swglobals.gPMPVersion = True
         Dim later = Enumerable.Range(1, 18).Select(Function(i) #7/1/2021#.AddDays(7 * i))
-        NewChild("Male", #6/15/2010#, New Object()() {New Object() {#6/20/2019#, 4, 6.5, 16.8, 70}, New Object() {#7/1/2021#, 4, 11, 18.5, 92}}.Concat(later.Select(Function(d) New Object() {d, 5, 0, 19, 100})).ToArray())
+        NewChild("Male", #6/15/2010#, New Object()() {New Object() {#6/20/2019#, 4, 6.5, 16.8, 70}, New Object() {#7/1/2021#, 4, 11, 18.5, 92}}.Concat(later.Select(Function(d) New Object() {d, 5, Nothing, 19, 100})).ToArray())
         Using frm As New GrowthCharting()
             frm.Show()
             Assert.StartsWith("Growth check,  First Visit: ", Ctl(Of ComboBox)(frm, "cmbCase").Text)
             Dim rows = Ctl(Of ListView)(frm, "lvVisits").Items.Cast(Of ListViewItem)().ToList()
             Assert.Equal({"54.5|16.8|70", "59|18.5|92"}, rows.Take(2).Select(Function(r) r.SubItems(3).Text & "|" & r.SubItems(4).Text & "|" & r.SubItems(5).Text))
             Assert.Equal(later.Select(Function(d) d.ToShortDateString()), rows.Skip(2).Select(Function(r) r.SubItems(1).Text))
+            ' Feet with no inches in English units: 5 ft is 60 in.
+            Assert.True(rows.Skip(2).All(Function(r) r.SubItems(3).Text = "60"))
             Assert.True(rows.All(Function(r) r.Checked))
         End Using
     End Sub

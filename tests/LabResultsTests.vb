@@ -18,8 +18,8 @@ Public Class LabResultsTests
         Exec("INSERT INTO dbo.patient_lab_results (lab_result_id, patient_id, test_date, family_name, given_name, middle_initial, suffix, sex, date_of_birth, pat_id, create_dt, message_created_dt) " &
              "VALUES (@p0, @p1, '2024-03-05', 'Lee', 'Ann', 'M', 'Jr', 'F', '1970-04-02', 'X55', '2024-03-06', '2024-03-05')", id, patientId)
         Exec("INSERT INTO dbo.patient_lab_results_tests (lab_result_test_id, lab_result_id, test_name, report_dt, fo_identifier, op_surname) VALUES (@p0, @p1, 'Complete blood count', '20240305', 'FO-9', 'Smith')", testId, id)
-        Exec("INSERT INTO dbo.patient_lab_results_observ (lab_result_observ_id, lab_result_test_id, lab_result_id, obs_identifier, obs_text, obs_result, unit_identifier, abnormal_flags, org_name, org_dir_surname) " &
-             "VALUES (@p0, @p1, @p2, '718-7', 'Hemoglobin', '10.1', 'g/dL', @p3, 'Acme Lab', 'House')", obsId, testId, id, flag)
+        Exec("INSERT INTO dbo.patient_lab_results_observ (lab_result_observ_id, lab_result_test_id, lab_result_id, obs_identifier, obs_text, obs_result, unit_identifier, abnormal_flags, org_name, org_dir_surname, org_dir_identifier, org_dir_type_code) " &
+             "VALUES (@p0, @p1, @p2, '718-7', 'Hemoglobin', '10.1', 'g/dL', @p3, 'Acme Lab', 'House', '1234', 'NPI')", obsId, testId, id, flag)
         Exec("INSERT INTO dbo.patient_lab_results_observ (lab_result_observ_id, lab_result_test_id, lab_result_id, obs_identifier, obs_text, obs_result, parent_lab_result_observ_id) VALUES (@p0, @p1, @p2, '789-8', 'Erythrocytes', '4.5', @p3)", obsId + 1, testId, id, obsId)
         Exec("INSERT INTO dbo.patient_lab_results_note (lab_result_id, lab_result_observ_id, comment) VALUES (@p0, NULL, 'Fasting sample.')", id)
         Exec("INSERT INTO dbo.patient_lab_results_note (lab_result_id, lab_result_observ_id, comment) VALUES (@p0, @p1, 'Repeat in 3 months.')", id, obsId)
@@ -100,8 +100,8 @@ Public Class LabResultsTests
         Ctl(Of C1FlexGrid)(result, "fgLabResults").Row = 2
         Click(result, "pbLabDetails")
         Dim details As PatientLabResultsDetails = Opened(Of PatientLabResultsDetails)()
-        Assert.Equal({"Ann", "M", "4/2/1970", "FO-9", "Acme Lab", "House", "Smith", "Repeat in 3 months."},
-                     {"txtPatFirstName", "txtPatMiddleName", "txtPatDateofBirth", "txtOrdFillerNumber", "txtPOName", "txtDirLastName", "txtOPLastName", "txtComment"}.Select(Function(n) Ctl(Of TextBox)(details, n).Text))
+        Assert.Equal({"Ann", "M", "4/2/1970", "FO-9", "Acme Lab", "House", "NPI", "Smith", "Repeat in 3 months."},
+                     {"txtPatFirstName", "txtPatMiddleName", "txtPatDateofBirth", "txtOrdFillerNumber", "txtPOName", "txtDirLastName", "txtDirIdentifierType", "txtOPLastName", "txtComment"}.Select(Function(n) Ctl(Of TextBox)(details, n).Text))
         details.Close()
         Click(result, "pbSpecimen")
         Dim specimen As PatientLabResultsSpecimen = Opened(Of PatientLabResultsSpecimen)()

@@ -40,6 +40,8 @@ Public Class MedicationsTests
     Public Sub AddsRxNormMedicationAndShowsAlert()
         Dim pid As Integer = NewPatient()
         Exec("INSERT INTO dbo.patient_medication_allergy (medication_allergy_id, patient_id, medication, rxcui, status) VALUES ((SELECT ISNULL(MAX(medication_allergy_id), 0) + 1 FROM dbo.patient_medication_allergy), @p0, 'Sertraline', '312940', 'Active')", pid)
+        ' A practice medication under the RxNorm display name leaves the RxNorm choice as it is.
+        Exec("INSERT INTO dbo.medications (medications_id, medication, dose, status) VALUES ((SELECT ISNULL(MAX(medications_id), 0) + 1 FROM dbo.medications), 'sertraline (Oral Pill)', '25 mg', 'Active')")
         Dim list As New ActiveMedication()
         list.Show()
         Ctl(Of Button)(list, "pbNew").PerformClick()

@@ -141,6 +141,7 @@ Public Class NoGridScreensTests
         Dim caseId As Integer = CInt(Scalar("SELECT ISNULL(MAX(case_id), 0) + 1 FROM dbo.cases"))
         Exec("INSERT INTO dbo.cases (case_id, patient_id, provider_id) VALUES (@p0, @p1, @p2)", caseId, pid, providerId)
         Exec("INSERT INTO dbo.cases (case_id, patient_id, provider_id) VALUES (@p0, @p1, @p2)", caseId + 1, pid, providerId + 1)
+        Exec("INSERT INTO dbo.cases (case_id, patient_id, provider_id) VALUES (@p0, @p1, @p2)", caseId + 2, pid, providerId)
         Dim frm As New SelectProvider(pid, 0)
         frm.Show()
         Assert.Equal({"Lovell, Ada", "Marsh, Ben"}, Ctl(Of swComboBox)(frm, "cmbProviders").Items.Cast(Of Object)().Select(Function(i) i.ToString()).OrderBy(Function(s) s).ToArray())
@@ -150,6 +151,12 @@ Public Class NoGridScreensTests
         Assert.Equal("Ben", frm.selectedProviderFirstName)
         Assert.Equal("Marsh", frm.selectedProviderLastName)
         Assert.True(frm.IsDisposed)
+        ' A patient with no cases gets an empty list, and Select then picks nobody.
+        Using empty As New SelectProvider(NewPatient(), 0)
+            empty.Show()
+            Ctl(Of Button)(empty, "btnSelect").PerformClick()
+            Assert.Equal(0, empty.selectedProviderId)
+        End Using
     End Sub
 
 End Class

@@ -136,7 +136,7 @@ Public Class OrdersEducationTests
     <Fact>
     Public Sub RecordsEducationFromTheLocalLibraryAndOpensItsDocument()
         Dim pid As Integer = NewPatientWithVisits()
-        Exec("INSERT INTO dbo.patient_medications (medications_id, patient_id, medication, status) VALUES ((SELECT ISNULL(MAX(medications_id), 0) + 1 FROM dbo.patient_medications), @p0, 'Metformin 500 MG', 'Active')", pid)
+        Exec("INSERT INTO dbo.patient_medications (medications_id, patient_id, medication, status) VALUES ((SELECT ISNULL(MAX(medications_id), 0) + 1 FROM dbo.patient_medications), @p0, 'Metformin  500 MG', 'Active')", pid)
         Dim doc As String = Path.GetTempFileName()
         File.WriteAllText(doc, "Taking metformin with meals.")
         Dim eduId As Integer = CInt(Scalar("SELECT MAX(education_id) + 1 FROM dbo.education"))
