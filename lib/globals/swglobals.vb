@@ -171,7 +171,7 @@ Namespace melralin.solutions.globals
             Return days
         End Function
 
-        ' ---- Medications (issue 6): clinical decisions, "No Known Medications", MedlinePlus ----
+        ' ---- Medications: clinical decisions, "No Known Medications", MedlinePlus ----
 
         ''' <summary>The messages of the rules in clinical_decision_rules whose condition (a query taking @PatientId) returns rows for the patient.</summary>
         Public Function RunClinicalDecisions(ByVal patientId As Integer) As ArrayList
@@ -259,7 +259,7 @@ Namespace melralin.solutions.globals
             ShowDocument(url, "MedlinePlus")
         End Sub
 
-        ' ---- Orders, reports and patient education (issue 13) ----
+        ' ---- Orders, reports and patient education ----
 
         ''' <summary>
         ''' Shows a page (http) or a document (a file) in a window with the embedded browser, as the Rcopia screen
@@ -274,7 +274,7 @@ Namespace melralin.solutions.globals
             page.Show()
         End Sub
 
-        ' ---- Lab results (issue 12): the lists of the lab result's order and order item combos ----
+        ' ---- Lab results: the lists of the lab result's order and order item combos ----
 
         ''' <summary>Reloads combo 41 (PatientLabResultsEdit's order) with the current patient's lab orders.</summary>
         Public Sub ReLoadPatientLabs()
