@@ -18,8 +18,8 @@ Public Class ActiveMedicationEdit
     Dim strCustReact As String
     Dim binitialize As Boolean = True
     ''' <summary>
-    ''' These lists are parallel: one index is one drug row. RxNorm rows fill every list except
-    ''' arFREQUENCY. Practice rows fill only display name, strength, form, route, rxcui, generic
+    ''' These lists are parallel: one index is one drug row. RxNorm rows fill every list, with an
+    ''' empty frequency. Practice rows fill only display name, strength, form, route, rxcui, generic
     ''' name, frequency and tty.
     ''' </summary>
     Dim arRXCUI As New ArrayList

@@ -99,7 +99,6 @@ Public Class PatientLabResultsEdit
     End Function
     Public Overrides Function ValidateForm() As Boolean
 
-        Dim txttestdatestr As Date = dtpTestDate.Value
         If dtpTestDate.Text = "No Value" Then
             AddErrorMessage("Please enter a date for the test date field.")
         End If
