@@ -148,7 +148,7 @@ Public Class DiagnosisHistory
             If dtVisitDate <> dtNullToEmpty(dr.Item("visit_date")) And cbIncludeRemoved.Checked Then
                 If fgSnomedDiagnosis.Rows.Count > 1 Then
                     For i = 1 To fgSnomedDiagnosis.Rows.Count - 1
-                        If fgSnomedDiagnosis.Rows(i).Item(4) = Nothing Then
+                        If fgSnomedDiagnosis.Rows(i).Item(5) = Nothing Then
                             sql = "select status from phys_exam_diagnosis_status where visit_id = " & intNullToEmpty(dr.Item("visit_id")).ToString & "and snomed_ct_id = " & fgSnomedDiagnosis.Rows(i).Item(0).ToString
                             drStatus = dbHelper.ExecuteReader(gDBConnection2, CommandType.Text, sql)
                             If drStatus.Read() Then

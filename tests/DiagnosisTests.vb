@@ -78,6 +78,8 @@ Public Class DiagnosisTests
 
     <Fact>
     Public Sub HistoryListsIcdAndSnomedWithAndWithoutRemoved()
+        ' Neck pain, resolved at 1/3, has a second status at 1/10: the first closing stands.
+        TestSupport.Exec("insert into phys_exam_diagnosis_status (visit_id, diagnostic_id, snomed_ct_id, status) values (@p0, 9, 81680005, 'Inactive')", v + 2)
         Using frm As New DiagnosisHistory()
             frm.Show()
             Dim icd = Ctl(Of C1FlexGrid)(frm, "fgDiagnosisHistory")
@@ -91,6 +93,7 @@ Public Class DiagnosisTests
             Assert.Equal({"202882003", "81680005"}, Column(sno, 1))
             Assert.Equal({"Plantar fasciitis (disorder)", "Neck pain (finding)"}, Column(sno, 2))
             Assert.Equal({"1/10/2012", Nothing}, Column(sno, 4))
+            Assert.Equal({Nothing, "1/3/2012"}, Column(sno, 5))
             Assert.Equal({Nothing, "Resolved" & vbCrLf & "LU: 1/2/2012"}, Column(sno, 6))
 
             Ctl(Of CheckBox)(frm, "cbIncludeRemoved").Checked = False
