@@ -52,10 +52,9 @@ Public Class DrFirstXMLTools
                 MessageBox.Show("An error has occured with Rcopia getting allergies")
                 Return False
             Else
-                updateLastUpdate(gnCurrentPatientId, bodyallergyresponse, 1)
                 Dim alAllergyList As New ArrayList
                 alAllergyList = populateAllergyObject(bodyallergyresponse)
-                insertObjectToDB(alAllergyList, 1, bodyallergyresponse)
+                If insertObjectToDB(alAllergyList, 1, bodyallergyresponse) Then updateLastUpdate(gnCurrentPatientId, bodyallergyresponse, 1)
                 clearNKDA(gnCurrentPatientId)
             End If
             Return True
@@ -85,10 +84,9 @@ Public Class DrFirstXMLTools
                 MessageBox.Show("And error has occured with Rcopia getting medications")
                 Return False
             Else
-                updateLastUpdate(gnCurrentPatientId, bodymedicationresponse, 2)
                 Dim alMedicationList As New ArrayList
                 alMedicationList = populateMedicationObject(bodymedicationresponse)
-                insertObjectToDB(alMedicationList, 2, bodymedicationresponse)
+                If insertObjectToDB(alMedicationList, 2, bodymedicationresponse) Then updateLastUpdate(gnCurrentPatientId, bodymedicationresponse, 2)
                 clearNKM(gnCurrentPatientId)
 
                 ' Erase last Administered Med from RCOPIA
@@ -269,7 +267,7 @@ Public Class DrFirstXMLTools
         Dim strChartDate As String = ""
         Dim sType As String = "patient"
         Dim sVisits As String = ""
-
+        insertObjectToDB = True
 
         If type = 1 Then
             Dim updatePA As PatientAllergy
@@ -301,6 +299,7 @@ Public Class DrFirstXMLTools
                     LogErrorToFile("Error Inserting Rcopia allergy update: " & vbCrLf & _
                     responseXML.InnerXml & vbCrLf & Command1 & ex.ToString() & vbCrLf & "----------------------------------------------------------")
                     MessageBox.Show("Error retreiving information from Rcopia, please contact support", "Error")
+                    insertObjectToDB = False
                 End Try
             Next
         ElseIf type = 2 Then
@@ -347,6 +346,7 @@ Public Class DrFirstXMLTools
                     LogErrorToFile("Error Inserting Rcopia medication update: " & vbCrLf & _
                     responseXML.InnerXml & vbCrLf & Command & vbCrLf & ex.ToString() & vbCrLf & "----------------------------------------------------------")
                     MessageBox.Show("Error retreiving information from Rcopia, please contact support", "Error")
+                    insertObjectToDB = False
                 End Try
             Next
         End If
@@ -1146,6 +1146,7 @@ Public Class DrFirstXMLTools
         Dim sRequestXmlProvider As String = "<?xml version=""1.0"" encoding=""UTF-8""?><RCExtRequest version = ""2.35""><TraceInformation><RequestMessageID>patienttrace1234</RequestMessageID></TraceInformation><Caller><VendorName>" & gRcopiaPatientSystemName & "</VendorName><VendorPassword>" & gRcopiaSecretKey & "</VendorPassword><Application>" & gRcopiaApp & "</Application><Version>2.0</Version><RcopiaPracticeName>" & gRcopiaPracticeName & "</RcopiaPracticeName><Station>" & gComputerName & "</Station></Caller><SystemName>" & gRcopiaPortalSystemName & "</SystemName><RcopiaPracticeUsername>" & gRcopiaPracticeUserName & "</RcopiaPracticeUsername>" & sSql & "</RCExtRequest>"
         Dim sResponseDiagnosisXml As XmlDocument = New XmlDocument()
         sResponseDiagnosisXml = rcopiaPostWrapper(gRcopiaUploadURL, "xml=" & sRequestXmlProvider, 1)
+        If Not responseISOK(sResponseDiagnosisXml) Then Return False
 
         'Request RcopiaID
         For i = 0 To DiagnosisList.Count - 1

@@ -71,6 +71,12 @@ Public Class RcopiaTests
         Manage(frm)
         Assert.StartsWith("Patient", CStr(Scalar("SELECT rcopia_id FROM dbo.patient WHERE patient_id = @p0", pid)))
         Assert.StartsWith("Problem", CStr(Scalar("SELECT external_id FROM dbo.phys_exam_diagnosis WHERE visit_id = @p0", visitId)))
+        ' A problem list that cannot be posted leaves the new diagnosis without an id; the page still opens
+        ' (the engine is back when it closes).
+        Exec("UPDATE dbo.MU_setup SET rcopia_upload_url = @p0", "http://127.0.0.1:" & FreePort() & "/upload")
+        Exec("INSERT INTO dbo.phys_exam_diagnosis (visit_id, diagnostic_id) VALUES (@p0, 1)", visitId)
+        Assert.Equal({"Rcopia"}, Manage(frm, Sub(dlg) swglobals.gRcopiaUploadURL = baseUrl & "/upload"))
+        Assert.Null(Scalar("SELECT external_id FROM dbo.phys_exam_diagnosis WHERE visit_id = @p0 AND diagnostic_id = 1", visitId))
         frm.Close()
     End Sub
 
