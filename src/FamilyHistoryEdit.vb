@@ -32,8 +32,16 @@ Public Class FamilyHistoryEdit
 
     Public Overrides Function SaveComplete() As Boolean
         ' Saving queues the "Add" audits, so it must run before PerformAudits. Removals were
-        ' queued earlier by pbRemove.
-        SaveFamilyHistory()
+        ' queued earlier by pbRemove. The delete and the inserts are one transaction, so a failed
+        ' insert leaves the stored set as it was.
+        dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, "begin transaction")
+        Try
+            SaveFamilyHistory()
+        Catch
+            dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, "rollback transaction")
+            Throw
+        End Try
+        dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, "commit transaction")
         PerformAudits()
         PopulateFamilyHistory()
         RaiseEvent Populate()

@@ -1,6 +1,6 @@
 ' Stands in for Microsoft SQL Server: runs the T-SQL the program sends on SQLite (Mono.Data.Sqlite),
 ' adapting only the T-SQL the program uses (db..table, dbo., *= joins, TOP, IF/BEGIN/END, DECLARE, isnull,
-' dbo.offsetdate, + on text, dates written as text).
+' dbo.offsetdate, + on text, dates written as text, BEGIN/COMMIT/ROLLBACK TRANSACTION).
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -148,7 +148,7 @@ Namespace SqlServerStandIn
         End Function
 
         Private Function ParseOne(t As List(Of Tok), ByRef i As Integer) As Node
-            If t(i).W("begin") Then
+            If t(i).W("begin") AndAlso Not (i + 1 < t.Count AndAlso t(i + 1).W("tran", "transaction")) Then
                 i += 1
                 Return New Node With {.Kind = "block", .Children = ParseList(t, i, True)}
             End If
@@ -221,6 +221,8 @@ Namespace SqlServerStandIn
                 Next
             ElseIf f.W("set") Then
                 If t.Count > 2 AndAlso t(1).Text.StartsWith("@") AndAlso t(2).Text = "=" Then vars(t(1).Text) = Scalar("SELECT " & Render(Adapt(t.GetRange(3, t.Count - 3))), vars)
+            ElseIf f.W("begin", "commit", "rollback") Then
+                Exec(f.Text.ToUpperInvariant)
             ElseIf f.W("use", "print") OrElse (f.W("create") AndAlso t(1).W("database")) Then
             ElseIf f.W("create") AndAlso t(1).W("table") Then
                 Exec(CreateTable(t))
