@@ -143,8 +143,6 @@ Public Class MassMaintDiagnosis
 
         rdrCases.Close()
 
-        ' The blank item has no entry in _CaseId. Code that indexes _CaseId checks cmbCase.Text <>
-        ' "" first.
         cmbCase.Items.Add("")
         _CaseId.Add(0)    ' the blank item (all cases) audits as case 0
 
